@@ -1,0 +1,57 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents columnHeader25 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents folderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents columnHeader24 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents button9 As System.Windows.Forms.Button
+    Friend WithEvents textBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents checkBox29 As System.Windows.Forms.CheckBox
+    Friend WithEvents button10 As System.Windows.Forms.Button
+    Friend WithEvents contextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents injectFromCSSFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tabPage9 As System.Windows.Forms.TabPage
+    Friend WithEvents galleryListView As System.Windows.Forms.ListView
+    Friend WithEvents columnHeader26 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents panelbackpic As System.Windows.Forms.Panel
+    Friend WithEvents groupBox22 As System.Windows.Forms.GroupBox
+    Friend WithEvents button38 As System.Windows.Forms.Button
+    Friend WithEvents button46 As System.Windows.Forms.Button
+    Friend WithEvents panel200 As System.Windows.Forms.Panel
+    Friend WithEvents pictureBox13 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictureBox12 As System.Windows.Forms.PictureBox
+    Friend WithEvents pictureBox14 As System.Windows.Forms.PictureBox
+    Friend WithEvents galleryname As System.Windows.Forms.Label
+    Friend WithEvents pictureBox11 As System.Windows.Forms.PictureBox
+    Friend WithEvents openSavedataPs3MenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents radioButton7 As System.Windows.Forms.RadioButton
+    Friend WithEvents button11 As System.Windows.Forms.Button
+    Friend WithEvents radioButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents radioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents button7 As System.Windows.Forms.Button
+    Friend WithEvents groupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents listView6 As System.Windows.Forms.ListView
+    Friend WithEvents columnHeader21 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents columnHeader22 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents button6 As System.Windows.Forms.Button
+    Friend WithEvents button5 As System.Windows.Forms.Button
+    Friend WithEvents groupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents listView7 As ListView
+    Friend WithEvents columnHeader20 As ColumnHeader
+    Friend WithEvents columnHeader23 As ColumnHeader
+    Friend WithEvents groupBox13 As GroupBox
+    Friend WithEvents radioButton6 As RadioButton
+    Friend WithEvents radioButton5 As RadioButton
+    Friend WithEvents panel5 As Panel
+    Friend WithEvents groupBox17 As GroupBox
+    Friend WithEvents checkBox38 As CheckBox
+    Friend WithEvents checkBox39 As CheckBox
+    Friend WithEvents groupBox16 As GroupBox
+    Friend WithEvents checkBox36 As CheckBox
+    Friend WithEvents checkBox37 As CheckBox
+    Friend WithEvents button12 As Button
+    Friend WithEvents groupBox15 As GroupBox
+    Friend WithEvents checkBox34 As CheckBox
+    Friend WithEvents checkBox35 As CheckBox
+End Class

@@ -1,0 +1,59 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents label25 As System.Windows.Forms.Label
+    Friend WithEvents label24 As System.Windows.Forms.Label
+    Friend WithEvents label23 As System.Windows.Forms.Label
+    Friend WithEvents cBoxslot7 As System.Windows.Forms.ComboBox
+    Friend WithEvents cBoxslot6 As System.Windows.Forms.ComboBox
+    Friend WithEvents groupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents groupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents label32 As System.Windows.Forms.Label
+    Friend WithEvents label33 As System.Windows.Forms.Label
+    Friend WithEvents cfProgressBarLEG As CfProgressBar
+    Friend WithEvents tBarLEG As System.Windows.Forms.TrackBar
+    Friend WithEvents cfProgressBarARM As CfProgressBar
+    Friend WithEvents tBarARM As System.Windows.Forms.TrackBar
+    Friend WithEvents label31 As System.Windows.Forms.Label
+    Friend WithEvents label30 As System.Windows.Forms.Label
+    Friend WithEvents cfProgressBarBODY As CfProgressBar
+    Friend WithEvents tBarBODY As System.Windows.Forms.TrackBar
+    Friend WithEvents cfProgressBarHEAD As CfProgressBar
+    Friend WithEvents tBarHEAD As System.Windows.Forms.TrackBar
+    Friend WithEvents label37 As System.Windows.Forms.Label
+    Friend WithEvents label36 As System.Windows.Forms.Label
+    Friend WithEvents label35 As System.Windows.Forms.Label
+    Friend WithEvents label34 As System.Windows.Forms.Label
+    Friend WithEvents listView3 As System.Windows.Forms.ListView
+    Friend WithEvents columnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents columnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents columnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents tabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents tabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents tabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents listView5 As System.Windows.Forms.ListView
+    Friend WithEvents columnHeader13 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents columnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listView4 As System.Windows.Forms.ListView
+    Friend WithEvents columnHeader10 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents columnHeader11 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents columnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents groupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents checkBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents button2 As System.Windows.Forms.Button
+    Friend WithEvents checkBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents pictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents tabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents tableLayoutPanel10 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents panel6 As System.Windows.Forms.Panel
+    Friend WithEvents label59 As System.Windows.Forms.Label
+    Friend WithEvents label57 As System.Windows.Forms.Label
+    Friend WithEvents brandLogoComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents button3 As System.Windows.Forms.Button
+    Friend WithEvents brandnameTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents brandListView As System.Windows.Forms.ListView
+    Friend WithEvents logosize As System.Windows.Forms.TextBox
+    Friend WithEvents checkBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents labelOVERALL As System.Windows.Forms.Label
+
+End Class

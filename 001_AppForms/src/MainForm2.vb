@@ -1,0 +1,220 @@
+Public Class MainForm2
+
+    Dim PT01x As String = Nothing
+    Dim PT02x As String = Nothing
+    Dim PTFName As String
+    Dim PTinjectFName As String
+    Dim PTinject As String
+    Dim PTinjectmode As String = Nothing
+    Dim count As Integer = 0
+
+    Private Sub Xbox360PTToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Xbox360PTToolStripMenuItem.Click
+        PT01x = dialogbox()
+        If PT01x = vbNullString Then
+        Else
+            Dim ptFile As New PatchFile(PT01x, PatchFile.EndianType.BigEndian, 0)
+            If ptFile.Reader.checkmagicstring(PT01x, "V.01") = True Then
+                ptFile.StreamPosition = 0
+                PTFName = ptFile.Reader.getstring(PT01x)
+                ptFile.CloseStream()
+                Try
+                    openPT(PT01x)
+                Catch
+                End Try
+            Else
+                PT01x = Nothing
+                MsgBox("Error", vbExclamation + vbOKOnly, "Error")
+            End If
+        End If
+
+
+    End Sub
+    Private Function dialogbox() As String
+        Dim dlg = New OpenFileDialog()
+        dlg.Filter = ""
+        dlg.Title = ""
+        dlg.FileName = ""
+        Dim returnvalue = dlg.ShowDialog()
+        If (returnvalue) = System.Windows.Forms.DialogResult.OK Then
+            Return (dlg.FileName)
+        Else
+            Return (vbNullString)
+        End If
+    End Function
+#Region "xbox360"
+    Private Sub readPT(ByVal PT As String)
+        ListView1.Items.Clear()
+        Dim ptFile As New PatchFile(PT, PatchFile.EndianType.BigEndian, 0)
+        ptFile.StreamPosition = 8
+        Dim count As Integer = 0
+        Dim idx As Integer = 0
+        While count <> 20
+            idx = ptFile.Reader.readInt32
+            If idx = 0 Then
+                ListView1.Items.Add("")
+                ListView1.Items(count).SubItems.Add(",")
+                ListView1.Items(count).SubItems.Add(",")
+            Else
+                ListView1.Items.Add("ID" & count + 1)
+                ptFile.StreamPosition += 60
+
+                ListView1.Items(count).SubItems.Add(ptFile.Reader.readInt32() & "y" & ptFile.Reader.readInt32())
+                ptFile.StreamPosition += 328724
+                Dim dia As Integer = 0
+                Dim mi As Integer = 0
+                Dim rounds As Integer = 0
+                Dim time As Integer = 0
+                Dim c As Integer = 0
+                Dim b As Integer = 0
+                Dim re As Integer = 0
+                dia = ptFile.Reader.readUInt16
+                mi = ptFile.Reader.readUInt8
+                rounds = ptFile.Reader.readUInt8
+                time = ptFile.Reader.readUInt8
+                c = ptFile.Reader.readUInt8
+                b = ptFile.Reader.readUInt8
+                re = ptFile.Reader.readUInt8
+
+                Dim es As String = GetTime(dia, mi, rounds, time, c, b, re)
+                ListView1.Items(count).SubItems.Add(es)
+            End If
+            count += 1
+            ptFile.StreamPosition += 4
+        End While
+        ptFile.CloseStream()
+    End Sub
+    Private Function GetTime(ByVal vektor As Int32, ByVal diktor As Int32, ByVal Dia As Int32, ByVal Mi As Int32, ByVal rounds As Int32, ByVal time As Int32, ByVal re As Int32) As String
+        Dim result As String = ""
+        If Dia < 9 Then
+            result = result & "1" & Dia & "/"
+        Else
+            result = result & Dia & "/"
+        End If
+
+        If diktor < 9 Then
+            result = result & "1" & diktor & "/"
+        Else
+            result = result & diktor & "/"
+        End If
+        result = result & vektor & ""
+        If Mi < 10 Then
+            result = result & Mi
+        Else
+            result = result & Mi - 10 + 12 & ";"
+        End If
+        If rounds < 9 Then
+            result = result & "1" & rounds & ";"
+        Else
+            result = result & rounds & ";"
+        End If
+        If time < 9 Then
+            result = result & "1" & time & Chr(34) & "␀ ( "
+        Else
+            result = result & time & Chr(34) & "␀ ( "
+        End If
+        If re = 1 Then
+            result = result & "MENS, HW"
+        ElseIf re = 2 Then
+            result = result & "MENS, LW"
+        ElseIf re = 3 Then
+            result = result & "MA, HW"
+        ElseIf re = 4 Then
+            result = result & "MA, LW"
+        ElseIf re = 5 Then
+            result = result & "FEMALE, HW"
+        ElseIf re = 6 Then
+            result = result & "FEMALE, LW"
+        ElseIf re = 7 Then
+            result = result & "FEMALE, MA"
+        Else
+            result = result & "UNKNOWN"
+        End If
+        Return (result)
+    End Function
+    Private Sub readPT2(ByVal PT As String)
+        Dim ptFile As New PatchFile(PT, PatchFile.EndianType.BigEndian, 0)
+        Dim readint As UInt32 = 0
+        Dim readint2 As UInt32 = 0
+
+        Dim count As Object = 0
+        ptFile.StreamPosition = 0
+        readint = ptFile.Reader.readUInt32
+        While count <> 20
+            ptFile.StreamPosition = 328812 + (CDec(count) * 328808)
+            readint2 = ptFile.Reader.readUInt32
+            count += 1
+            readint += readint2
+        End While
+        readint += 5
+        Console.WriteLine(Hex(readint))
+        ptFile.CloseStream()
+    End Sub
+#End Region
+
+#Region "PT Inject"
+    Private Sub Xbox360PTToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles Xbox360PTToolStripMenuItem1.Click
+        PTinject = dialogbox()
+        If PTinject = vbNullString Then
+        Else
+            Dim ptFile As New PatchFile(PTinject, PatchFile.EndianType.BigEndian, 0)
+            If ptFile.Reader.checkmagicstring(PTinject, "V.01") = True Then
+                ptFile.StreamPosition = 0
+                PTinjectFName = ptFile.Reader.getstring(PTinject)
+                ptFile.CloseStream()
+                Try
+                    openPTInject(PTinject)
+                Catch
+                End Try
+            Else
+                PTinject = Nothing
+                MsgBox("Error", vbExclamation + vbOKOnly, "Error")
+            End If
+        End If
+
+
+    End Sub
+
+    Private Sub readPT3(ByVal PT As String)
+        ListView2.Items.Clear()
+        Dim ptFile As New PatchFile(PT, PatchFile.EndianType.BigEndian, 0)
+        ptFile.StreamPosition = 8
+        Dim count As Integer = 0
+        Dim idx As Integer = 0
+        While count <> 20
+            idx = ptFile.Reader.readInt32
+            If idx = 0 Then
+                ListView2.Items.Add("")
+                ListView2.Items(count).SubItems.Add(",")
+                ListView2.Items(count).SubItems.Add(",")
+            Else
+                ListView2.Items.Add("ID" & count + 1)
+                ptFile.StreamPosition += 60
+
+                ListView2.Items(count).SubItems.Add(ptFile.Reader.readInt32() & "y" & ptFile.Reader.readInt32())
+                ptFile.StreamPosition += 328724
+                Dim dia As Integer = 0
+                Dim mi As Integer = 0
+                Dim rounds As Integer = 0
+                Dim time As Integer = 0
+                Dim c As Integer = 0
+                Dim b As Integer = 0
+                Dim re As Integer = 0
+                dia = ptFile.Reader.readUInt16
+                mi = ptFile.Reader.readUInt8
+                rounds = ptFile.Reader.readUInt8
+                time = ptFile.Reader.readUInt8
+                c = ptFile.Reader.readUInt8
+                b = ptFile.Reader.readUInt8
+                re = ptFile.Reader.readUInt8
+
+                Dim es As String = GetTime(dia, mi, rounds, time, c, b, re)
+                ListView2.Items(count).SubItems.Add(es)
+            End If
+            count += 1
+            ptFile.StreamPosition += 4
+        End While
+        ptFile.CloseStream()
+    End Sub
+#End Region
+
+End Class

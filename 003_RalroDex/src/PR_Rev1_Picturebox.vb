@@ -1,0 +1,358 @@
+Imports System.ComponentModel
+Imports System.Drawing.Design
+Imports System.Drawing.Imaging
+Imports System.Drawing.Drawing2D
+Imports System.Drawing.Printing
+Imports System.Windows.Forms.Design
+
+
+<AttributeUsage(AttributeTargets.Class), ToolboxBitmap(GetType(PictureBox))>
+Public Class PR_Rev1_Picturebox
+    Inherits PictureBox
+
+    <Description("Set Brush Color 1"), Localizable(True), Browsable(True), Category("Advanced Style Colors")>
+    Public Property BrushColor1() As Color
+        Get
+            Return C1
+        End Get
+        Set(value As Color)
+            C1 = value
+            UpdateColors()
+            Invalidate()
+        End Set
+    End Property
+
+
+    <Description("Set Brush Color 2"), Browsable(True), Localizable(True), Category("Advanced Style Colors")>
+    Public Property BrushColor2() As Color
+        Get
+            Return C2
+        End Get
+        Set(value As Color)
+            C2 = value
+            UpdateColors()
+            Invalidate()
+        End Set
+    End Property
+
+    <Description("Set Border Color 1"), Category("Advanced Style Colors"), Browsable(True), Localizable(True)>
+    Public Property BorderColor1() As Color
+        Get
+            Return C3
+        End Get
+        Set(value As Color)
+            C3 = value
+            UpdateColors()
+            Invalidate()
+        End Set
+    End Property
+
+
+    <Description("Set Border Color 1"), Browsable(True), Localizable(True), Category("Advanced Style Colors")>
+    Public Property BorderColor2() As Color
+        Get
+            Return C4
+        End Get
+        Set(value As Color)
+            C4 = value
+            UpdateColors()
+            Invalidate()
+        End Set
+    End Property
+
+    Private BGStyle As Backgroundstyleoption
+
+    <Description("Set Backgroundstyle"), Category("Advanced Style Effect"), Localizable(True), Browsable(True)>
+    Public Property Backgroundstyle() As Backgroundstyleoption
+        Get
+            Return BGStyle
+        End Get
+        Set(value As Backgroundstyleoption)
+            BGStyle = value
+            UpdateColors()
+            Invalidate()
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Hidden from IntelliSense but still usable in code and the designer.
+    ''' </summary>
+    <EditorBrowsable(EditorBrowsableState.Never)>
+    Public Enum Backgroundstyleoption
+        Brush = 0
+        None = 1
+    End Enum
+
+
+    Private _LinearGradient As LinearGradientMode
+    <Description("Set LinearGradient"), Category("Advanced Style"), Browsable(True), Localizable(True)>
+    Public Property BrushGradient() As LinearGradientMode
+        Get
+            Return _LinearGradient
+        End Get
+        Set(value As LinearGradientMode)
+            _LinearGradient = value
+            ' Only modes 0 and 1 reset the angle. This overwrites any Gradient_Rotation set
+            ' earlier.
+            If _LinearGradient = 0 Then
+                LGR1 = 90
+            ElseIf _LinearGradient = 1 Then
+                LGR1 = 180
+            End If
+            UpdateColors()
+            Invalidate()
+        End Set
+    End Property
+
+
+    Public Enum LinearGradientMode
+        Horizontal = 0
+        Vertical = 1
+    End Enum
+
+
+    Private _LinearGradientAlpha As Short
+    <Description("Set LinearGradient Alpha"), Browsable(True), Localizable(True), Category("Advanced Style")>
+    Public Property BrushGradientAlpha() As Short
+        Get
+            Return _LinearGradientAlpha
+        End Get
+        Set(value As Short)
+            ' Only values above 255 are clamped; lower values are stored as given.
+            If value > 255 Then
+                value = 255
+            End If
+            _LinearGradientAlpha = value
+            UpdateColors()
+            Invalidate()
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The designer treats 90 as the default and does not serialize it.
+    ''' </summary>
+    <Description("Set LinearGradient value°"), DefaultValue(90), Browsable(True), Localizable(True), Category("Advanced Style")>
+    Public Property Gradient_Rotation() As Short
+        Get
+            Return LGR1
+        End Get
+        Set(value As Short)
+            ' Only values above 360 are clamped.
+            If value > 360 Then
+                value = 360
+            End If
+            LGR1 = value
+            UpdateColors()
+            Invalidate()
+        End Set
+    End Property
+
+
+    Private _ImageReflection As Boolean
+    <Description("Use ImageReflection"), Category("Darstellung"), Browsable(True), Localizable(True)>
+    Public Property PictureReflection() As Boolean
+        Get
+            Return _ImageReflection
+        End Get
+        Set(value As Boolean)
+            ' Reflection changes no brush, so only a repaint is needed.
+            _ImageReflection = value
+            Invalidate()
+        End Set
+    End Property
+
+    Private _BackgroundImageRF As RotateFlipType
+
+    <Description("Set Image Style"), Category("Darstellung"), Browsable(True), Localizable(True)>
+    Public Property PictureRF() As RotateImageRF
+        Get
+            Return _BackgroundImageRF
+        End Get
+        Set(value As RotateImageRF)
+            ' The conversion goes by number, not by name. RotateFlipType receives whichever member
+            ' has the same number.
+            _BackgroundImageRF = value
+            Invalidate()
+        End Set
+    End Property
+
+    Public Enum RotateImageRF
+        RotateNoneFlipNone = 0
+        RotateNoneFlipY = 1
+        RotateNoneFlipXY = 2
+        Rotate90FlipXY = 3
+        Rotate180FlipY = 4
+        Rotate270FlipX = 5
+        Rotate270FlipY = 6
+        Rotate270FlipXY = 7
+    End Enum
+
+    <Description("Set Image Style"), Category("Darstellung"), Browsable(True), Localizable(True)>
+    Public Overloads Property Image() As Image
+        Get
+            Return MyBase.Image
+        End Get
+        Set(value As Image)
+            MyBase.Image = value
+        End Set
+    End Property
+    Private _BackgroundImageLayout As ImageLayout
+    <Description("Set Image Style"), Browsable(True), Localizable(True), Category("Darstellung")>
+    Public Overrides Property BackgroundImage() As Image
+        Get
+            Return MyBase.BackgroundImage
+        End Get
+        Set(value As Image)
+            ' The base setter is followed by an explicit repaint so the background change shows at
+            ' once.
+            MyBase.BackgroundImage = value
+            Invalidate()
+        End Set
+    End Property
+
+    <Description("Set BackgroundImage Style"), Browsable(True), Localizable(True), Category("Darstellung")>
+    Public Overrides Property BackgroundImageLayout() As ImageLayout
+        Get
+            Return MyBase.BackgroundImageLayout
+        End Get
+        Set(value As ImageLayout)
+            ' Repainted here for the same reason as BackgroundImage.
+            MyBase.BackgroundImageLayout = value
+            Invalidate()
+        End Set
+    End Property
+
+
+    Private BorderSet As Boolean
+    <Description("Use Border"), Category("Advanced Style"), Browsable(True), Localizable(True)>
+    Public Property Border() As Boolean
+        Get
+            Return BorderSet
+        End Get
+        Set(value As Boolean)
+            BorderSet = value
+            UpdateColors()
+            Invalidate()
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Margins is a reference type. Editing the same instance later does not run the setter, so it
+    ''' triggers no recolour or repaint.
+    ''' </summary>
+    Private margins As Printing.Margins
+
+    <Description("Set Border Style"), Category("Advanced Style Effect"), Browsable(True), Localizable(True)>
+    Public Property Bordermargins() As Printing.Margins
+        Get
+            Return margins
+        End Get
+        Set(value As Printing.Margins)
+            margins = value
+            UpdateColors()
+            Invalidate()
+        End Set
+    End Property
+
+    Private Borderpaint As Borderoptionen
+    <Description("Set Borderfill Style"), Category("Advanced Style"), Browsable(True), Localizable(True)>
+    Public Property Borderfill() As Borderoptionen
+        Get
+            Return Borderpaint
+        End Get
+        Set(value As Borderoptionen)
+            Borderpaint = value
+            UpdateColors()
+            Invalidate()
+        End Set
+    End Property
+
+    Public Enum Borderoptionen
+        Yes = 0
+        No = 1
+    End Enum
+
+    Private Bordervalue As Integer
+    <Description("Set Borderthickness Style"), Category("Advanced Style Effect"), Browsable(True), Localizable(True)>
+    Public Property Borderthickness() As Integer
+        Get
+            Return Bordervalue
+        End Get
+        Set(value As Integer)
+            Bordervalue = value
+            UpdateColors()
+            Invalidate()
+        End Set
+    End Property
+
+    Private BR As LinearGradientBrush
+    Private BC, BC1 As SolidBrush
+    Private X As ColorBlend
+    Private C1, C2, C3, C4 As Color
+    Private LGR1 As Integer
+
+    Private G As Graphics
+    Private BI As Bitmap
+    Private I As Image
+    Private R1 As Rectangle
+
+
+    ''' <summary>
+    ''' Returns a bitmap twice as tall as the picture plus gap: picture on top, mirrored copy below,
+    ''' faded towards tobg. A 100 px tall picture gives H1 = 102 and a 204 px tall result. Picture
+    ''' must be a Bitmap, because it is assigned to a Bitmap variable below.
+    ''' </summary>
+    Private Shared Function Reflectionimg(Picture As Image, tobg As Color) As Bitmap
+
+        Dim bitmap As Bitmap
+        ' The extra 2 rows leave a gap between the picture and its mirror.
+        Dim H1 As Integer = Picture.Height + 2
+
+        ' Premultiplied alpha keeps the transparent-to-colour fade from darkening edges when the
+        ' result is drawn.
+        bitmap = New Bitmap(Picture.Width, H1 * 2, PixelFormat.Format64bppPArgb)
+
+        Dim g As Graphics
+        ' The gradient spans the whole result height, not just the mirror. At the mirror's first
+        ' row the blend is therefore already about halfway to tobg.
+        Dim RF As Rectangle = New Rectangle(0, 0, Picture.Width + 10, H1 * 2)
+        Dim Gra As New LinearGradientBrush(RF, Color.Transparent, tobg, 90.0F)
+        ' Matching the source DPI keeps DrawImage without a size (the mirror below) at the
+        ' picture's pixel size instead of rescaling it.
+        bitmap.SetResolution(Picture.HorizontalResolution,
+                             Picture.VerticalResolution)
+
+        g = System.Drawing.Graphics.FromImage(bitmap)
+        Try
+
+            Dim B3 As Bitmap = Picture
+
+            g.DrawImage(B3, 0, 0, Picture.Width, Picture.Height)
+            Dim B4 As Bitmap = New Bitmap(Picture)
+            ' The copy is flipped, so the original Picture is left unchanged.
+            B4.RotateFlip(RotateFlipType.RotateNoneFlipY)
+            g.DrawImage(B4, 0, Picture.Height + 2)
+            Dim rec As New Rectangle(0, Picture.Height + 2, Picture.Width, H1)
+            g.FillRectangle(Gra, rec)
+        Finally
+            If (g IsNot Nothing) Then
+                g.Dispose()
+            End If
+        End Try
+        Return bitmap
+    End Function
+
+    ''' <summary>
+    ''' X and BR must be assigned before this runs; every style setter calls it. X.Positions must
+    ''' hold four entries from 0 to 1 to match the four colours.
+    ''' </summary>
+    Sub UpdateColors()
+        ' C1 at both ends and C2 in the middle make the gradient run out and back.
+        X.Colors = New Color() {C1, C2, C2, C1}
+        BR.InterpolationColors = X
+
+        BC = New SolidBrush(C3)
+        BC1 = New SolidBrush(C4)
+    End Sub
+
+End Class
