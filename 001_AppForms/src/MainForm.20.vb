@@ -9,7 +9,7 @@ Partial Public Class MainForm
         Try
             Dim patch As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
             Dim marker As String = DecodeLiteral("}]ĺȲɺ")
-            If get_IsPrimaryMode() = True Then
+            If IsPrimaryMode = True Then
                 PrimaryComboBox.Items.Clear()
                 MirrorComboBox.Items.Clear()
                 patch.StreamPosition = CStr(CDbl(_baseOffset) + 447036.0)
@@ -124,7 +124,7 @@ Partial Public Class MainForm
                 Dim entry14 As String = patch.Reader.ReadString(17)
                 PrimaryComboBox.Items.Add(entry14)
                 MirrorComboBox.Items.Add(entry14)
-            ElseIf get_IsSecondaryMode() = True Then
+            ElseIf IsSecondaryMode = True Then
                 Dim code As String = -1
                 PrimaryComboBox.Items.Clear()
                 MirrorComboBox.Items.Clear()

@@ -7,7 +7,7 @@ Partial Public Class MainForm
         Try
             Dim myReader As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
             Dim myWriter As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
-            If get_IsPrimaryMode() = True Then
+            If IsPrimaryMode = True Then
                 Dim seek_add As String = _baseOffset + 1148044
                 For x = 0 To 127
                     myReader.StreamPosition = seek_add
@@ -18,7 +18,7 @@ Partial Public Class MainForm
                     End If
                     seek_add += 1
                 Next x
-            ElseIf get_IsSecondaryMode() = True Then
+            ElseIf IsSecondaryMode = True Then
                 Dim seek_add As String = _baseOffset + 2401420
                 For x = 0 To 127
                     myReader.StreamPosition = seek_add
@@ -198,7 +198,7 @@ Partial Public Class MainForm
         Next
     End Sub
     Private Sub ApplySelectedPatches(ByVal sender As Object, ByVal e As System.EventArgs)
-        If get_IsPrimaryMode() = True Then
+        If IsPrimaryMode = True Then
             Dim ListViewIDs As Integer
             Dim Arsa As String
             If GetCheckBox1().Checked = True Then
@@ -220,7 +220,7 @@ Partial Public Class MainForm
             Next
             GetCheckBox1().Enabled = False
         End If
-        If get_IsSecondaryMode() = True Then
+        If IsSecondaryMode = True Then
             Dim ListViewIDs As Integer
             Dim Arsa As String
             If GetCheckBox1().Checked = True Then
@@ -308,7 +308,7 @@ Partial Public Class MainForm
     End Sub
     Private Sub ExtractSelectedBlock(ByVal Casting As String)
         Try
-            If get_IsPrimaryMode() = True Then
+            If IsPrimaryMode = True Then
                 Dim Formly = GetOptionsGroup2().Text + DecodeLiteral("]") + Casting
                 Dim folder_location = Application.StartupPath + "\"
                 Dim filename As String = DecodeLiteral("")
@@ -326,7 +326,7 @@ Partial Public Class MainForm
                 myReader.CloseStream()
                 Array.Clear(img_array, 0, img_array.Length)
             End If
-            If get_IsSecondaryMode() = True Then
+            If IsSecondaryMode = True Then
                 Dim Formly = GetOptionsGroup2().Text + DecodeLiteral("]") + Casting
                 Dim folder_location = Application.StartupPath + "\"
                 Dim filename As String = DecodeLiteral("")
@@ -409,9 +409,9 @@ Partial Public Class MainForm
     End Sub
     Private Sub ResetOptionsAndRun(ByVal sender As Object, ByVal e As System.EventArgs)
         SelectPatchFiles()
-        If get_IsPrimaryMode() = True Then
+        If IsPrimaryMode = True Then
             PatchSavedata()
-        ElseIf get_IsSecondaryMode() = True Then
+        ElseIf IsSecondaryMode = True Then
             PatchSavedataAtOffset()
         End If
         GetCheckBox10().Checked = False

@@ -24,7 +24,7 @@ Partial Public Class MainForm
         Dim rwFile As PatchFile = New PatchFile(sourcePath, PatchFile.EndianType.BigEndian, 0)
         XMPatch = Templates.XMPatchSeg1
         DOPatch = Templates.DOPatchSeg1
-        If get_IsPrimaryMode() Then
+        If IsPrimaryMode Then
             If GetCheckBox22().Checked Then
                 nameROM = GetCheckBox22().Text & DecodeLiteral("*ŧɦͲ")
                 XMROM = New Byte(131199) {}
@@ -129,7 +129,7 @@ Partial Public Class MainForm
                 Array.Clear(XMPatch, 0, XMPatch.Length)
                 Array.Clear(DOPatch, 0, DOPatch.Length)
             End If
-        ElseIf get_IsSecondaryMode() Then
+        ElseIf IsSecondaryMode Then
             If GetCheckBox22().Checked Then
                 nameROM = GetCheckBox22().Text & DecodeLiteral("*ŧɦͲ")
                 DoROM = New Byte(131199) {}
@@ -240,7 +240,7 @@ Partial Public Class MainForm
         Dim prVal As UInt32 = 0
         rwOut1.StreamPosition = CStr(Me._baseOffset + 24)
         puVal = rwOut1.Reader.ReadUInt()
-        If get_IsPrimaryMode() Then
+        If IsPrimaryMode Then
             rwOut1.StreamPosition = CStr(Me._baseOffset + CDec(Me._offsetStep) + 1808)
             prVal = crVal.ComputeChecksum(rwOut1.Reader.ReadBytes(4))
             puVal = CDec(puVal) - prVal
@@ -252,7 +252,7 @@ Partial Public Class MainForm
             puVal = CDec(puVal) + prVal
             rwOut.StreamPosition = CStr(Me._baseOffset + 24)
             rwOut.Writer.WriteUInt(puVal)
-        ElseIf get_IsSecondaryMode() Then
+        ElseIf IsSecondaryMode Then
             rwOut1.StreamPosition = CStr(Me._baseOffset + CDec(Me._offsetStep))
             prVal = crVal.ComputeChecksum(rwOut1.Reader.ReadBytes(3956))
             puVal = CDec(puVal) - prVal

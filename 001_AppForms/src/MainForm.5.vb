@@ -173,7 +173,7 @@ Partial Public Class MainForm
         Next
 
         If GetRadioButton32().Checked = True Then
-            If get_IsPrimaryMode() = True Then
+            If IsPrimaryMode = True Then
 
                 Dim filedir4 = GetGroupBox2().Text.Replace(DecodeLiteral("\"), DecodeLiteral("/"))
                 Dim filedir5 As String = DecodeLiteral("")
@@ -241,7 +241,7 @@ Partial Public Class MainForm
                         IO.File.Delete(Application.StartupPath & DecodeLiteral("\DDSImage.dds.hmddsimage"))
                     End If
                 End If
-            ElseIf get_IsSecondaryMode() = True Then
+            ElseIf IsSecondaryMode = True Then
 
                 Dim filedir4 = GetGroupBox2().Text.Replace(DecodeLiteral("\"), DecodeLiteral("/"))
                 Dim filedir6 As String = DecodeLiteral(".ftex")
@@ -472,15 +472,15 @@ Partial Public Class MainForm
         End If
     End Sub
     Private Sub OnApplyClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If get_IsPrimaryMode() = True Then
+        If IsPrimaryMode = True Then
             WriteSaveFile()
-        ElseIf get_IsSecondaryMode() = True Then
+        ElseIf IsSecondaryMode = True Then
             ApplyPatches()
         End If
     End Sub
     Private Sub WriteSaveFile()
         Try
-            Dim BR As PatchFile = New PatchFile(get_SecondaryPath(), PatchFile.EndianType.BigEndian, 0L)
+            Dim BR As PatchFile = New PatchFile(SecondaryPath, PatchFile.EndianType.BigEndian, 0L)
             Dim BR2 As PatchFile = New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
             If _fileSuffix <= 9 Then
                 _fileSuffix = DecodeLiteral("0") & _fileSuffix
@@ -520,7 +520,7 @@ Partial Public Class MainForm
         End Try
         Try
             Dim den1 As String = _filePath.Replace(DecodeLiteral("ps3"), DecodeLiteral("")) & _slotIndex & DecodeLiteral("")
-            Dim den2 As String = get_SecondaryPath().Replace(DecodeLiteral("\"), DecodeLiteral("/")) & _fileSuffix & DecodeLiteral("")
+            Dim den2 As String = SecondaryPath.Replace(DecodeLiteral("\"), DecodeLiteral("/")) & _fileSuffix & DecodeLiteral("")
             If IO.File.Exists(den2) Then
                 If Not IO.File.Exists(den1) Then
                     IO.File.Copy(den2, den1)
