@@ -54,6 +54,48 @@ Public Class BinaryStreamWriter
         binaryWriter.Write(buffer, offset, count)
     End Sub
 
+    Public Sub WriteBytes(ByVal buffer As Byte())
+        binaryWriter.Write(buffer)
+    End Sub
+
+    Public Sub WritePaddedString(ByVal text As String)
+        binaryWriter.Write(System.Text.Encoding.ASCII.GetBytes(text.PadRight(64, ChrW(0)).Substring(0, 64)))
+    End Sub
+
+    Public Sub WriteU8(ByVal value As Byte)
+        WriteByte(value)
+    End Sub
+    Public Sub WriteS8(ByVal value As SByte)
+        WriteSByte(value)
+    End Sub
+    Public Sub WriteString(ByVal text As String)
+        WriteAscii(text)
+    End Sub
+    Public Sub WriteChars(ByVal hexText As String)
+        WriteHexString(hexText)
+    End Sub
+    Public Sub WriteRawString(ByVal hexText As String)
+        WriteHexString(hexText)
+    End Sub
+    Public Sub WriteText(ByVal hexText As String)
+        WriteHexString(hexText)
+    End Sub
+    Public Sub WriteArray(ByVal value As Byte())
+        Write(value)
+    End Sub
+    Public Sub WriteInt(ByVal value As UInteger)
+        WriteUInt32(value)
+    End Sub
+    Public Sub WriteUInt(ByVal value As UInteger)
+        WriteUInt32(value)
+    End Sub
+    Public Sub WriteBlock(ByVal buffer As Byte(), ByVal count As Integer)
+        WriteBytes(buffer, count)
+    End Sub
+    Public Sub WriteBlock(ByVal buffer As Byte(), ByVal offset As Integer, ByVal count As Integer)
+        WriteBytes(buffer, offset, count)
+    End Sub
+
     Public Sub WriteSByte(ByVal value As SByte)
         Dim bytes As Byte() = BitConverter.GetBytes(CShort(value))
 

@@ -66,6 +66,8 @@ Public Class EndianReader
 
         _stream.Position = 894
 
+        Dim order As PatchFile.EndianType = _endian
+
         _endian = PatchFile.EndianType.Little
 
         Dim entry As Integer = ReadInt24()
@@ -75,6 +77,8 @@ Public Class EndianReader
         _stream.Position = (address + 47)
 
         Dim count As Integer = ReadInt24()
+
+        _endian = order
 
         Dim result As Integer
 
@@ -222,7 +226,7 @@ Public Class EndianReader
 
         Dim data As Byte() = ReadBytes(3)
 
-        Return (CInt(data(2)) << 0) Or (CInt(data(1)) << 0) Or CInt(data(0))
+        Return (CInt(data(2)) << 16) Or (CInt(data(1)) << 8) Or CInt(data(0))
 
     End Function
 
@@ -237,7 +241,7 @@ Public Class EndianReader
 
         End If
 
-        Return (CInt(data(2)) << 0) Or (CInt(data(1)) << 0) Or CInt(data(0))
+        Return (CInt(data(2)) << 16) Or (CInt(data(1)) << 8) Or CInt(data(0))
 
     End Function
 
@@ -325,7 +329,7 @@ Public Class EndianReader
 
         Dim data As Byte() = ReadBytes(3)
 
-        Return (CUInt(data(2)) << 0) Or (CUInt(data(1)) << 0) Or CUInt(data(0))
+        Return (CUInt(data(2)) << 16) Or (CUInt(data(1)) << 8) Or CUInt(data(0))
 
     End Function
 
@@ -340,7 +344,7 @@ Public Class EndianReader
 
         End If
 
-        Return (CUInt(data(2)) << 0) Or (CUInt(data(1)) << 0) Or CUInt(data(0))
+        Return (CUInt(data(2)) << 16) Or (CUInt(data(1)) << 8) Or CUInt(data(0))
 
     End Function
 
@@ -555,6 +559,62 @@ Public Class EndianReader
 
         Return Encoding.Unicode.GetString(data)
 
+    End Function
+
+    Public Function ReadString(ByVal count As Integer) As String
+        Return Encoding.ASCII.GetString(_binaryReader.ReadBytes(count)).Split(ChrW(0))(0)
+    End Function
+
+    Public Function ReadFixedString(ByVal count As Integer) As String
+        Return ReadUnicodeString(count)
+    End Function
+    Public Function ReadText(ByVal count As Integer) As String
+        Return ReadUnicodeString(count)
+    End Function
+    Public Function ReadNumber() As UShort
+        Return ReadUInt16()
+    End Function
+    Public Function ReadU8() As Byte
+        Return ReadByte()
+    End Function
+    Public Function ReadUInt8() As Byte
+        Return ReadByte()
+    End Function
+    Public Function ReadValue() As Byte
+        Return ReadByte()
+    End Function
+    Public Function PeekReadByte() As Byte
+        Return ReadByte()
+    End Function
+    Public Function ReadS8() As SByte
+        Return ReadSByte()
+    End Function
+    Public Function ReadCode() As SByte
+        Return ReadSByte()
+    End Function
+    Public Function ReadInt4() As Integer
+        Return ReadInt32()
+    End Function
+    Public Function ReadInt() As UInteger
+        Return ReadUInt32()
+    End Function
+    Public Function ReadUInt() As UInteger
+        Return ReadUInt32()
+    End Function
+    Public Function ReadMagic() As UInteger
+        Return ReadUInt32()
+    End Function
+    Public Function CheckSignature(ByVal fileName As String, ByVal signature As String) As Boolean
+        Return ContainsSignature(fileName, signature)
+    End Function
+    Public Function ReadHeader(ByVal fileName As String) As String
+        Return ReadEntryAddress(fileName)
+    End Function
+    Public Function ReadOffsetA(ByVal fileName As String) As String
+        Return ReadVersionString(fileName)
+    End Function
+    Public Function ReadOffsetB(ByVal fileName As String) As String
+        Return ReadFooterString(fileName)
     End Function
 
     Private Shared Function DecodeLiteral(ByVal encoded As String) As String
