@@ -1,4 +1,4 @@
-Partial Friend Class GradientProgressBar
+Partial Friend Class CfProgressBar
     Inherits System.Windows.Forms.Control
     Private maximumValue As Double
     Private currentValue As Double
@@ -35,8 +35,6 @@ Partial Friend Class GradientProgressBar
 
     Public Sub SetValue(ByVal value As Double)
         currentValue = value
-        ' While maximumValue is still 0, a positive value clamps to 100 and currentValue becomes
-        ' 0. A zero value gives NaN, which Convert.ToInt32 rejects with an exception.
         SetPercentValue(value / maximumValue * 100)
         Me.Invalidate()
     End Sub
