@@ -1,0 +1,135 @@
+Imports App.Forms
+
+Public Class AppFormsCoreTests
+
+    Private Shared Function TempFile(ByVal size As Integer) As String
+        Dim path = IO.Path.GetTempFileName()
+        IO.File.WriteAllBytes(path, New Byte(size - 1) {})
+        Return path
+    End Function
+
+    ''' <summary>The editors write numbers and names big-endian through PatchFile and read them back the same way.</summary>
+    <Fact>
+    Public Sub BigEndianWritesReadBackAndLieBigEndianOnDisk()
+        Dim path = TempFile(200)
+        Dim file As New PatchFile(path, PatchFile.EndianType.BigEndian, 0)
+        Try
+            file.Writer.WriteUInt16(&H1234US)
+            file.Writer.WriteInt16(-2S)
+            file.Writer.WriteS8(-3)
+            file.Writer.WriteU8(200)
+            file.Writer.WriteUInt24(&H10203UI)
+            file.Writer.WriteInt(&HDEADBEEFUI)
+            file.Writer.WriteArray(New Byte() {1, 2, 3})
+            ' A name slot as MainForm.6 fills it: 64 NULs, then the text over them.
+            file.StreamPosition = 100
+            file.Writer.WritePaddedString("")
+            file.StreamPosition -= 64
+            file.Writer.WriteString("Slot")
+            file.StreamPosition = 170
+            file.Writer.WriteString("  12 chars  ")
+
+            file.StreamPosition = 0
+            Assert.Equal(CUShort(&H1234), file.Reader.ReadNumber())
+            Assert.Equal(-2S, file.Reader.ReadInt16())
+            Assert.Equal(CSByte(-3), file.Reader.ReadS8())
+            Assert.Equal(CByte(200), file.Reader.ReadU8())
+            Assert.Equal(&H10203UI, file.Reader.ReadUInt24())
+            Assert.Equal(&HDEADBEEFUI, file.Reader.ReadUInt())
+            Assert.Equal(New Byte() {1, 2, 3}, file.Reader.ReadBytes(3))
+            file.StreamPosition = 100
+            Assert.Equal("Slot", file.Reader.ReadString(28))
+            Assert.Equal(128L, file.Reader.Position)
+            Assert.Equal("", file.Reader.ReadString(28))
+            file.StreamPosition = 170
+            Assert.Equal("  12 chars  ", file.Reader.ReadString(12))
+        Finally
+            file.CloseStream()
+        End Try
+        Dim bytes = IO.File.ReadAllBytes(path)
+        Assert.Equal(New Byte() {&H12, &H34, &HFF, &HFE, &HFD, 200, 1, 2, 3, &HDE, &HAD, &HBE, &HEF, 3, 2, 1}, bytes.Take(16).ToArray())
+        Assert.Equal(New Byte(59) {}, bytes.Skip(104).Take(60).ToArray())
+        IO.File.Delete(path)
+    End Sub
+
+    ''' <summary>Opening a main save takes its base offset from the two little-endian 24-bit numbers ReadHeader follows.</summary>
+    <Fact>
+    Public Sub ReadHeaderGivesTheMainSavesBaseOffsetAndKeepsBigEndian()
+        Dim path = TempFile(&HE000 + 60)
+        Dim bytes = IO.File.ReadAllBytes(path)
+        bytes(894) = 2                       ' segment 2: &HC000 + 2 * &H1000 = &HE000
+        bytes(&HE000 + 47) = 1               ' count &H201 = 513, little-endian
+        bytes(&HE000 + 48) = 2
+        bytes(&HE000 + 50) = &HAB
+        bytes(&HE000 + 51) = &HCD
+        IO.File.WriteAllBytes(path, bytes)
+        Dim file As New PatchFile(path, PatchFile.EndianType.BigEndian, 0)
+        Try
+            Dim baseOffset As String = file.Reader.ReadHeader(path)
+            ' &HC000 + 513 * &H1000, plus (513 \ 170 + 1) * &H2000 for the one pass of the loop.
+            Assert.Equal(&H215000L, CLng(baseOffset))
+            Assert.Equal(CUShort(&HABCD), file.Reader.ReadUInt16())
+        Finally
+            file.CloseStream()
+            IO.File.Delete(path)
+        End Try
+    End Sub
+
+    ''' <summary>The import sums each block's bytes into an unsigned 32-bit checksum.</summary>
+    <Fact>
+    Public Sub ChecksumIsTheSumOfTheBytes()
+        Dim data(&H4000 - 1) As Byte
+        For i = 0 To data.Length - 1
+            data(i) = CByte(i And &HFF)
+        Next
+        Assert.Equal(2088960UI, New Checksums.ChecksumCalculator().ComputeChecksum(data))
+    End Sub
+
+    ''' <summary>The export writes a 128-byte header and the word-swapped block; the import checks the header little-endian.</summary>
+    <Fact>
+    Public Sub ExportedBlockIsHeaderThenWordSwappedDataAsTheImportReadsIt()
+        Dim block = New Byte() {1, 2, 3, 4, 5, 6}
+        Dim swapped = New AddressHelper().ReverseWordPairs(block)
+        Assert.Equal(New Byte() {2, 1, 4, 3, 6, 5}, swapped)
+
+        Dim exported(16512 - 1) As Byte
+        Support.Xml.c.Templates.DOPatchSeg1.CopyTo(exported, 0)
+        swapped.CopyTo(exported, 128)
+        Dim path = IO.Path.GetTempFileName()
+        IO.File.WriteAllBytes(path, exported)
+        Dim file As New PatchFile(path, PatchFile.EndianType.Little, 0)
+        Try
+            file.StreamPosition = 12
+            Assert.Equal(128, file.Reader.ReadInt4())
+            Assert.Equal(128, file.Reader.ReadInt4())
+            Assert.True(file.Reader.ReadInt4() <= &H4000)
+        Finally
+            file.CloseStream()
+            IO.File.Delete(path)
+        End Try
+    End Sub
+
+    ''' <summary>The meters turn a value into a whole percent of the maximum, clamped to 0..100, and paint it.</summary>
+    <Fact>
+    Public Sub MeterClampsThePercentAndPaintsIt()
+        Using bar As New CfProgressBar()
+            bar.SetValue(40)
+            Assert.Equal(40.0, bar.GetPercent())
+            bar.SetMaximum(200)
+            Assert.Equal(20.0, bar.GetPercent())
+            bar.SetValue(250)
+            Assert.Equal(100.0, bar.GetPercent())
+            Assert.Equal(200.0, bar.GetValue())
+            bar.SetValue(-5)
+            Assert.Equal(0.0, bar.GetPercent())
+
+            bar.Size = New Size(100, 20)
+            bar.SetValue(100)
+            Using image As New Bitmap(100, 20)
+                bar.DrawToBitmap(image, New Rectangle(0, 0, 100, 20))
+                Assert.NotEqual(image.GetPixel(80, 10), image.GetPixel(25, 10))
+            End Using
+        End Using
+    End Sub
+
+End Class
