@@ -250,7 +250,7 @@ Imports System.Drawing.Drawing2D
     ''' </summary>
     Private Shared Function Reflectionimg(ByVal Picture As Image, ByVal tobg As Color) As Bitmap
         Dim reflHeight As Integer = Picture.Height + 2
-        Dim img As New Bitmap(Picture.Width, reflHeight * 2, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+        Dim img As New Bitmap(Picture.Width, reflHeight * 2, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
         Dim fadeBrush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Picture.Width + 10, reflHeight * 2), Color.Transparent, tobg, 90)
         img.SetResolution(Picture.HorizontalResolution, Picture.VerticalResolution)
         Dim gfx As Graphics = Graphics.FromImage(img)
@@ -341,4 +341,40 @@ Imports System.Drawing.Drawing2D
 
     Private _Brush As SolidBrush
     Private _Size As Size
+
+    Public Sub New()
+        DoubleBuffered = True
+        ResizeRedraw = True
+        C1 = Color.SteelBlue
+        C2 = Color.LightSkyBlue
+        _LinearGradientAlpha = 255
+        X = New ColorBlend(4)
+        X.Positions = {0.0F, 0.4F, 0.6F, 1.0F}
+        BR = New LinearGradientBrush(New Rectangle(0, 0, 1, 1), C1, C2, 90.0F)
+        LabelRotation = RotationLabel.None
+    End Sub
+
+    ''' <summary>
+    ''' Draws the gradient at Gradient_Rotation with BrushGradientAlpha (Backgroundstyle Brush), then
+    ''' Image centred, turned by PictureRF and reflected with PictureReflection, and last the text
+    ''' through DrawText, as it leaves the graphics rotated.
+    ''' </summary>
+    Protected Overrides Sub OnPaint(e As PaintEventArgs)
+        R1 = ClientRectangle
+        If BGStyle = Backgroundstyleoption.Brush AndAlso R1.Width > 0 AndAlso R1.Height > 0 Then
+            BR = New LinearGradientBrush(R1, C1, C2, LGR1)
+            UpdateColors()
+            X.Colors = Array.ConvertAll(X.Colors, Function(k) Color.FromArgb(_LinearGradientAlpha, k))
+            BR.InterpolationColors = X
+            e.Graphics.FillRectangle(BR, R1)
+        End If
+        If Not MyBase.Image Is Nothing Then
+            I = CType(MyBase.Image.Clone(), Image)
+            I.RotateFlip(_BackgroundImageRF)
+            If _ImageReflection Then I = Reflectionimg(I, BackColor)
+            e.Graphics.DrawImage(I, (Width - I.Width) \ 2, (Height - I.Height) \ 2)
+        End If
+        DrawText(_LabelRotation, ForeColor, e)
+    End Sub
+
 End Class

@@ -186,6 +186,7 @@ Imports System.Drawing.Drawing2D
         End Get
         Set(value As System.Drawing.Image)
             IM = value
+            Invalidate()
         End Set
     End Property
 
@@ -234,7 +235,7 @@ Imports System.Drawing.Drawing2D
         Dim reflHeight As Integer = Picture.Height + 2
         ' The format carries alpha, so the transparent end of the fade stays transparent in the
         ' result.
-        Dim img As New Bitmap(Picture.Width, reflHeight * 2, System.Drawing.Imaging.PixelFormat.Format64bppPArgb)
+        Dim img As New Bitmap(Picture.Width, reflHeight * 2, System.Drawing.Imaging.PixelFormat.Format32bppPArgb)
         ' The brush spans the full bitmap height at 90 degrees, top to bottom, so the mirrored
         ' half starts about halfway through the blend rather than fully transparent.
         Dim fadeBrush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Picture.Width + 10, reflHeight * 2), Color.Transparent, tobg, 90)
@@ -292,6 +293,55 @@ Imports System.Drawing.Drawing2D
         BR.InterpolationColors = X
         BC = New SolidBrush(C3)
         BC1 = New SolidBrush(C4)
+    End Sub
+
+    Public Sub New()
+        DoubleBuffered = True
+        ResizeRedraw = True
+        C1 = Color.SteelBlue
+        C2 = Color.LightSkyBlue
+        C3 = Color.DimGray
+        C4 = Color.Gainsboro
+        LGR1 = 90
+        _LinearGradientAlpha = 255
+        Bordervalue = 1
+        margins = New System.Drawing.Printing.Margins(4, 4, 4, 4)
+        X = New ColorBlend(4)
+        X.Positions = {0.0F, 0.4F, 0.6F, 1.0F}
+        BR = New LinearGradientBrush(New Rectangle(0, 0, 1, 1), C1, C2, LGR1)
+        UpdateColors()
+    End Sub
+
+    ''' <summary>
+    ''' Draws the gradient at Gradient_Rotation with BrushGradientAlpha (Backgroundstyle Brush), the
+    ''' band outside Bordermargins in BorderColor2 (Borderfill Yes) framed in BorderColor1 at
+    ''' Borderthickness, then Image centred, turned by PictureRF and reflected with PictureReflection.
+    ''' </summary>
+    Protected Overrides Sub OnPaint(e As PaintEventArgs)
+        R1 = ClientRectangle
+        If BGStyle = Backgroundstyleoption.Brush AndAlso R1.Width > 0 AndAlso R1.Height > 0 Then
+            BR = New LinearGradientBrush(R1, C1, C2, LGR1)
+            UpdateColors()
+            X.Colors = Array.ConvertAll(X.Colors, Function(k) Color.FromArgb(_LinearGradientAlpha, k))
+            BR.InterpolationColors = X
+            e.Graphics.FillRectangle(BR, R1)
+        End If
+        If BorderSet Then
+            Dim RB As New Rectangle(margins.Left, margins.Top, Width - margins.Left - margins.Right, Height - margins.Top - margins.Bottom)
+            If Borderpaint = Borderoptionen.Yes Then
+                Dim Band As New Region(R1)
+                Band.Exclude(RB)
+                e.Graphics.FillRegion(BC1, Band)
+            End If
+            If Bordervalue > 0 Then e.Graphics.DrawRectangle(New Pen(BC, Bordervalue), RB)
+        End If
+        If Not IM Is Nothing Then
+            I = CType(IM.Clone(), Image)
+            I.RotateFlip(_BackgroundImageRF)
+            If _ImageReflection Then I = Reflectionimg(I, BackColor)
+            e.Graphics.DrawImage(I, (Width - I.Width) \ 2, (Height - I.Height) \ 2)
+        End If
+        MyBase.OnPaint(e)
     End Sub
 
 End Class

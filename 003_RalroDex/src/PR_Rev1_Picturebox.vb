@@ -310,7 +310,7 @@ Public Class PR_Rev1_Picturebox
 
         ' Premultiplied alpha keeps the transparent-to-colour fade from darkening edges when the
         ' result is drawn.
-        bitmap = New Bitmap(Picture.Width, H1 * 2, PixelFormat.Format64bppPArgb)
+        bitmap = New Bitmap(Picture.Width, H1 * 2, PixelFormat.Format32bppPArgb)
 
         Dim g As Graphics
         ' The gradient spans the whole result height, not just the mirror. At the mirror's first
@@ -353,6 +353,55 @@ Public Class PR_Rev1_Picturebox
 
         BC = New SolidBrush(C3)
         BC1 = New SolidBrush(C4)
+    End Sub
+
+    Public Sub New()
+        DoubleBuffered = True
+        ResizeRedraw = True
+        C1 = Color.SteelBlue
+        C2 = Color.LightSkyBlue
+        C3 = Color.DimGray
+        C4 = Color.Gainsboro
+        LGR1 = 90
+        _LinearGradientAlpha = 255
+        Bordervalue = 1
+        margins = New Printing.Margins(4, 4, 4, 4)
+        X = New ColorBlend(4)
+        X.Positions = {0.0F, 0.4F, 0.6F, 1.0F}
+        BR = New LinearGradientBrush(New Rectangle(0, 0, 1, 1), C1, C2, LGR1)
+        UpdateColors()
+    End Sub
+
+    ''' <summary>
+    ''' Draws the gradient at Gradient_Rotation with BrushGradientAlpha (Backgroundstyle Brush), the
+    ''' band outside Bordermargins in BorderColor2 (Borderfill Yes) framed in BorderColor1 at
+    ''' Borderthickness, then Image centred, turned by PictureRF and reflected with PictureReflection,
+    ''' in place of the base drawing of Image.
+    ''' </summary>
+    Protected Overrides Sub OnPaint(e As PaintEventArgs)
+        R1 = ClientRectangle
+        If BGStyle = Backgroundstyleoption.Brush AndAlso R1.Width > 0 AndAlso R1.Height > 0 Then
+            BR = New LinearGradientBrush(R1, C1, C2, LGR1)
+            UpdateColors()
+            X.Colors = Array.ConvertAll(X.Colors, Function(k) Color.FromArgb(_LinearGradientAlpha, k))
+            BR.InterpolationColors = X
+            e.Graphics.FillRectangle(BR, R1)
+        End If
+        If BorderSet Then
+            Dim RB As New Rectangle(margins.Left, margins.Top, Width - margins.Left - margins.Right, Height - margins.Top - margins.Bottom)
+            If Borderpaint = Borderoptionen.Yes Then
+                Dim Band As New Region(R1)
+                Band.Exclude(RB)
+                e.Graphics.FillRegion(BC1, Band)
+            End If
+            If Bordervalue > 0 Then e.Graphics.DrawRectangle(New Pen(BC, Bordervalue), RB)
+        End If
+        If Not MyBase.Image Is Nothing Then
+            I = CType(MyBase.Image.Clone(), Image)
+            I.RotateFlip(_BackgroundImageRF)
+            If _ImageReflection Then I = Reflectionimg(I, BackColor)
+            e.Graphics.DrawImage(I, (Width - I.Width) \ 2, (Height - I.Height) \ 2)
+        End If
     End Sub
 
 End Class

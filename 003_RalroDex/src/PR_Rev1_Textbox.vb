@@ -223,6 +223,7 @@ Public Class PR_Rev1_Textbox
         End Get
         Set(ByVal value As AutoFormatsettings)
             FormatStyle = value
+            Tbox.CharacterCasing = If(value = AutoFormatsettings.Upper, Windows.Forms.CharacterCasing.Upper, If(value = AutoFormatsettings.Lower, Windows.Forms.CharacterCasing.Lower, Windows.Forms.CharacterCasing.Normal))
             ' Casing touches no brush, so a repaint is enough here.
             Invalidate()
         End Set
@@ -283,6 +284,7 @@ Public Class PR_Rev1_Textbox
         End Get
         Set(ByVal value As DrawTextpos)
             TexttoPos = value
+            Tbox.TextAlign = value
             Invalidate()
         End Set
     End Property
@@ -296,6 +298,7 @@ Public Class PR_Rev1_Textbox
         End Get
         Set(ByVal value As Boolean)
             Multiline = value
+            Tbox.Multiline = value
             Invalidate()
         End Set
     End Property
@@ -403,6 +406,55 @@ Public Class PR_Rev1_Textbox
         SB = New SolidBrush(MyBase.ForeColor)
         BC = New SolidBrush(C4)
         BC1 = New SolidBrush(C5)
+    End Sub
+
+    Public Sub New()
+        DoubleBuffered = True
+        ResizeRedraw = True
+        C1 = Color.White
+        C2 = Color.LightSteelBlue
+        C4 = Color.SteelBlue
+        C5 = Color.AliceBlue
+        LGR1 = 90
+        _LinearGradientAlpha = 50
+        Bordervalue = 1
+        margins = New Margins(1, 1, 1, 1)
+        X = New ColorBlend(4)
+        X.Positions = {0.0F, 0.4F, 0.6F, 1.0F}
+        BR = New LinearGradientBrush(New Rectangle(0, 0, 1, 1), C1, C2, LGR1)
+        UpdateColors()
+        Size = New Size(120, 24)
+        ' The inner box takes the typing, inset so the gradient and the border show around it.
+        Tbox.BorderStyle = Windows.Forms.BorderStyle.None
+        Tbox.Bounds = New Rectangle(4, 4, Width - 8, Height - 8)
+        Tbox.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
+        Controls.Add(Tbox)
+    End Sub
+
+    ''' <summary>
+    ''' Draws the gradient at BrushGradient_Rotation with BrushGradientAlpha (Backgroundstyle Brush)
+    ''' and the band outside Bordermargins in BorderColor2 (Borderfill Yes) framed in BorderColor1
+    ''' at Borderthickness.
+    ''' </summary>
+    Protected Overrides Sub OnPaint(e As PaintEventArgs)
+        R1 = ClientRectangle
+        If _Backgroundstyle = Backgroundstyleoption.Brush AndAlso R1.Width > 0 AndAlso R1.Height > 0 Then
+            BR = New LinearGradientBrush(R1, C1, C2, LGR1)
+            UpdateColors()
+            X.Colors = Array.ConvertAll(X.Colors, Function(k) Color.FromArgb(_LinearGradientAlpha, k))
+            BR.InterpolationColors = X
+            e.Graphics.FillRectangle(BR, R1)
+        End If
+        If BorderSet Then
+            Dim RB As New Rectangle(margins.Left, margins.Top, Width - margins.Left - margins.Right, Height - margins.Top - margins.Bottom)
+            If Borderpaint = Borderoptionen.Yes Then
+                Dim Band As New Region(R1)
+                Band.Exclude(RB)
+                e.Graphics.FillRegion(BC1, Band)
+            End If
+            If Bordervalue > 0 Then e.Graphics.DrawRectangle(New Pen(BC, Bordervalue), RB)
+        End If
+        MyBase.OnPaint(e)
     End Sub
 
 End Class
