@@ -2,6 +2,7 @@
 # Builds the three parts and the tests, then runs the tests under Mono in a virtual display.
 set -e
 cd "$(dirname "$0")"
+dotnet build 003_RalroDex/example/RalroDexExample.vbproj -c Release
 dotnet build tests/Tests.vbproj -c Release
 cd tests/bin/Release/net48
 MONO_IOMAP=all xvfb-run -a mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" Tests.dll -parallel none
