@@ -87,6 +87,7 @@ Public Class PR_Rev1_Textbox
         End Get
         Set(value As Color)
             MyBase.ForeColor = value
+            Tbox.ForeColor = value
             ' The fore colour feeds SB, so the brushes are rebuilt before repainting.
             UpdateColors()
             Invalidate()
