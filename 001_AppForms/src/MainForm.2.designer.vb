@@ -2,16 +2,6 @@ Partial Class MainForm
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents label38 As System.Windows.Forms.Label
-    Friend WithEvents _tabPage6 As System.Windows.Forms.TabPage
-    Friend WithEvents _columnHeader15 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents _tableLayoutPanel14 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents _panel3 As System.Windows.Forms.Panel
-    Friend WithEvents _label40 As System.Windows.Forms.Label
-    Friend WithEvents _label41 As System.Windows.Forms.Label
-    Friend WithEvents _trackBar27 As System.Windows.Forms.TrackBar
-    Friend WithEvents _numericUpDown83 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _numericUpDown82 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _label39 As System.Windows.Forms.Label
     Friend WithEvents panel193 As System.Windows.Forms.Panel
     Friend WithEvents label139 As System.Windows.Forms.Label
     Friend WithEvents label128 As System.Windows.Forms.Label

@@ -3,32 +3,6 @@ Partial Class MainForm
 
     Friend WithEvents label110 As System.Windows.Forms.Label
     Friend WithEvents label111 As System.Windows.Forms.Label
-    Friend WithEvents _label119 As System.Windows.Forms.Label
-    Friend WithEvents _label120 As System.Windows.Forms.Label
-    Friend WithEvents _label121 As System.Windows.Forms.Label
-    Friend WithEvents _panel187 As System.Windows.Forms.Panel
-    Friend WithEvents _numericUpDown93 As System.Windows.Forms.NumericUpDown
-    Friend WithEvents _panel174 As System.Windows.Forms.Panel
-    Friend WithEvents _label122 As System.Windows.Forms.Label
-    Friend WithEvents _label101 As System.Windows.Forms.Label
-    Friend WithEvents _trackBar25 As System.Windows.Forms.TrackBar
-    Friend WithEvents _panel188 As System.Windows.Forms.Panel
-    Friend WithEvents _label134 As System.Windows.Forms.Label
-    Friend WithEvents _label123 As System.Windows.Forms.Label
-    Friend WithEvents _trackBar26 As System.Windows.Forms.TrackBar
-    Friend WithEvents _label103 As System.Windows.Forms.Label
-    Friend WithEvents _label104 As System.Windows.Forms.Label
-    Friend WithEvents _label105 As System.Windows.Forms.Label
-    Friend WithEvents _label106 As System.Windows.Forms.Label
-    Friend WithEvents _label107 As System.Windows.Forms.Label
-    Friend WithEvents _panel198 As System.Windows.Forms.Panel
-    Friend WithEvents _label144 As System.Windows.Forms.Label
-    Friend WithEvents _label133 As System.Windows.Forms.Label
-    Friend WithEvents _trackBar15 As System.Windows.Forms.TrackBar
-    Friend WithEvents _panel197 As System.Windows.Forms.Panel
-    Friend WithEvents _label143 As System.Windows.Forms.Label
-    Friend WithEvents _label132 As System.Windows.Forms.Label
-    Friend WithEvents _trackBar16 As System.Windows.Forms.TrackBar
     Friend WithEvents panel196 As System.Windows.Forms.Panel
     Friend WithEvents label142 As System.Windows.Forms.Label
     Friend WithEvents label131 As System.Windows.Forms.Label

@@ -8,46 +8,5 @@ Partial Class MainForm
     Friend WithEvents label52 As System.Windows.Forms.Label
     Friend WithEvents label53 As System.Windows.Forms.Label
     Friend WithEvents label54 As System.Windows.Forms.Label
-    Friend WithEvents _comboBoxriv4 As System.Windows.Forms.ComboBox
-    Friend WithEvents _comboBoxriv3 As System.Windows.Forms.ComboBox
-    Friend WithEvents _comboBoxriv2 As System.Windows.Forms.ComboBox
-    Friend WithEvents _comboBoxriv1 As System.Windows.Forms.ComboBox
-    Friend WithEvents _label49 As System.Windows.Forms.Label
-    Friend WithEvents _label48 As System.Windows.Forms.Label
-    Friend WithEvents _label47 As System.Windows.Forms.Label
-    Friend WithEvents _label46 As System.Windows.Forms.Label
-    Friend WithEvents _label45 As System.Windows.Forms.Label
-    Friend WithEvents _comboBoxriv5 As System.Windows.Forms.ComboBox
-    Friend WithEvents _checkBox4 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox17 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox18 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox19 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox20 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox21 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox22 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox23 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox24 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox25 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox26 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox27 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox28 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox16 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox15 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox14 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox13 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox12 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox11 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox10 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox9 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox8 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox7 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox6 As System.Windows.Forms.CheckBox
-    Friend WithEvents _checkBox5 As System.Windows.Forms.CheckBox
-    Friend WithEvents _colorDialog1 As System.Windows.Forms.ColorDialog
-    Friend WithEvents _colorDialog2 As System.Windows.Forms.ColorDialog
-    Friend WithEvents _label55 As System.Windows.Forms.Label
-    Friend WithEvents _tabPage8 As System.Windows.Forms.TabPage
-    Friend WithEvents _button8 As System.Windows.Forms.Button
-    Friend WithEvents _groupBox12 As System.Windows.Forms.GroupBox
     Friend WithEvents listView8 As System.Windows.Forms.ListView
 End Class

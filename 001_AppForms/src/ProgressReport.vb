@@ -3,7 +3,7 @@
 ''' sum.
 ''' </summary>
 Module ProgressReport
-    Public Class ReportWriter
+    Public Class ConfigStore
         Public Sub UpdateStatusText()
             Dim Double0, Double1, Double2, Double3, Double4, Double5, Double6, Double7 As String
             Dim Double8, Double9, Double10, Double11, DoubleOverall As String
@@ -25,7 +25,7 @@ Module ProgressReport
             DoubleOverall2 = CDbl(MainForm.TextBox20.Value) / 17.22
             DoubleOverall = CDec(Double0) + CDec(Double1) + CDec(Double2) + CDec(Double3) + CDec(Double4) + CDec(Double5) + CDec(Double6) + CDec(Double7) + CDec(Double8) + CDec(Double9) + CDec(Double10) + CDec(Double11) + CDec(DoubleOverall) + CDec(DoubleOverall2)
             ' Val parses the total text back into a number for Format.
-            MainForm.TextBox43.Text = Format("{###}", Val(DoubleOverall))
+            MainForm.TextBox43.Text = Format(Val(DoubleOverall), "###")
 
         End Sub
     End Class

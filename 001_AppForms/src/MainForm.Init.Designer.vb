@@ -1,0 +1,4 @@
+Partial Public Class MainForm
+    Private Sub InitializeComponent()
+    End Sub
+End Class
