@@ -1354,9 +1354,10 @@ Partial Public Class MainForm
         Me.TabControl1.Controls.Add(Me.tabPage7)
         Me.TabControl1.Controls.Add(Me.TabPage10)
         Me.TabControl1.Controls.Add(Me.tabPage9)
-        Me.TabControl1.Location = New System.Drawing.Point(0, 60)
+        Me.TabControl1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.TabControl1.Location = New System.Drawing.Point(0, 66)
         Me.TabControl1.Name = "TabControl1"
-        Me.TabControl1.Size = New System.Drawing.Size(1184, 736)
+        Me.TabControl1.Size = New System.Drawing.Size(1080, 650)
         '
         'TabPage1
         '
@@ -1656,13 +1657,10 @@ Partial Public Class MainForm
         'Panel3
         '
         Me.Panel3.Controls.Add(Me.Label39)
-        Me.Panel3.Controls.Add(Me.Label119)
-        Me.Panel3.Controls.Add(Me.Label120)
-        Me.Panel3.Controls.Add(Me.Label121)
-        Me.Panel3.Location = New System.Drawing.Point(576, 410)
+        Me.Panel3.Location = New System.Drawing.Point(6, 682)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(244, 58)
-        Me.Panel3.TabIndex = 6
+        Me.Panel3.Size = New System.Drawing.Size(128, 32)
+        Me.Panel3.TabIndex = 8
         '
         'Label40
         '
@@ -1678,7 +1676,7 @@ Partial Public Class MainForm
         Me.Label41.Name = "Label41"
         Me.Label41.Size = New System.Drawing.Size(110, 20)
         Me.Label41.Text = "Label41"
-        Me.Label41.TabIndex = 1
+        Me.Label41.TabIndex = 2
         '
         'TrackBar27
         '
@@ -1689,7 +1687,7 @@ Partial Public Class MainForm
         Me.TrackBar27.Name = "TrackBar27"
         Me.TrackBar27.Size = New System.Drawing.Size(160, 30)
         Me.TrackBar27.TickFrequency = 16
-        Me.TrackBar27.TabIndex = 0
+        Me.TrackBar27.TabIndex = 1
         '
         'NumericUpDown83
         '
@@ -1719,27 +1717,27 @@ Partial Public Class MainForm
         '
         'Label119
         '
-        Me.Label119.Location = New System.Drawing.Point(122, 6)
+        Me.Label119.Location = New System.Drawing.Point(6, 6)
         Me.Label119.Name = "Label119"
         Me.Label119.Size = New System.Drawing.Size(110, 20)
         Me.Label119.Text = "Label119"
-        Me.Label119.TabIndex = 1
+        Me.Label119.TabIndex = 0
         '
         'Label120
         '
-        Me.Label120.Location = New System.Drawing.Point(6, 32)
+        Me.Label120.Location = New System.Drawing.Point(122, 6)
         Me.Label120.Name = "Label120"
         Me.Label120.Size = New System.Drawing.Size(110, 20)
         Me.Label120.Text = "Label120"
-        Me.Label120.TabIndex = 2
+        Me.Label120.TabIndex = 1
         '
         'Label121
         '
-        Me.Label121.Location = New System.Drawing.Point(122, 32)
+        Me.Label121.Location = New System.Drawing.Point(6, 32)
         Me.Label121.Name = "Label121"
         Me.Label121.Size = New System.Drawing.Size(110, 20)
         Me.Label121.Text = "Label121"
-        Me.Label121.TabIndex = 3
+        Me.Label121.TabIndex = 2
         '
         'Panel187
         '
@@ -2242,10 +2240,12 @@ Partial Public Class MainForm
         Me.TabPage8.Controls.Add(Me.GroupBox4)
         Me.TabPage8.Controls.Add(Me.groupBox6)
         Me.TabPage8.Controls.Add(Me.groupBox7)
+        Me.TabPage8.Controls.Add(Me.RadioButton10)
+        Me.TabPage8.Controls.Add(Me.RadioButton11)
         Me.TabPage8.Controls.Add(Me.Panel3)
         Me.TabPage8.Controls.Add(Me.panel12)
         Me.TabPage8.Name = "TabPage8"
-        Me.TabPage8.Size = New System.Drawing.Size(1028, 682)
+        Me.TabPage8.Size = New System.Drawing.Size(1112, 746)
         Me.TabPage8.Text = "Slots"
         Me.TabPage8.AutoScroll = True
         Me.TabPage8.UseVisualStyleBackColor = True
@@ -2681,20 +2681,20 @@ Partial Public Class MainForm
         '
         'RadioButton10
         '
-        Me.RadioButton10.Location = New System.Drawing.Point(112, 37)
+        Me.RadioButton10.Location = New System.Drawing.Point(834, 410)
         Me.RadioButton10.Name = "RadioButton10"
         Me.RadioButton10.Size = New System.Drawing.Size(130, 22)
         Me.RadioButton10.Text = "RadioButton10"
-        Me.RadioButton10.TabIndex = 9
+        Me.RadioButton10.TabIndex = 6
         '
         'RadioButton11
         '
-        Me.RadioButton11.Location = New System.Drawing.Point(248, 37)
+        Me.RadioButton11.Location = New System.Drawing.Point(970, 410)
         Me.RadioButton11.Name = "RadioButton11"
         Me.RadioButton11.Size = New System.Drawing.Size(130, 22)
         Me.RadioButton11.Text = "RadioButton11"
         Me.RadioButton11.Checked = True
-        Me.RadioButton11.TabIndex = 10
+        Me.RadioButton11.TabIndex = 7
         '
         'GroupBox26
         '
@@ -3282,7 +3282,7 @@ Partial Public Class MainForm
         '
         Me.groupBox7.Controls.Add(Me.pictureBox1)
         Me.groupBox7.Controls.Add(Me.button2)
-        Me.groupBox7.Location = New System.Drawing.Point(6, 410)
+        Me.groupBox7.Location = New System.Drawing.Point(576, 410)
         Me.groupBox7.Name = "groupBox7"
         Me.groupBox7.Size = New System.Drawing.Size(252, 98)
         Me.groupBox7.Text = "groupBox7"
@@ -3695,6 +3695,7 @@ Partial Public Class MainForm
         '
         'panel180
         '
+        Me.panel180.Controls.Add(Me.Label40)
         Me.panel180.Controls.Add(Me.TrackBar27)
         Me.panel180.Controls.Add(Me.Label41)
         Me.panel180.Location = New System.Drawing.Point(6, 582)
@@ -4242,9 +4243,10 @@ Partial Public Class MainForm
         '
         'panelbackpic
         '
-        Me.panelbackpic.Location = New System.Drawing.Point(0, 24)
+        Me.panelbackpic.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.panelbackpic.Location = New System.Drawing.Point(0, 30)
         Me.panelbackpic.Name = "panelbackpic"
-        Me.panelbackpic.Size = New System.Drawing.Size(1184, 36)
+        Me.panelbackpic.Size = New System.Drawing.Size(1080, 36)
         '
         'groupBox22
         '
@@ -4520,8 +4522,6 @@ Partial Public Class MainForm
         Me.panel5.Controls.Add(Me.button11)
         Me.panel5.Controls.Add(Me.button12)
         Me.panel5.Controls.Add(Me.Button18)
-        Me.panel5.Controls.Add(Me.RadioButton10)
-        Me.panel5.Controls.Add(Me.RadioButton11)
         Me.panel5.Location = New System.Drawing.Point(6, 336)
         Me.panel5.Name = "panel5"
         Me.panel5.Size = New System.Drawing.Size(1010, 68)
@@ -4615,12 +4615,14 @@ Partial Public Class MainForm
         '
         'panel12
         '
-        Me.panel12.Controls.Add(Me.Label40)
-        Me.panel12.Location = New System.Drawing.Point(576, 410)
+        Me.panel12.Controls.Add(Me.Label119)
+        Me.panel12.Controls.Add(Me.Label120)
+        Me.panel12.Controls.Add(Me.Label121)
+        Me.panel12.Location = New System.Drawing.Point(6, 682)
         Me.panel12.Name = "panel12"
-        Me.panel12.Size = New System.Drawing.Size(128, 32)
+        Me.panel12.Size = New System.Drawing.Size(244, 58)
         Me.panel12.Visible = False
-        Me.panel12.TabIndex = 7
+        Me.panel12.TabIndex = 9
         '
         'ItemsListView
         '
@@ -4639,9 +4641,9 @@ Partial Public Class MainForm
         '
         'StatusLabel
         '
-        Me.StatusLabel.Location = New System.Drawing.Point(0, 796)
+        Me.StatusLabel.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.StatusLabel.Name = "StatusLabel"
-        Me.StatusLabel.Size = New System.Drawing.Size(1184, 20)
+        Me.StatusLabel.Size = New System.Drawing.Size(1080, 20)
         Me.StatusLabel.Text = ""
         '
         'EnableCheck
@@ -4669,9 +4671,9 @@ Partial Public Class MainForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1184, 816)
-        Me.Controls.Add(Me.StatusLabel)
+        Me.ClientSize = New System.Drawing.Size(1080, 740)
         Me.Controls.Add(Me.TabControl1)
+        Me.Controls.Add(Me.StatusLabel)
         Me.Controls.Add(Me.panelbackpic)
         Me.Controls.Add(Me.MenuStrip1)
         Me.MainMenuStrip = Me.MenuStrip1
