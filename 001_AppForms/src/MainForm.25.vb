@@ -166,7 +166,7 @@ Partial Public Class MainForm
             GetCaseCheck().Checked = False
         End If
     End Sub
-    Private Sub BrowseFolderClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BrowseFolderClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles FolderBrowseButton.Click
         selectedFolder = ShowFolderBrowser()
         If selectedFolder <> Nothing Then
             GetOptionsGroup2().Text = selectedFolder
@@ -189,6 +189,7 @@ Partial Public Class MainForm
         Dim appdata As New IO.DirectoryInfo(selectedFolder)
         Dim myfiles As IO.FileInfo() = appdata.GetFiles()
         Dim i As Integer = 0
+        GetResultList().Items.Clear()
         For Each file As IO.FileInfo In myfiles
             If file.Extension = DecodeLiteral("-űɲ") Then
                 GetResultList().Items.Add(DecodeLiteral(""))
@@ -197,7 +198,7 @@ Partial Public Class MainForm
             End If
         Next
     End Sub
-    Private Sub ApplySelectedPatches(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ApplySelectedPatches(ByVal sender As Object, ByVal e As System.EventArgs) Handles button9.Click
         If IsPrimaryMode = True Then
             Dim ListViewIDs As Integer
             Dim Arsa As String
@@ -210,7 +211,7 @@ Partial Public Class MainForm
             For ListViewIDs = 0 To GetResultList().Items.Count - 1
                 If GetResultList().Items(ListViewIDs).Checked = True Then
                     GetResultList().Items(ListViewIDs).Selected = True
-                    Arsa = GetResultList().SelectedItems.Item(0).SubItems(1).Text
+                    Arsa = GetResultList().Items(ListViewIDs).SubItems(1).Text
                     ExtractBlockToFile(Arsa)
                 End If
             Next
@@ -232,7 +233,7 @@ Partial Public Class MainForm
             For ListViewIDs = 0 To GetResultList().Items.Count - 1
                 If GetResultList().Items(ListViewIDs).Checked = True Then
                     GetResultList().Items(ListViewIDs).Selected = True
-                    Arsa = GetResultList().SelectedItems.Item(0).SubItems(1).Text
+                    Arsa = GetResultList().Items(ListViewIDs).SubItems(1).Text
                     ExtractBlockByName(Arsa)
                 End If
             Next
@@ -293,14 +294,14 @@ Partial Public Class MainForm
             MsgBox(DecodeLiteral("@Ŷɱͭѳ"), MsgBoxStyle.Critical)
         End Try
     End Sub
-    Private Sub LaunchTargetProcess(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LaunchTargetProcess(ByVal sender As Object, ByVal e As System.EventArgs) Handles button10.Click
         If File.Exists(Application.StartupPath + DecodeLiteral("")) = True Then
             Dim ListViewIDs As Integer
             Dim Arsa As String
             Arsa = DecodeLiteral("")
             For ListViewIDs = 0 To GetResultList().Items.Count - 1
                 GetResultList().Items(ListViewIDs).Selected = True
-                Arsa = GetResultList().SelectedItems.Item(0).SubItems(1).Text
+                Arsa = GetResultList().Items(ListViewIDs).SubItems(1).Text
                 ExtractSelectedBlock(Arsa)
             Next
             Process.Start((Application.StartupPath + "\" + "ArrowList.exe"), CStr(4))
@@ -362,7 +363,7 @@ Partial Public Class MainForm
         Next
         Return RegisterBlock
     End Function
-    Private Sub ResetAllOptions(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResetAllOptions(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button13.Click
         ExportFiles()
         GetCheckBox22().Checked = False
         GetCheckBox32().Checked = False
@@ -373,7 +374,7 @@ Partial Public Class MainForm
         GetCheckBox2().Checked = False
         GetCheckBox3().Checked = False
     End Sub
-    Private Sub ShowOptionsPanel(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowOptionsPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles radioButton6.CheckedChanged
         If GetRadioButton22().Checked = True Then
             GetGroupBox4().Visible = False
             GetGroupBox4().SendToBack()
@@ -390,7 +391,7 @@ Partial Public Class MainForm
             GetButton52().Enabled = False
         End If
     End Sub
-    Private Sub ShowMainPanel(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowMainPanel(ByVal sender As Object, ByVal e As System.EventArgs) Handles radioButton7.Click
         If GetRadioButton32().Checked = True Then
             GetGroupBox3().Visible = False
             GetGroupBox3().SendToBack()
@@ -407,7 +408,7 @@ Partial Public Class MainForm
             GetButton52().Enabled = True
         End If
     End Sub
-    Private Sub ResetOptionsAndRun(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ResetOptionsAndRun(ByVal sender As Object, ByVal e As System.EventArgs) Handles ImageImportButton.Click
         SelectPatchFiles()
         If IsPrimaryMode = True Then
             PatchSavedata()

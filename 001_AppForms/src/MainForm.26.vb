@@ -347,7 +347,7 @@ Partial Public Class MainForm
         TempPAC.CloseStream()
         Return TempArray
     End Function
-    Private Sub SwitchToSecondPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SwitchToSecondPanel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton10.CheckedChanged
         If GetRadioButton42().Checked = True Then
             GetPanel3().Visible = False
             GetPanel3().SendToBack()
@@ -359,7 +359,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub SwitchToFirstPanel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SwitchToFirstPanel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton11.CheckedChanged
         If GetRadioButton52().Checked = True Then
             GetPanel12().Visible = False
             GetPanel12().SendToBack()

@@ -101,7 +101,7 @@ Partial Public Class MainForm
                     Array.Clear(AndROM, 0, AndROM.Length)
                 End If
             End If
-            If GetGroupBox62().Enabled = True Then
+            If GetGroupBox52().Enabled = True Then
                 If GetCheckBox2().Checked Then
                     nameROM = GetCheckBox2().Text & DecodeLiteral("*ŧɦͲ")
                     XMROM = New Byte(131199) {}
@@ -200,7 +200,7 @@ Partial Public Class MainForm
                     Array.Clear(AndROM, 0, AndROM.Length)
                 End If
             End If
-            If GetGroupBox62().Enabled = True Then
+            If GetGroupBox52().Enabled = True Then
                 If GetCheckBox2().Checked Then
                     nameROM = GetCheckBox2().Text & DecodeLiteral("*ŧɦͲ")
                     XMROM = New Byte(131199) {}
@@ -269,7 +269,7 @@ Partial Public Class MainForm
         rwOut1.CloseStream()
     End Sub
 
-    Private Sub LaunchStartupPath(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LaunchStartupPath(ByVal sender As Object, ByVal e As System.EventArgs) Handles button2.Click
         GenerateDataFiles()
         autoApply = True
         System.Diagnostics.Process.Start(Application.StartupPath & DecodeLiteral(""), 4)

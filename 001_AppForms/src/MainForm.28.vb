@@ -146,7 +146,7 @@ Partial Public Class MainForm
             End If
 
 
-            If GetGroupBox62().Enabled Then
+            If GetGroupBox52().Enabled Then
 
 
                 Dim icon0(131200 - 1) As Byte
@@ -291,7 +291,7 @@ Partial Public Class MainForm
                 Array.Clear(picture_1, 0, picture_1.Length)
             End If
 
-            If GetGroupBox62().Enabled Then
+            If GetGroupBox52().Enabled Then
 
 
                 Dim icon0(131200 - 1) As Byte
@@ -450,7 +450,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub SaveBackgroundImages(o As Object, e As EventArgs)
+    Private Sub SaveBackgroundImages(o As Object, e As EventArgs) Handles button38.Click
 
         Try
             If Not GetPictureBox2().BackgroundImage Is Nothing Then
@@ -479,7 +479,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub BrowseForFolder(o As Object, e As EventArgs)
+    Private Sub BrowseForFolder(o As Object, e As EventArgs) Handles button46.Click
 
         Dim oe As New FolderBrowserDialog
 
@@ -511,25 +511,36 @@ Partial Public Class MainForm
 
     End Function
 
-    Private Sub UseFirstBackground(o As Object, e As EventArgs)
+    ' The three previews of a gallery name, from the address the GalleryAddress setting holds.
+    Private Sub LoadPreviewImages(ByVal name As String)
+        Try
+            GetPictureBox2().BackgroundImage = DownloadImage(My.Settings.GalleryAddress & name & "/1")
+            GetPictureBox1().BackgroundImage = DownloadImage(My.Settings.GalleryAddress & name & "/2")
+            GetPictureBox3().BackgroundImage = DownloadImage(My.Settings.GalleryAddress & name & "/3")
+        Catch ex As WebException
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+        End Try
+    End Sub
+
+    Private Sub UseFirstBackground(o As Object, e As EventArgs) Handles pictureBox12.Click
         If Not GetPictureBox2().BackgroundImage Is Nothing Then
             GetPictureBox4().BackgroundImage = GetPictureBox2().BackgroundImage
         End If
     End Sub
 
-    Private Sub UseSecondBackground(o As Object, e As EventArgs)
+    Private Sub UseSecondBackground(o As Object, e As EventArgs) Handles pictureBox11.Click
         If Not GetPictureBox1().BackgroundImage Is Nothing Then
             GetPictureBox4().BackgroundImage = GetPictureBox1().BackgroundImage
         End If
     End Sub
 
-    Private Sub UseThirdBackground(o As Object, e As EventArgs)
+    Private Sub UseThirdBackground(o As Object, e As EventArgs) Handles pictureBox13.Click
         If Not GetPictureBox3().BackgroundImage Is Nothing Then
             GetPictureBox4().BackgroundImage = GetPictureBox3().BackgroundImage
         End If
     End Sub
 
-    Private Sub ResetPreview(o As Object, e As EventArgs)
+    Private Sub ResetPreview(o As Object, e As EventArgs) Handles galleryListView.SelectedIndexChanged
 
         GetLabel110().Text = DecodeLiteral("bmFtZQ__")
         GetPictureBox4().BackgroundImage = Nothing

@@ -4,7 +4,7 @@ Partial Public Class MainForm
 #Region "Variables"
 #End Region
 #Region "Radios & Buttons"
-    Private Sub ShowPatchPanels(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowPatchPanels(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radioButton5.CheckedChanged
         If GetRadioButton12().Checked = True Then
             GetGroupBox3().SendToBack()
             GetGroupBox3().Visible = False

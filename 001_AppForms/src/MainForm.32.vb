@@ -156,11 +156,11 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnShowPanelOne(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnShowPanelOne(ByVal sender As Object, ByVal e As EventArgs) Handles radioButton4.CheckedChanged
         If GetRadioButton4.Checked Then GetGroupBox11.Visible = False : GetGroupBox11.SendToBack() : GroupBox30.Visible = False : GroupBox30.SendToBack() : GetGroupBox10.Visible = True : GetGroupBox10.BringToFront() : GetGroupBox9.Visible = True : GetGroupBox9.BringToFront() : GetButton6.Enabled = True : GetButton7.Enabled = True
     End Sub
 
-    Private Sub OnShowPanelTwo(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnShowPanelTwo(ByVal sender As Object, ByVal e As EventArgs) Handles radioButton3.CheckedChanged
         If GetRadioButton3.Checked Then GetGroupBox10.Visible = False : GetGroupBox10.SendToBack() : GetGroupBox9.Visible = False : GetGroupBox9.SendToBack() : GetGroupBox11.Visible = True : GetGroupBox11.BringToFront() : GroupBox30.Visible = True : GroupBox30.BringToFront() : GetButton6.Enabled = False : GetButton7.Enabled = False
     End Sub
 
@@ -226,7 +226,7 @@ Partial Public Class MainForm
         If RadioButton12.Checked Then Label70.Text = DecodeLiteral("")
     End Sub
 
-    Private Sub OnBrowseFolder(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnBrowseFolder(ByVal sender As Object, ByVal e As EventArgs) Handles DataFolderBrowseButton.Click
         selectedFolder3 = ShowFolderDialog() : If selectedFolder3 <> Nothing Then GetOptionsGroup2.Text = selectedFolder3 : LoadFolderFiles() : GetButton12.Enabled = True : GetCheckBox1.Enabled = True : GetButton22.Enabled = True
     End Sub
 
@@ -239,6 +239,7 @@ Partial Public Class MainForm
         Dim folder As New DirectoryInfo(selectedFolder3)
         Dim files() As FileInfo = folder.GetFiles()
         Dim row As Integer = 0
+        GetResultList.Items.Clear()
         For Each fileEntry As FileInfo In files
             If fileEntry.Name.Contains(DecodeLiteral("")) AndAlso Not fileEntry.Name.Contains(DecodeLiteral("")) Then
                 GetResultList.Items.Add(DecodeLiteral(""))

@@ -953,8 +953,4 @@ Partial Public Class MainForm
             Return labelOVERALL
         End Get
     End Property
-    ' Called by ResetPreview (MainForm.28) with the gallery row's name; what it loads belongs to the
-    ' gallery job: the code names no address for DownloadImage.
-    Private Sub LoadPreviewImages(ByVal name As String)
-    End Sub
 End Class
