@@ -2,7 +2,6 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     'MISC VARIABLES
-    Private _valueOffset As String
 
     Private Sub WriteNumericValues(ByVal fileName As String)
         Try
@@ -15,15 +14,13 @@ Partial Public Class MainForm
                 If LastNaValue < 1 Then LastNaValue = 1
                 If LastNaValue > 255 Then LastNaValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset))
 
                 IF4File.Writer.WriteByte(CByte(LastNaValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -36,15 +33,13 @@ Partial Public Class MainForm
                 If LastHoValue < 1 Then LastHoValue = 1
                 If LastHoValue > 255 Then LastHoValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 1)
 
                 IF4File.Writer.WriteByte(CByte(LastHoValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -57,15 +52,13 @@ Partial Public Class MainForm
                 If LastFiValue < 1 Then LastFiValue = 1
                 If LastFiValue > 255 Then LastFiValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 2)
 
                 IF4File.Writer.WriteByte(CByte(LastFiValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -78,15 +71,13 @@ Partial Public Class MainForm
                 If LastSeValue < 1 Then LastSeValue = 1
                 If LastSeValue > 255 Then LastSeValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 3)
 
                 IF4File.Writer.WriteByte(CByte(LastSeValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -99,15 +90,13 @@ Partial Public Class MainForm
                 If LastJoValue < 1 Then LastJoValue = 1
                 If LastJoValue > 255 Then LastJoValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 4)
 
                 IF4File.Writer.WriteByte(CByte(LastJoValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -120,15 +109,13 @@ Partial Public Class MainForm
                 If LastLkValue < 1 Then LastLkValue = 1
                 If LastLkValue > 255 Then LastLkValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 5)
 
                 IF4File.Writer.WriteByte(CByte(LastLkValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -141,15 +128,13 @@ Partial Public Class MainForm
                 If LastLsValue < 1 Then LastLsValue = 1
                 If LastLsValue > 255 Then LastLsValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 6)
 
                 IF4File.Writer.WriteByte(CByte(LastLsValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -162,15 +147,13 @@ Partial Public Class MainForm
                 If LastLoValue < 1 Then LastLoValue = 1
                 If LastLoValue > 255 Then LastLoValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 7)
 
                 IF4File.Writer.WriteByte(CByte(LastLoValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -183,15 +166,13 @@ Partial Public Class MainForm
                 If LastNiValue < 1 Then LastNiValue = 1
                 If LastNiValue > 255 Then LastNiValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 8)
 
                 IF4File.Writer.WriteByte(CByte(LastNiValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -204,15 +185,13 @@ Partial Public Class MainForm
                 If LastTeValue < 1 Then LastTeValue = 1
                 If LastTeValue > 255 Then LastTeValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 9)
 
                 IF4File.Writer.WriteByte(CByte(LastTeValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -225,15 +204,13 @@ Partial Public Class MainForm
                 If LastElValue < 1 Then LastElValue = 1
                 If LastElValue > 255 Then LastElValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 10)
 
                 IF4File.Writer.WriteByte(CByte(LastElValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -246,15 +223,13 @@ Partial Public Class MainForm
                 If LastTwValue < 1 Then LastTwValue = 1
                 If LastTwValue > 255 Then LastTwValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 11)
 
                 IF4File.Writer.WriteByte(CByte(LastTwValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -267,15 +242,13 @@ Partial Public Class MainForm
                 If LastThValue < 1 Then LastThValue = 1
                 If LastThValue > 255 Then LastThValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 12)
 
                 IF4File.Writer.WriteByte(CByte(LastThValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -288,15 +261,13 @@ Partial Public Class MainForm
                 If LastFoValue < 1 Then LastFoValue = 1
                 If LastFoValue > 255 Then LastFoValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 13)
 
                 IF4File.Writer.WriteByte(CByte(LastFoValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -595,7 +566,7 @@ Partial Public Class MainForm
                 IF4File.Writer.WriteSByte(1)
             End If
 
-            If GetSecureCheck.Checked Then
+            If GetCaseCheck.Checked Then
                 IF4File.StreamPosition = CULng(CStr(CDbl(_baseOffset) + Convert.ToDouble(CDec(ListFourValue11)) + 264.0))
                 IF4File.Writer.WriteSByte(1)
             End If
