@@ -53,7 +53,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnSubmitClicked(ByVal o As Object, ByVal [as] As EventArgs)
+    Private Sub OnSubmitClicked(ByVal o As Object, ByVal [as] As EventArgs) Handles brandListView.SelectedIndexChanged
         subIDCB.Text = DecodeLiteral("")
         cpuLeftyChkBox.Checked = 0
         Dim table As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)

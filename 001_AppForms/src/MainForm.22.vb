@@ -70,7 +70,7 @@ Partial Public Class MainForm
             itemComboBox.Text = itemComboBox.Items(32)
         End If
     End Sub
-    Private Sub OnItemSelectionChanged2(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnItemSelectionChanged2(ByVal sender As Object, ByVal e As EventArgs) Handles brandLogoComboBox1.SelectedIndexChanged
 
         If itemComboBox.SelectedItem = itemComboBox.Items(0) Then
             selectedCode = DecodeLiteral("1")
@@ -140,12 +140,12 @@ Partial Public Class MainForm
             selectedCode = DecodeLiteral("1ĳ")
         End If
     End Sub
-    Private Sub RestoreDefaultItem(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RestoreDefaultItem(ByVal sender As Object, ByVal e As EventArgs) Handles brandLogoComboBox1.SelectedIndexChanged
         If nameTextBox.Text = DecodeLiteral("") Then
             itemComboBox.Items(0) = itemComboBox.SelectedItem
         End If
     End Sub
-    Private Sub OnWriteClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnWriteClick(ByVal sender As Object, ByVal e As EventArgs) Handles button3.Click
         If offsetText = Nothing Then
 
         Else
@@ -199,25 +199,25 @@ Partial Public Class MainForm
             descriptionRichTextBox.SelectionStart = descriptionRichTextBox.TextLength
         End If
     End Sub
-    Private Sub OnTrimLinesClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnTrimLinesClick(ByVal sender As Object, ByVal e As EventArgs) Handles TBoxName2.TextChanged
         TrimLastCharacterIfOver(descriptionRichTextBox, 2)
     End Sub
-    Private Sub OnFirstValueClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFirstValueClick(ByVal sender As Object, ByVal e As EventArgs) Handles tBarHEAD.Scroll
         firstMeter.SetValue(firstTrackBar.Value)
         firstValueLabel.Text = firstMeter.GetValue() & DecodeLiteral("$")
     End Sub
 
-    Private Sub OnSecondValueClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSecondValueClick(ByVal sender As Object, ByVal e As EventArgs) Handles tBarBODY.Scroll
         secondMeter.SetValue(secondTrackBar.Value)
         secondValueLabel.Text = secondMeter.GetValue() & DecodeLiteral("$")
     End Sub
 
-    Private Sub OnThirdValueClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnThirdValueClick(ByVal sender As Object, ByVal e As EventArgs) Handles tBarARM.Scroll
         GetSecondaryEditor().SetValue(thirdTrackBar.Value)
         thirdValueLabel.Text = GetSecondaryEditor().GetValue() & DecodeLiteral("$")
     End Sub
 
-    Private Sub OnFourthValueClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFourthValueClick(ByVal sender As Object, ByVal e As EventArgs) Handles tBarLEG.Scroll
         fourthMeter.SetValue(fourthTrackBar.Value)
         fourthValueLabel.Text = fourthMeter.GetValue() & DecodeLiteral("$")
     End Sub

@@ -3,7 +3,7 @@ Partial Public Class MainForm
 
     'MISC VARIABLES
 
-    Private Sub WriteNumericValues(ByVal fileName As String)
+    Private Sub WriteNumericValues(ByVal sender As Object, ByVal e As EventArgs) Handles button4.Click
         Try
             Dim IF4File As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
 
@@ -280,187 +280,187 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub SyncChannel01TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel01TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown2.ValueChanged
 
         GetTrackBar01.Value = Convert.ToInt32(GetNumericUpDown01.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel01NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel01NumericFromTrack(sender As Object, e As EventArgs) Handles TrackBar15.Scroll
 
         GetNumericUpDown01.Value = GetTrackBar01.Value
 
     End Sub
 
-    Private Sub SyncChannel02TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel02TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown84.ValueChanged
 
         GetTrackBar02.Value = Convert.ToInt32(GetAmountBox12.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel02NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel02NumericFromTrack(sender As Object, e As EventArgs) Handles TrackBar16.Scroll
 
         GetAmountBox12.Value = GetTrackBar02.Value
 
     End Sub
 
 
-    Private Sub SyncChannel03TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel03TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown85.ValueChanged
 
         GetLevelTrackBar06.Value = Convert.ToInt32(GetAmountBox11.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel03NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel03NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar17.Scroll
 
         GetAmountBox11.Value = GetLevelTrackBar06.Value
 
     End Sub
 
-    Private Sub SyncChannel04TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel04TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown86.ValueChanged
 
         GetChannel04TrackBar.Value = Convert.ToInt32(GetAmountBox10.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel04NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel04NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar18.Scroll
 
         GetAmountBox10.Value = GetChannel04TrackBar.Value
 
     End Sub
 
-    Private Sub SyncChannel05TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel05TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown87.ValueChanged
 
         GetChannel05TrackBar.Value = Convert.ToInt32(GetAmountBox09.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel05NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel05NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar19.Scroll
 
         GetAmountBox09.Value = GetChannel05TrackBar.Value
 
     End Sub
 
 
-    Private Sub SyncChannel06TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel06TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown88.ValueChanged
 
         GetLevelTrackBar03.Value = Convert.ToInt32(GetAmountBox08.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel06NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel06NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar20.Scroll
 
         GetAmountBox08.Value = GetLevelTrackBar03.Value
 
     End Sub
 
-    Private Sub SyncChannel07TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel07TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown89.ValueChanged
 
         GetTrackBar08.Value = Convert.ToInt32(GetNumericUpDown02.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel07NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel07NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar21.Scroll
 
         GetNumericUpDown02.Value = GetTrackBar08.Value
 
     End Sub
 
-    Private Sub SyncChannel08TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel08TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown90.ValueChanged
 
         GetLevelTrackBar02.Value = Convert.ToInt32(GetAmountBox07.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel08NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel08NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar22.Scroll
 
         GetAmountBox07.Value = GetLevelTrackBar02.Value
 
     End Sub
 
 
-    Private Sub SyncChannel09TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel09TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown91.ValueChanged
 
         GetTrackBar07.Value = Convert.ToInt32(GetAmountBox06.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel09NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel09NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar23.Scroll
 
         GetAmountBox06.Value = GetTrackBar07.Value
 
     End Sub
 
-    Private Sub SyncChannel10TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel10TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown92.ValueChanged
 
         GetTrackBar06.Value = Convert.ToInt32(GetAmountBox05.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel10NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel10NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar24.Scroll
 
         GetAmountBox05.Value = GetTrackBar06.Value
 
     End Sub
 
-    Private Sub SyncChannel11TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel11TrackFromNumeric(sender As Object, e As EventArgs) Handles NumericUpDown82.ValueChanged
 
         GetChannel11TrackBar.Value = Convert.ToInt32(GetAmountBox04.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel11NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel11NumericFromTrack(sender As Object, e As EventArgs) Handles TrackBar25.Scroll
 
         GetAmountBox04.Value = GetChannel11TrackBar.Value
 
     End Sub
 
-    Private Sub SyncChannel12TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel12TrackFromNumeric(sender As Object, e As EventArgs) Handles NumericUpDown83.ValueChanged
 
         GetChannel12TrackBar.Value = Convert.ToInt32(GetChannel12UpDown.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel12NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel12NumericFromTrack(sender As Object, e As EventArgs) Handles TrackBar26.Scroll
 
         GetChannel12UpDown.Value = GetChannel12TrackBar.Value
 
     End Sub
 
 
-    Private Sub SyncChannel13TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel13TrackFromNumeric(sender As Object, e As EventArgs) Handles NumericUpDown93.ValueChanged
 
         GetTrackBar04.Value = Convert.ToInt32(GetChannel13UpDown.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel13NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel13NumericFromTrack(sender As Object, e As EventArgs) Handles TrackBar27.Scroll
 
         GetChannel13UpDown.Value = GetTrackBar04.Value
 
     End Sub
 
-    Private Sub SyncChannel14TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel14TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown3.ValueChanged
 
         GetTrackBar03.Value = Convert.ToInt32(GetChannel14UpDown.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel14NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel14NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar28.Scroll
 
         GetChannel14UpDown.Value = GetTrackBar03.Value
 
@@ -499,7 +499,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub WriteDeviceClick(sender As Object, e As EventArgs)
+    Private Sub WriteDeviceClick(sender As Object, e As EventArgs) Handles button2.Click
         Try
             If GetBlockRangeCheck.Checked Then
                 WriteBlockRange(_filePath)

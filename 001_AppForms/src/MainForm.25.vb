@@ -36,132 +36,132 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub ClearPartnerOption01(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption01(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox5.CheckedChanged
         If GetCheckH().Checked = True Then
             GetStrictCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption02(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption02(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox6.CheckedChanged
         If GetCheckG().Checked = True Then
             GetNotifyCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption03(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption03(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox7.CheckedChanged
         If GetCheckF().Checked = True Then
             GetTraceCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption04(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption04(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox8.CheckedChanged
         If GetCheckE().Checked = True Then
             GetDebugCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption05(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption05(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox9.CheckedChanged
         If GetCheckD().Checked = True Then
             GetLoggingCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption06(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption06(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox10.CheckedChanged
         If GetCheckC().Checked = True Then
             GetCompactCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption07(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption07(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox11.CheckedChanged
         If GetCheckB().Checked = True Then
             GetCheckI().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption08(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption08(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox12.CheckedChanged
         If GetCheckA().Checked = True Then
             GetShowHiddenCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption09(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption09(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox13.CheckedChanged
         If GetArchiveCheck().Checked = True Then
             GetAutoSaveCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption10(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption10(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox14.CheckedChanged
         If GetBackupCheck().Checked = True Then
             GetRequiredCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption11(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption11(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox15.CheckedChanged
         If GetSecureCheck().Checked = True Then
             GetReadOnlyCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption12(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption12(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox16.CheckedChanged
         If GetCaseCheck().Checked = True Then
             GetVisibleCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption13(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption13(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckJ.CheckedChanged
         If GetCheckJ().Checked = True Then
             GetCheckK().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption14(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption14(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox4.CheckedChanged
         If GetCheckK().Checked = True Then
             GetCheckJ().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption15(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption15(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox17.CheckedChanged
         If GetStrictCheck().Checked = True Then
             GetCheckH().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption16(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption16(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox18.CheckedChanged
         If GetNotifyCheck().Checked = True Then
             GetCheckG().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption17(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption17(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox19.CheckedChanged
         If GetTraceCheck().Checked = True Then
             GetCheckF().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption18(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption18(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox20.CheckedChanged
         If GetDebugCheck().Checked = True Then
             GetCheckE().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption19(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption19(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox21.CheckedChanged
         If GetLoggingCheck().Checked = True Then
             GetCheckD().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption20(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption20(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox22.CheckedChanged
         If GetCompactCheck().Checked = True Then
             GetCheckC().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption21(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption21(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox23.CheckedChanged
         If GetCheckI().Checked = True Then
             GetCheckB().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption22(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption22(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox24.CheckedChanged
         If GetShowHiddenCheck().Checked = True Then
             GetCheckA().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption23(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption23(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox25.CheckedChanged
         If GetAutoSaveCheck().Checked = True Then
             GetArchiveCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption24(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption24(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox26.CheckedChanged
         If GetRequiredCheck().Checked = True Then
             GetBackupCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption25(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption25(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox27.CheckedChanged
         If GetReadOnlyCheck().Checked = True Then
             GetSecureCheck().Checked = False
         End If
     End Sub
-    Private Sub ClearPartnerOption26(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearPartnerOption26(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox28.CheckedChanged
         If GetVisibleCheck().Checked = True Then
             GetCaseCheck().Checked = False
         End If
