@@ -466,7 +466,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub CheckItemsByPreset(sender As Object, e As EventArgs)
+    Private Sub CheckItemsByPreset(sender As Object, e As EventArgs) Handles EnableCheck.CheckedChanged
 
         Dim iCount As Integer
         If GetPresetTextBox.Text = DecodeLiteral("") Then
@@ -499,7 +499,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub WriteDeviceClick(sender As Object, e As EventArgs) Handles button2.Click
+    Private Sub WriteDeviceClick(sender As Object, e As EventArgs) Handles Button19.Click
         Try
             If GetBlockRangeCheck.Checked Then
                 WriteBlockRange(_filePath)
