@@ -153,6 +153,7 @@ Partial Public Class MainForm
         ElseIf GetFirstList().Items.Item(44).Selected Then
             _selectedValue = ListOneValue44
         End If
+        _entryOffset = _selectedValue
         PopulateControls(_filePath)
     End Sub
     Private Sub OnSecondListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -219,6 +220,7 @@ Partial Public Class MainForm
         ElseIf GetSecondList().Items.Item(30).Selected Then
             _selectedValue = ListTwoValue30
         End If
+        _entryOffset = _selectedValue
         PopulateControls(_filePath)
     End Sub
     Private Sub OnThirdListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -245,6 +247,7 @@ Partial Public Class MainForm
         ElseIf GetThirdList().Items.Item(10).Selected Then
             _selectedValue = EleventhRowOffset
         End If
+        _entryOffset = _selectedValue
         PopulateControls(_filePath)
     End Sub
     Private Sub OnFourthListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -313,6 +316,7 @@ Partial Public Class MainForm
         ElseIf GetFavoritesList().Items.Item(31).Selected Then
             _selectedValue = ListFourValue31
         End If
+        _entryOffset = _selectedValue
         PopulateControls(_filePath)
     End Sub
 

@@ -147,16 +147,16 @@ Partial Public Class MainForm
         GetThirdTextBox().Text = br.Reader.ReadString(20)
 
         br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 252))
-        _modeFlag = br.Reader.ReadS8()
-        _secondFlag = br.Reader.ReadS8()
+        unitChoice = br.Reader.ReadS8()
+        unitIndex = br.Reader.ReadS8()
         br.StreamPosition += 16
-        _extra1 = br.Reader.ReadS8()
-        _extra2 = br.Reader.ReadS8()
-        _extra3 = br.Reader.ReadS8()
-        _extra4 = br.Reader.ReadS8()
-        _extra5 = br.Reader.ReadS8()
-        _extra6 = br.Reader.ReadS8()
-        _extra7 = br.Reader.ReadS8()
+        firstSelectionCode = br.Reader.ReadS8()
+        secondSelectionCode = br.Reader.ReadS8()
+        thirdSelectionCode = br.Reader.ReadS8()
+        fourthSelectionCode = br.Reader.ReadS8()
+        fifthSelectionCode = br.Reader.ReadS8()
+        sixthSelectionCode = br.Reader.ReadS8()
+        seventhSelectionCode = br.Reader.ReadS8()
 
         br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 300))
         choice1 = br.Reader.ReadInt16()
@@ -172,10 +172,10 @@ Partial Public Class MainForm
 
         br.CloseStream()
 
-        If _modeFlag = 0 Then
+        If unitChoice = 0 Then
             GetModeOneRadio().Checked = False
             GetModeZeroRadio().Checked = True
-        ElseIf _modeFlag = 1 Then
+        ElseIf unitChoice = 1 Then
             GetModeZeroRadio().Checked = False
             GetModeOneRadio().Checked = True
         End If
@@ -281,16 +281,16 @@ Partial Public Class MainForm
             bw.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 214))
             bw.Writer.WriteString(GetThirdTextBox().Text)
             bw.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 252))
-            bw.Writer.WriteS8(_modeFlag)
-            bw.Writer.WriteS8(_secondFlag)
+            bw.Writer.WriteS8(unitChoice)
+            bw.Writer.WriteS8(unitIndex)
             bw.StreamPosition += 16
-            bw.Writer.WriteS8(_extra1)
-            bw.Writer.WriteS8(_extra2)
-            bw.Writer.WriteS8(_extra3)
-            bw.Writer.WriteS8(_extra4)
-            bw.Writer.WriteS8(_extra5)
-            bw.Writer.WriteS8(_extra6)
-            bw.Writer.WriteS8(_extra7)
+            bw.Writer.WriteS8(firstSelectionCode)
+            bw.Writer.WriteS8(secondSelectionCode)
+            bw.Writer.WriteS8(thirdSelectionCode)
+            bw.Writer.WriteS8(fourthSelectionCode)
+            bw.Writer.WriteS8(fifthSelectionCode)
+            bw.Writer.WriteS8(sixthSelectionCode)
+            bw.Writer.WriteS8(seventhSelectionCode)
             bw.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 300))
             bw.Writer.WriteInt16(choice1)
             bw.Writer.WriteInt16(choice2)

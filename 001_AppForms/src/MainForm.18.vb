@@ -53,10 +53,10 @@ Partial Public Class MainForm
             patch.Writer.WriteByte(255)
             patch.Writer.WriteByte(255)
 
-            patch.Writer.WriteSByte(CSByte(primaryFlag))
-            patch.Writer.WriteSByte(CSByte(primaryFlag))
-            patch.Writer.WriteSByte(CSByte(primaryFlag))
-            patch.Writer.WriteSByte(CSByte(secondaryFlag))
+            patch.Writer.WriteSByte(CSByte(_valueA))
+            patch.Writer.WriteSByte(CSByte(_valueA))
+            patch.Writer.WriteSByte(CSByte(_valueA))
+            patch.Writer.WriteSByte(CSByte(_valueB))
 
             patch.StreamPosition += 8
 
@@ -104,13 +104,13 @@ Partial Public Class MainForm
 
             patch.StreamPosition += 16
 
-            patch.Writer.WriteSByte(CSByte(attribute1))
-            patch.Writer.WriteSByte(CSByte(attribute2))
-            patch.Writer.WriteSByte(CSByte(attribute3))
-            patch.Writer.WriteSByte(CSByte(attribute4))
-            patch.Writer.WriteSByte(CSByte(attribute5))
-            patch.Writer.WriteSByte(CSByte(attribute6))
-            patch.Writer.WriteSByte(CSByte(attribute7))
+            patch.Writer.WriteSByte(CSByte(firstSelectionCode))
+            patch.Writer.WriteSByte(CSByte(secondSelectionCode))
+            patch.Writer.WriteSByte(CSByte(thirdSelectionCode))
+            patch.Writer.WriteSByte(CSByte(fourthSelectionCode))
+            patch.Writer.WriteSByte(CSByte(fifthSelectionCode))
+            patch.Writer.WriteSByte(CSByte(sixthSelectionCode))
+            patch.Writer.WriteSByte(CSByte(seventhSelectionCode))
 
             patch.StreamPosition = CULng(CStr(CDbl(_baseOffset) + Convert.ToDouble(CDec(_entryOffset)) + 300))
 
@@ -186,13 +186,13 @@ Partial Public Class MainForm
             GetStatureUpDown().Value = 218
         End If
         UpdateFeetAndInches()
-        scaledHeight = CInt(Convert.ToDouble(GetStatureUpDown().Value) * 21.6)
+        _scaleRaw = CInt(Convert.ToDouble(GetStatureUpDown().Value) * 21.6)
     End Sub
 
     Private Sub UpdateFeetAndInches()
-        Dim foot As Integer = CInt(Int(Convert.ToDouble(GetStatureUpDown().Value) / 30.48))
+        Dim foot As Integer = CInt(Convert.ToDouble(GetStatureUpDown().Value) / 2.54) \ 12
         Dim inches As Integer = foot * 12
-        Dim measure As Integer = CInt(Convert.ToDouble(GetStatureUpDown().Value) / 2.54 - inches)
+        Dim measure As Integer = CInt(Convert.ToDouble(GetStatureUpDown().Value) / 2.54) - inches
         GetFeetInchesLabel().Text = CStr(foot) + DecodeLiteral("&") + CStr(measure) + DecodeLiteral("#")
     End Sub
 
