@@ -61,7 +61,7 @@ Partial Public Class MainForm
         End If
         GetEnableCheck().Text = DecodeLiteral("") & GetCategoryList().Text
     End Sub
-    Private Sub OnFirstListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFirstListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView2.SelectedIndexChanged
         If GetFirstList().Items.Item(0).Selected = True Then
             _selectedValue = ListOneValue00
         ElseIf GetFirstList().Items.Item(1).Selected Then
@@ -156,7 +156,7 @@ Partial Public Class MainForm
         _entryOffset = _selectedValue
         PopulateControls(_filePath)
     End Sub
-    Private Sub OnSecondListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSecondListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemsListView.SelectedIndexChanged
         If GetSecondList().Items.Item(0).Selected = True Then
             _selectedValue = ListTwoValue00
         ElseIf GetSecondList().Items.Item(1).Selected Then
@@ -223,7 +223,7 @@ Partial Public Class MainForm
         _entryOffset = _selectedValue
         PopulateControls(_filePath)
     End Sub
-    Private Sub OnThirdListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnThirdListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         If GetThirdList().Items.Item(0).Selected = True Then
             _selectedValue = ListThreeValue00
         ElseIf GetThirdList().Items.Item(1).Selected Then
@@ -250,7 +250,7 @@ Partial Public Class MainForm
         _entryOffset = _selectedValue
         PopulateControls(_filePath)
     End Sub
-    Private Sub OnFourthListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFourthListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView10.SelectedIndexChanged
         If GetFavoritesList().Items.Item(0).Selected = True Then
             _selectedValue = ListFourValue00
         ElseIf GetFavoritesList().Items.Item(1).Selected = True Then

@@ -198,7 +198,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnSaveButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSaveButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
 
         If GetSaveModeBox().Text = DecodeLiteral("") Then
             SaveSettings(_filePath)

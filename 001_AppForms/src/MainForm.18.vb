@@ -148,7 +148,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub SyncStateFromStatus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncStateFromStatus(ByVal sender As Object, ByVal e As System.EventArgs) Handles WeighterComboBox.SelectedIndexChanged
         If GetUnitLabel().Text = "cm" Then
             unitIndex = CInt(DecodeLiteral("2İ"))
         ElseIf GetUnitLabel().Text = "ft" Then
@@ -164,21 +164,21 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub SelectFirstUnit(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SelectFirstUnit(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
         If GetFirstUnitRadioButton().Checked = True Then
             GetSecondUnitRadioButton().Checked = False
             unitChoice = 0
         End If
     End Sub
 
-    Private Sub SelectSecondUnit(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SelectSecondUnit(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         If GetSecondUnitRadioButton().Checked = True Then
             GetFirstUnitRadioButton().Checked = False
             unitChoice = 1
         End If
     End Sub
 
-    Private Sub OnHeightChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnHeightChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
         If GetStatureUpDown().Value <= 160 Then
             GetStatureUpDown().Value = 160
         End If
@@ -198,7 +198,7 @@ Partial Public Class MainForm
 
 #Region "Value UpDown Handlers"
 
-    Private Sub OnValue1Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue1Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv1.ValueChanged
         If GetPaddingUpDown().Value = 0 Then
             GetPaddingUpDown().Value += 1
         End If
@@ -206,7 +206,7 @@ Partial Public Class MainForm
         If _filePath <> Nothing Then config.UpdateStatusText()
     End Sub
 
-    Private Sub OnValue2Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue2Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv2.ValueChanged
         If GetMarginUpDown().Value = 0 Then
             GetMarginUpDown().Value += 1
         End If
@@ -214,7 +214,7 @@ Partial Public Class MainForm
         If _filePath <> Nothing Then config.UpdateStatusText()
     End Sub
 
-    Private Sub OnValue3Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue3Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv3.ValueChanged
         If GetOffsetYUpDown().Value = 0 Then
             GetOffsetYUpDown().Value += 1
         End If
@@ -222,7 +222,7 @@ Partial Public Class MainForm
         If _filePath <> Nothing Then config.UpdateStatusText()
     End Sub
 
-    Private Sub OnValue4Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue4Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv4.ValueChanged
         If GetOffsetXUpDown().Value = 0 Then
             GetOffsetXUpDown().Value += 1
         End If
@@ -230,7 +230,7 @@ Partial Public Class MainForm
         If _filePath <> Nothing Then config.UpdateStatusText()
     End Sub
 
-    Private Sub OnValue5Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue5Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv5.ValueChanged
         If GetDepthUpDown().Value = 0 Then
             GetDepthUpDown().Value += 1
         End If
@@ -238,7 +238,7 @@ Partial Public Class MainForm
         If _filePath <> Nothing Then config.UpdateStatusText()
     End Sub
 
-    Private Sub OnValue6Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue6Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv6.ValueChanged
         If GetHeightUpDown().Value = 0 Then
             GetHeightUpDown().Value += 1
         End If
@@ -246,7 +246,7 @@ Partial Public Class MainForm
         If _filePath <> Nothing Then config.UpdateStatusText()
     End Sub
 
-    Private Sub OnValue7Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue7Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv7.ValueChanged
         If GetWidthUpDown().Value = 0 Then
             GetWidthUpDown().Value += 1
         End If
@@ -254,7 +254,7 @@ Partial Public Class MainForm
         If _filePath <> Nothing Then config.UpdateStatusText()
     End Sub
 
-    Private Sub OnValue8Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue8Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv8.ValueChanged
         If GetValue8UpDown().Value = 0 Then
             GetValue8UpDown().Value += 1
         End If
@@ -262,7 +262,7 @@ Partial Public Class MainForm
         If _filePath <> Nothing Then config.UpdateStatusText()
     End Sub
 
-    Private Sub OnValue9Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue9Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv9.ValueChanged
         If GetValue9UpDown().Value = 0 Then
             GetValue9UpDown().Value += 1
         End If
@@ -270,7 +270,7 @@ Partial Public Class MainForm
         If _filePath <> Nothing Then config.UpdateStatusText()
     End Sub
 
-    Private Sub OnValue10Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue10Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv10.ValueChanged
         If GetValue10UpDown().Value = 0 Then
             GetValue10UpDown().Value += 1
         End If
@@ -278,7 +278,7 @@ Partial Public Class MainForm
         If _filePath <> Nothing Then config.UpdateStatusText()
     End Sub
 
-    Private Sub OnValue11Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue11Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv11.ValueChanged
         If GetValue11UpDown().Value = 0 Then
             GetValue11UpDown().Value += 1
         End If
@@ -286,7 +286,7 @@ Partial Public Class MainForm
         If _filePath <> Nothing Then config.UpdateStatusText()
     End Sub
 
-    Private Sub OnValue12Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue12Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv12.ValueChanged
         If GetValue12UpDown().Value = 0 Then
             GetValue12UpDown().Value += 1
         End If
@@ -294,7 +294,7 @@ Partial Public Class MainForm
         If _filePath <> Nothing Then config.UpdateStatusText()
     End Sub
 
-    Private Sub OnValue13Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue13Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv13.ValueChanged
         If GetValue13UpDown().Value = 0 Then
             GetValue13UpDown().Value += 1
         End If
@@ -302,7 +302,7 @@ Partial Public Class MainForm
         If _filePath <> Nothing Then config.UpdateStatusText()
     End Sub
 
-    Private Sub OnValue14Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnValue14Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Numv14.ValueChanged
         If GetValue14UpDown().Value = 0 Then
             GetValue14UpDown().Value += 1
         End If
@@ -314,72 +314,72 @@ Partial Public Class MainForm
 
 #Region "Track Bar Handlers"
 
-    Private Sub SyncValue1FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue1FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
         GetPaddingUpDown().Value = GetValue1TrackBar().Value
         GetValue1Preview().ShowValue(GetValue1TrackBar().Value)
     End Sub
 
-    Private Sub SyncValue2FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue2FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar2.Scroll
         GetMarginUpDown().Value = GetValue2TrackBar().Value
         GetValue2Preview().ShowValue(GetValue2TrackBar().Value)
     End Sub
 
-    Private Sub SyncValue3FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue3FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar3.Scroll
         GetOffsetYUpDown().Value = GetValue3TrackBar().Value
         GetValue3Preview().ShowValue(GetValue3TrackBar().Value)
     End Sub
 
-    Private Sub SyncValue4FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue4FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar4.Scroll
         GetOffsetXUpDown().Value = GetValue4TrackBar().Value
         GetValue4Preview().ShowValue(GetValue4TrackBar().Value)
     End Sub
 
-    Private Sub SyncValue5FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue5FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar5.Scroll
         GetDepthUpDown().Value = GetValue5TrackBar().Value
         GetValue5Preview().ShowValue(GetValue5TrackBar().Value)
     End Sub
 
-    Private Sub SyncValue6FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue6FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar6.Scroll
         GetHeightUpDown().Value = GetValue6TrackBar().Value
         GetValue6Preview().ShowValue(GetValue6TrackBar().Value)
     End Sub
 
-    Private Sub SyncValue7FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue7FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar7.Scroll
         GetWidthUpDown().Value = GetValue7TrackBar().Value
         GetValue7Preview().ShowValue(GetValue7TrackBar().Value)
     End Sub
 
-    Private Sub SyncValue8FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue8FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar8.Scroll
         GetValue8UpDown().Value = GetValue8TrackBar().Value
         GetValue8Preview().ShowValue(GetValue8TrackBar().Value)
     End Sub
 
-    Private Sub SyncValue9FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue9FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar9.Scroll
         GetValue9UpDown().Value = GetValue9TrackBar().Value
         GetValue9Preview().ShowValue(GetValue9TrackBar().Value)
     End Sub
 
-    Private Sub SyncValue10FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue10FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar10.Scroll
         GetValue10UpDown().Value = GetValue10TrackBar().Value
         GetValue10Preview().ShowValue(GetValue10TrackBar().Value)
     End Sub
 
-    Private Sub SyncValue11FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue11FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar11.Scroll
         GetValue11UpDown().Value = GetValue11TrackBar().Value
         GetValue11Preview().ShowValue(GetValue11TrackBar().Value)
     End Sub
 
-    Private Sub SyncValue12FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue12FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar12.Scroll
         GetValue12UpDown().Value = GetValue12TrackBar().Value
         GetValue12Preview().ShowValue(GetValue12TrackBar().Value)
     End Sub
 
-    Private Sub SyncValue13FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue13FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar13.Scroll
         GetValue13UpDown().Value = GetValue13TrackBar().Value
         GetValue13Preview().ShowValue(GetValue13TrackBar().Value)
     End Sub
 
-    Private Sub SyncValue14FromTrack(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SyncValue14FromTrack(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar14.Scroll
         GetValue14UpDown().Value = GetValue14TrackBar().Value
         GetValue14Preview().ShowValue(GetValue14TrackBar().Value)
     End Sub

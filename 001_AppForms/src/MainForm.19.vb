@@ -194,7 +194,7 @@ Partial Public Class MainForm
     ''' stored. If nothing matches, for instance when no item is selected, the field keeps its
     ''' previous code.
     ''' </summary>
-    Private Sub CaptureFirstSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CaptureFirstSelection(ByVal sender As Object, ByVal e As EventArgs) Handles CBoxslot1.SelectedIndexChanged
         ' Comparisons run from Items(0) upward and stop at the first match. Each Items(n) read
         ' needs the list to hold at least n+1 entries, so an unmatched selection reads all ten.
         If FirstSelectionBox.SelectedItem = FirstSelectionBox.Items(0) Then
@@ -226,7 +226,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Same mapping as CaptureFirstSelection, applied to the second list and its own field only.
     ''' </summary>
-    Private Sub CaptureSecondSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CaptureSecondSelection(ByVal sender As Object, ByVal e As EventArgs) Handles CBoxslot2.SelectedIndexChanged
         If SecondSelectionBox.SelectedItem = SecondSelectionBox.Items(0) Then
             secondSelectionCode = 0
         ElseIf SecondSelectionBox.SelectedItem = SecondSelectionBox.Items(1) Then
@@ -252,7 +252,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Same mapping as CaptureFirstSelection, applied to the third list and its own field only.
     ''' </summary>
-    Private Sub CaptureThirdSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CaptureThirdSelection(ByVal sender As Object, ByVal e As EventArgs) Handles CBoxslot3.SelectedIndexChanged
         If ThirdSelectionBox.SelectedItem = ThirdSelectionBox.Items(0) Then
             thirdSelectionCode = 0
         ElseIf ThirdSelectionBox.SelectedItem = ThirdSelectionBox.Items(1) Then
@@ -278,7 +278,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Same mapping as CaptureFirstSelection, applied to the fourth list and its own field only.
     ''' </summary>
-    Private Sub CaptureFourthSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CaptureFourthSelection(ByVal sender As Object, ByVal e As EventArgs) Handles CBoxslot4.SelectedIndexChanged
         If FourthSelectionBox.SelectedItem = FourthSelectionBox.Items(0) Then
             fourthSelectionCode = 0
         ElseIf FourthSelectionBox.SelectedItem = FourthSelectionBox.Items(1) Then
@@ -304,7 +304,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Same mapping as CaptureFirstSelection, applied to the fifth list and its own field only.
     ''' </summary>
-    Private Sub CaptureFifthSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CaptureFifthSelection(ByVal sender As Object, ByVal e As EventArgs) Handles CBoxslot5.SelectedIndexChanged
         If FifthSelectionBox.SelectedItem = FifthSelectionBox.Items(0) Then
             fifthSelectionCode = 0
         ElseIf FifthSelectionBox.SelectedItem = FifthSelectionBox.Items(1) Then
@@ -330,7 +330,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Same mapping as CaptureFirstSelection, applied to the sixth list and its own field only.
     ''' </summary>
-    Private Sub CaptureSixthSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CaptureSixthSelection(ByVal sender As Object, ByVal e As EventArgs) Handles cBoxslot6.SelectedIndexChanged
         If SixthSelectionBox.SelectedItem = SixthSelectionBox.Items(0) Then
             sixthSelectionCode = 0
         ElseIf SixthSelectionBox.SelectedItem = SixthSelectionBox.Items(1) Then
@@ -356,7 +356,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Same mapping as CaptureFirstSelection, applied to the seventh list and its own field only.
     ''' </summary>
-    Private Sub CaptureSeventhSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CaptureSeventhSelection(ByVal sender As Object, ByVal e As EventArgs) Handles cBoxslot7.SelectedIndexChanged
         If SeventhSelectionBox.SelectedItem = SeventhSelectionBox.Items(0) Then
             seventhSelectionCode = 0
         ElseIf SeventhSelectionBox.SelectedItem = SeventhSelectionBox.Items(1) Then
