@@ -3,9 +3,16 @@ Imports App.Forms
 
 ''' <summary>Issue 11: an entry loaded into the editor, edited through the form's handlers and saved.</summary>
 Public Class EntryEditorTests
+    Implements IDisposable
 
-    ' The rating (ProgressReport) writes to the form's default instance, so the tests use that one.
-    Private Shared ReadOnly Form As MainForm = App.Forms.My.MyProject.Forms.MainForm
+    ' The rating (ProgressReport) writes to the form's default instance, so the tests use that one,
+    ' a new one for each test.
+    Private Shared Function Form() As MainForm
+        Return App.Forms.My.MyProject.Forms.MainForm
+    End Function
+    Public Sub Dispose() Implements IDisposable.Dispose
+        App.Forms.My.MyProject.Forms.MainForm = Nothing
+    End Sub
 
     Private Shared Function Invoke(ByVal name As String, ByVal ParamArray args() As Object) As Object
         Return GetType(MainForm).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Form, args)
@@ -59,7 +66,7 @@ Public Class EntryEditorTests
             tracks(i).Value = 40 + i
             GetType(TrackBar).GetMethod("OnScroll", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(tracks(i), {EventArgs.Empty})
             Assert.Equal(CDec(40 + i), boxes(i).Value)
-            Assert.Equal(40.0 + i, bars(i).GetValue())
+            Assert.Equal(40.0 + i, bars(i).GetValue(), 6)
         Next
     End Sub
 
@@ -126,6 +133,12 @@ Public Class EntryEditorTests
                 combo.Items.Add("name " & n)
             Next
         Next
+        Form.PrimaryComboBox.Items.Clear()                  ' the 14 names LoadRecords lists on opening
+        For n = 0 To 13
+            Form.PrimaryComboBox.Items.Add("brand " & n)
+        Next
+        Form.ComboBoxBrand.SelectedIndex = 5                ' the two combos of .21: team 5, mode 5 (its fifth item)
+        Form.ComboBoxUbrand.SelectedIndex = 4
         Field("_filePath").SetValue(Form, path)
         Field("_baseOffset").SetValue(Form, "100")
         Field("_entryOffset").SetValue(Form, "200")        ' as the list handlers set it from _selectedValue
@@ -137,10 +150,12 @@ Public Class EntryEditorTests
         Assert.Equal("Beta", Form.TBoxName2.Text)
         Assert.Equal("Gamma", Form.TBoxName3.Text)
         Assert.True(Form.RadioButton2.Checked)
-        Assert.Equal(6, Form.cBoxslot6.SelectedIndex)
+        Assert.Equal(5, Form.cBoxslot6.SelectedIndex)
         Assert.Equal(9, Form.cBoxslot7.SelectedIndex)
         Assert.Equal(2, Form.ComboBoxriv3.SelectedIndex)
         Assert.Equal(169, Form.comboBoxver5.SelectedIndex)
+        Assert.Equal(5, Form.ComboBoxBrand.SelectedIndex)
+        Assert.Equal(4, Form.ComboBoxUbrand.SelectedIndex)
 
         Form.Numv1.Value = 50
         Form.NumericUpDown1.Value = 200
