@@ -573,10 +573,9 @@ Public Class LoginForm
         data = line
 
         data = data.Replace("vŦɮ̼", "").Replace("8Ĭɣ̿", "").Replace("-", "")
-        data = data.Replace("", "").Replace("(ŭɰͮѮԣ", "")
-        data = data.Replace("", "").Replace("", "").Replace(":", "").TrimStart()
-        data = data.Replace("", "").Replace("", "")
-        data = data.Replace("'Ħȣ̿У", "").Replace("", "").Replace("", "").Replace("", "")
+        data = data.Replace("(ŭɰͮѮԣ", "")
+        data = data.Replace(":", "").TrimStart()
+        data = data.Replace("'Ħȣ̿У", "")
         data = data.Replace(" Ŀ", "").Replace("#", "").Replace(">Ľ", "=")
 
         reader.Close()

@@ -17,7 +17,7 @@ Namespace My
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.App.Forms.MainForm
+            Me.MainForm = Global.App.Forms.LoginForm
         End Sub
     End Class
 End Namespace
