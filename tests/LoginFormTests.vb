@@ -1,0 +1,86 @@
+Public Class LoginFormTests
+
+    ''' <summary>A listed user signs in: the forum page lets the group in, the registration list holds
+    ''' the user, and MainForm opens with the list's count in its title.</summary>
+    <Fact>
+    Public Sub ListedUserIsSignedInAndMainFormShowsTheDatabaseCount()
+        WithStandIn(Sub(form)
+                        form.Controls.Find("UsernameTextBox", True)(0).Text = "tester"
+                        form.Controls.Find("PasswordTextBox", True)(0).Text = "letmein"
+                        Run(form, "OkBox_Click", Nothing, EventArgs.Empty)
+                        Dim main = Application.OpenForms.OfType(Of App.Forms.MainForm)().Single()
+                        Assert.Contains("(Database Count: 2)", main.Text)
+                        main.Close()
+                    End Sub)
+    End Sub
+
+    ''' <summary>A wrong password is refused, MainForm stays closed and FailLabel counts the attempt
+    ''' (it starts at 1, so the first wrong one shows 2 and the forum's notice).</summary>
+    <Fact>
+    Public Sub WrongPasswordIsRefusedAndCounted()
+        WithStandIn(Sub(form)
+                        form.Controls.Find("UsernameTextBox", True)(0).Text = "tester"
+                        form.Controls.Find("PasswordTextBox", True)(0).Text = "wrong"
+                        Try
+                            Run(form, "OkBox_Click", Nothing, EventArgs.Empty)
+                        Catch ex As ComponentModel.Win32Exception
+                            ' The notice then opens the forum's page, which no browser here can show.
+                        End Try
+                        Assert.Empty(Application.OpenForms.OfType(Of App.Forms.MainForm)())
+                        Assert.Equal("2", form.Controls.Find("Fail", True)(0).Text)
+                    End Sub)
+    End Sub
+
+    ''' <summary>ConvertAuth lets in exactly the forum groups its table accepts.</summary>
+    <Fact>
+    Public Sub ConvertAuthAcceptsAndRefusesTheGroupCodes()
+        Dim accepted = New Integer() {2, 5, 6, 7, 9, 10, 11, 12, 15, 16, 20, 21, 22, 23, 24, 27, 28, 29, 30, 31, 33, 34}
+        WithStandIn(Sub(form)
+                        For code = 0 To 35
+                            Assert.Equal(accepted.Contains(code), CBool(Run(form, "ConvertAuth", CStr(code))))
+                        Next
+                    End Sub)
+    End Sub
+
+    ''' <summary>Runs a test on a new LoginForm with the sign-in stand-in (stubs/SignInStandIn) on a free
+    ''' port as the web proxy, closing each message box the form shows.</summary>
+    Private Shared Sub WithStandIn(ByVal test As Action(Of App.Forms.LoginForm))
+        Dim users = IO.Path.GetTempFileName()
+        IO.File.WriteAllLines(users, {"tester letmein 9", "other secret 3"})
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        Dim exe = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SignInStandIn.exe")
+        Dim standIn = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " """ & users & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        standIn.StandardOutput.ReadLine()
+        Dim boxCloser As New Timer With {.Interval = 50}
+        AddHandler boxCloser.Tick, Sub()
+                                       For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                           box.Close()
+                                       Next
+                                   End Sub
+        Dim proxy = Net.WebRequest.DefaultWebProxy
+        Dim form As New App.Forms.LoginForm()
+        Try
+            Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", port)
+            boxCloser.Start()
+            test(form)
+        Finally
+            boxCloser.Dispose()
+            form.Dispose()
+            Net.WebRequest.DefaultWebProxy = proxy
+            standIn.Kill()
+            IO.File.Delete(users)
+        End Try
+    End Sub
+
+    Private Shared Function Run(ByVal form As App.Forms.LoginForm, ByVal name As String, ByVal ParamArray args As Object()) As Object
+        Try
+            Return GetType(App.Forms.LoginForm).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, args)
+        Catch ex As Reflection.TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+End Class
