@@ -4,6 +4,7 @@ Public Class LoginForm
     Private tempauthperson As Boolean
     Private emaildefault As Boolean
     Private fadeValue As Integer
+    Private pfc As New System.Drawing.Text.PrivateFontCollection
 
     Public Sub New()
         Loadup = False
@@ -22,7 +23,6 @@ Public Class LoginForm
         Me.Top = -108
 
         '* Set Text Font *'
-        Dim pfc As New System.Drawing.Text.PrivateFontCollection
         pfc.AddFontFile(Application.StartupPath + "\Font.ttf")
         Me.UserNLabel.Font = New System.Drawing.Font(pfc.Families(0), 10, FontStyle.Regular)
         Me.GroupLabel.Font = New System.Drawing.Font(pfc.Families(0), 10, FontStyle.Regular)
