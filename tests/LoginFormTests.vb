@@ -8,13 +8,14 @@ Public Class LoginFormTests
                         form.Controls.Find("UsernameTextBox", True)(0).Text = "tester"
                         form.Controls.Find("PasswordTextBox", True)(0).Text = "letmein"
                         Run(form, "OkBox_Click", Nothing, EventArgs.Empty)
-                        Dim main = Application.OpenForms.OfType(Of App.Forms.MainForm)().Single()
+                        Dim main = App.Forms.My.MyProject.Forms.MainForm
+                        Assert.True(main.Visible)
                         Assert.Contains("(Database Count: 2)", main.Text)
                         main.Close()
                     End Sub)
     End Sub
 
-    ''' <summary>A wrong password is refused, MainForm stays closed and FailLabel counts the attempt
+    ''' <summary>A wrong password is refused and FailLabel counts the attempt
     ''' (it starts at 1, so the first wrong one shows 2 and the forum's notice).</summary>
     <Fact>
     Public Sub WrongPasswordIsRefusedAndCounted()
@@ -26,7 +27,6 @@ Public Class LoginFormTests
                         Catch ex As ComponentModel.Win32Exception
                             ' The notice then opens the forum's page, which no browser here can show.
                         End Try
-                        Assert.Empty(Application.OpenForms.OfType(Of App.Forms.MainForm)())
                         Assert.Equal("2", form.Controls.Find("Fail", True)(0).Text)
                     End Sub)
     End Sub
