@@ -61,7 +61,7 @@ Partial Public Class MainForm
         End If
         GetEnableCheck().Text = DecodeLiteral("") & GetCategoryList().Text
     End Sub
-    Private Sub OnFirstListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFirstListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView2.SelectedIndexChanged
         If GetFirstList().Items.Item(0).Selected = True Then
             _selectedValue = ListOneValue00
         ElseIf GetFirstList().Items.Item(1).Selected Then
@@ -153,9 +153,10 @@ Partial Public Class MainForm
         ElseIf GetFirstList().Items.Item(44).Selected Then
             _selectedValue = ListOneValue44
         End If
+        _entryOffset = _selectedValue
         PopulateControls(_filePath)
     End Sub
-    Private Sub OnSecondListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSecondListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemsListView.SelectedIndexChanged
         If GetSecondList().Items.Item(0).Selected = True Then
             _selectedValue = ListTwoValue00
         ElseIf GetSecondList().Items.Item(1).Selected Then
@@ -219,9 +220,10 @@ Partial Public Class MainForm
         ElseIf GetSecondList().Items.Item(30).Selected Then
             _selectedValue = ListTwoValue30
         End If
+        _entryOffset = _selectedValue
         PopulateControls(_filePath)
     End Sub
-    Private Sub OnThirdListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnThirdListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.SelectedIndexChanged
         If GetThirdList().Items.Item(0).Selected = True Then
             _selectedValue = ListThreeValue00
         ElseIf GetThirdList().Items.Item(1).Selected Then
@@ -245,9 +247,10 @@ Partial Public Class MainForm
         ElseIf GetThirdList().Items.Item(10).Selected Then
             _selectedValue = EleventhRowOffset
         End If
+        _entryOffset = _selectedValue
         PopulateControls(_filePath)
     End Sub
-    Private Sub OnFourthListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFourthListSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView10.SelectedIndexChanged
         If GetFavoritesList().Items.Item(0).Selected = True Then
             _selectedValue = ListFourValue00
         ElseIf GetFavoritesList().Items.Item(1).Selected = True Then
@@ -313,6 +316,7 @@ Partial Public Class MainForm
         ElseIf GetFavoritesList().Items.Item(31).Selected Then
             _selectedValue = ListFourValue31
         End If
+        _entryOffset = _selectedValue
         PopulateControls(_filePath)
     End Sub
 
