@@ -161,6 +161,52 @@ Public Class ImageJobsTests
         End Try
     End Sub
 
+    ''' <summary>Choosing a gallery name loads its three previews from the address the GalleryAddress
+    ''' setting holds (the stand-in on this machine); a click on a preview makes it the background;
+    ''' saving the previews again keeps the files already there.</summary>
+    <Fact>
+    Public Sub GalleryLoadsThePreviewsAndSavesWithoutOverwriting()
+        Dim gallery = TempFolder()
+        Directory.CreateDirectory(Path.Combine(gallery, "Background2"))
+        For n = 1 To 3
+            Using picture As New Bitmap(10 * n, 8)
+                picture.Save(Path.Combine(gallery, "Background2", n & ".png"), Imaging.ImageFormat.Png)
+            End Using
+        Next
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        Dim exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SignInStandIn.exe")
+        Dim standIn = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " users.txt """ & gallery & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        standIn.StandardOutput.ReadLine()
+        Dim address = App.Forms.My.MySettings.Default.GalleryAddress
+        Dim form As New MainForm()
+        Try
+            App.Forms.My.MySettings.Default.GalleryAddress = "http://127.0.0.1:" & port & "/gallery/"
+            form.Show()
+            form.TabControl1.SelectedTab = form.tabPage9
+            form.galleryListView.Items(1).Selected = True
+            Assert.Equal("Background2", form.GetLabel110().Text)
+            Assert.Equal({10, 20, 30}, {form.GetPictureBox2(), form.GetPictureBox1(), form.GetPictureBox3()}.Select(Function(p) p.BackgroundImage.Width))
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.GetPictureBox3(), {EventArgs.Empty})
+            Assert.Same(form.GetPictureBox3().BackgroundImage, form.GetPictureBox4().BackgroundImage)
+
+            Dim folder = TempFolder()
+            Answering(folder, Sub() Run(form, "BrowseForFolder", Nothing, EventArgs.Empty))
+            Run(form, "SaveBackgroundImages", Nothing, EventArgs.Empty)
+            Dim saved = Directory.GetFiles(folder)
+            Assert.Equal(3, saved.Length)
+            File.WriteAllText(saved(0), "kept")
+            Run(form, "SaveBackgroundImages", Nothing, EventArgs.Empty)
+            Assert.Equal("kept", File.ReadAllText(saved(0)))
+        Finally
+            form.Close()
+            App.Forms.My.MySettings.Default.GalleryAddress = address
+            standIn.Kill()
+        End Try
+    End Sub
+
     ' A form with the fields the open commands and the slot choice set: primary mode, the save at
     ' offset 0 and the slot's companion file in GroupBox4.
     Private Shared Function OpenedForm(ByVal slot As String, ByVal save As String) As MainForm

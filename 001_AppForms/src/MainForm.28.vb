@@ -488,7 +488,8 @@ Partial Public Class MainForm
             .Description = DecodeLiteral("U2V0IHJldm9sdXRpb24gc2F2ZSBpbWFnZSBkaXJlY3Rvcnk")
 
             If .ShowDialog = DialogResult.OK Then
-                selectedFolder2 = .SelectedPath & DecodeLiteral("XA__")
+                ' Full path: Image.Save (GDI+) takes a name as given, File.Exists as Mono maps it.
+                selectedFolder2 = Path.GetFullPath(.SelectedPath & DecodeLiteral("XA__"))
             End If
         End With
 

@@ -4,14 +4,19 @@
 ' that the program reaches through the http_proxy setting (Mono's web requests then send the full
 ' address in the request line). It answers for the users in its users file (users.txt beside it:
 ' user name, password, forum group code, one user a line).
-' Start: mono SignInStandIn.exe [port, default 8080] [users file]
+' It also stands in for the gallery's picture server that MainForm's LoadPreviewImages reaches through
+' the GalleryAddress setting (http://127.0.0.1:port/gallery/): a GET of /gallery/name/1 answers the
+' file 1.* in the folder name of its gallery folder (gallery beside it unless named).
+' Start: mono SignInStandIn.exe [port, default 8080] [users file] [gallery folder]
 Module SignInStandIn
 
     Private usersFile As String
+    Private galleryFolder As String
 
     Sub Main(ByVal args As String())
         Dim port As Integer = If(args.Length > 0, CInt(args(0)), 8080)
         usersFile = If(args.Length > 1, args(1), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "users.txt"))
+        galleryFolder = If(args.Length > 2, args(2), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "gallery"))
 
         Dim listener As New TcpListener(IPAddress.Loopback, port)
         listener.Start()
@@ -22,7 +27,7 @@ Module SignInStandIn
         Loop
     End Sub
 
-    '* One request: "METHOD http://host/path?query HTTP/1.1", headers, body *'
+    '* One request: "METHOD http://host/path?query HTTP/1.1" (or "/path" when asked directly), headers, body *'
     Private Sub Serve(ByVal client As TcpClient)
         Using client
             Dim stream As NetworkStream = client.GetStream()
@@ -39,7 +44,7 @@ Module SignInStandIn
             Dim body(length - 1) As Char
             reader.ReadBlock(body, 0, length)
 
-            Dim page As Byte() = Answer(request(0), New Uri(request(1)), Encoding.UTF8.GetString(latin1.GetBytes(body)))
+            Dim page As Byte() = Answer(request(0), New Uri(New Uri("http://127.0.0.1/"), request(1)), Encoding.UTF8.GetString(latin1.GetBytes(body)))
             If page Is Nothing Then
                 Send(stream, "404 Not Found", New Byte() {})
             Else
@@ -58,6 +63,7 @@ Module SignInStandIn
 
     '* The page for an address, by host and path; Nothing when there is none *'
     Private Function Answer(ByVal method As String, ByVal url As Uri, ByVal body As String) As Byte()
+        If url.Host = "127.0.0.1" AndAlso url.AbsolutePath.StartsWith("/gallery/") Then Return GalleryPicture(Uri.UnescapeDataString(url.AbsolutePath.Substring(9)))
         Select Case url.Host & url.AbsolutePath
             Case "www.modforum.example/forums/xmltest.php"
                 If method = "POST" Then Return Encoding.UTF8.GetBytes(SignInPage(body))
@@ -65,6 +71,15 @@ Module SignInStandIn
                 If url.Query = "?i=LFEkwcGk" Then Return Encoding.UTF8.GetBytes(RegistrationList())
         End Select
         Return Nothing
+    End Function
+
+    '* "name/1": the first file 1.* in the gallery folder's folder name *'
+    Private Function GalleryPicture(ByVal picture As String) As Byte()
+        Dim folder As String = Path.Combine(galleryFolder, Path.GetDirectoryName(picture))
+        If Not Directory.Exists(folder) Then Return Nothing
+        Dim files As String() = Directory.GetFiles(folder, Path.GetFileName(picture) & ".*")
+        If files.Length = 0 Then Return Nothing
+        Return File.ReadAllBytes(files(0))
     End Function
 
     '* Users file: name, password, group code *'
