@@ -1,32 +1,25 @@
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-#Region " Variables "
-
-    Dim FirstRowOffset As String
-    Dim SecondRowOffset As String
-    Dim ThirdRowOffset As String
-#End Region
-
 #Region " Sub's "
 
     Public Sub PopulateListView(ByVal LoadPath As String)
         Dim bin As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
         ListView1.Items.Clear()
 
-        bin.StreamPosition = CULng(CStr(CDbl(_baseOffset) + CDec(CDbl(FirstRowOffset) + 52)))
+        bin.StreamPosition = CULng(CStr(CDbl(_baseOffset) + CDec(CDbl(ListThreeValue00) + 52)))
         ListView1.Items.Add(DecodeLiteral(""))
         ListView1.Items(0).SubItems.Add(CStr(CInt(bin.Reader.ReadUInt16())))
         ListView1.Items(0).SubItems.Add(bin.Reader.ReadString(50))
         ListView1.Items(0).SubItems.Add(DecodeLiteral(""))
 
-        bin.StreamPosition = CULng(CStr(CDbl(_baseOffset) + CDec(CDbl(SecondRowOffset) + 52)))
+        bin.StreamPosition = CULng(CStr(CDbl(_baseOffset) + CDec(CDbl(ListThreeValue01) + 52)))
         ListView1.Items.Add(DecodeLiteral(""))
         ListView1.Items(1).SubItems.Add(CStr(CInt(bin.Reader.ReadUInt16())))
         ListView1.Items(1).SubItems.Add(bin.Reader.ReadString(50))
         ListView1.Items(1).SubItems.Add(DecodeLiteral(""))
 
-        bin.StreamPosition = CULng(CStr(CDbl(_baseOffset) + CDec(CDbl(ThirdRowOffset) + 52)))
+        bin.StreamPosition = CULng(CStr(CDbl(_baseOffset) + CDec(CDbl(ListThreeValue02) + 52)))
         ListView1.Items.Add(DecodeLiteral(""))
         ListView1.Items(2).SubItems.Add(CStr(CInt(bin.Reader.ReadUInt16())))
         ListView1.Items(2).SubItems.Add(bin.Reader.ReadString(50))

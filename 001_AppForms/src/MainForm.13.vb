@@ -46,6 +46,7 @@ Partial Public Class MainForm
             End If
             index += 1
         Loop While index <= 49
+        dataFile.CloseStream()
     End Sub
     ''' <summary>
     ''' Gives all ten combo boxes the same items in the same order: primary, secondary, tertiary,
@@ -104,18 +105,17 @@ Partial Public Class MainForm
             GetModeCombo().Items.Add(GetTertiaryList().Items.Item(index).SubItems.Item(2).Text)
         Next
 
-        ' The recent list takes its name from column 1, while the other lists use column 2.
         For index = 0 To GetRecentList().Items.Count - 1
-            GetTertiaryCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(1).Text)
-            GetSecondaryCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(1).Text)
-            GetComboBox03().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(1).Text)
-            GetComboBox02().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(1).Text)
-            GetComboBox01().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(1).Text)
-            GetViewCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(1).Text)
-            GetGroupCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(1).Text)
-            GetSortCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(1).Text)
-            GetFilterCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(1).Text)
-            GetModeCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(1).Text)
+            GetTertiaryCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(2).Text)
+            GetSecondaryCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(2).Text)
+            GetComboBox03().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(2).Text)
+            GetComboBox02().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(2).Text)
+            GetComboBox01().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(2).Text)
+            GetViewCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(2).Text)
+            GetGroupCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(2).Text)
+            GetSortCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(2).Text)
+            GetFilterCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(2).Text)
+            GetModeCombo().Items.Add(GetRecentList().Items.Item(index).SubItems.Item(2).Text)
         Next
         For index = 0 To GetFavoritesList().Items.Count - 1
             GetTertiaryCombo().Items.Add(GetFavoritesList().Items.Item(index).SubItems.Item(2).Text)

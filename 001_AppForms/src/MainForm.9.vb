@@ -1,37 +1,6 @@
 Partial Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private _areaOffset01 As String
-    Private _areaOffset02 As String
-    Private _areaOffset03 As String
-    Private _areaOffset04 As String
-    Private _areaOffset05 As String
-    Private _areaOffset06 As String
-    Private _areaOffset07 As String
-    Private _areaOffset08 As String
-    Private _areaOffset09 As String
-    Private _areaOffset10 As String
-    Private _areaOffset11 As String
-    Private _areaOffset12 As String
-    Private _areaOffset13 As String
-    Private _areaOffset14 As String
-    Private _areaOffset15 As String
-    Private _areaOffset16 As String
-    Private _areaOffset17 As String
-    Private _areaOffset18 As String
-    Private _areaOffset19 As String
-    Private _areaOffset20 As String
-    Private _areaOffset21 As String
-    Private _areaOffset22 As String
-    Private _areaOffset23 As String
-    Private _areaOffset24 As String
-    Private _areaOffset25 As String
-    Private _areaOffset26 As String
-    Private _areaOffset27 As String
-    Private _areaOffset28 As String
-    Private _areaOffset29 As String
-    Private _areaOffset30 As String
-    Private _areaOffset31 As String
 
     Public Sub PopulateItems(ByVal value As String)
         'Get the address 
@@ -40,187 +9,187 @@ Partial Class MainForm
         ItemsListView.Items.Clear()
         '1 Area Value
 
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset01 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue00 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (2C):"))
         ItemsListView.Items(0).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(0).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(0).SubItems.Add(DecodeLiteral("Description:"))
         '2 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset02 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue01 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (30):"))
         ItemsListView.Items(1).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(1).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(1).SubItems.Add(DecodeLiteral("Description:"))
         '3 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset03 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue02 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (34):"))
         ItemsListView.Items(2).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(2).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(2).SubItems.Add(DecodeLiteral("Description:"))
         '4 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset04 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue03 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (68):"))
         ItemsListView.Items(3).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(3).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(3).SubItems.Add(DecodeLiteral("Description:"))
         '5 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset05 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue04 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (6C):"))
         ItemsListView.Items(4).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(4).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(4).SubItems.Add(DecodeLiteral("Description:"))
         '6 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset06 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue05 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (70):"))
         ItemsListView.Items(5).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(5).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(5).SubItems.Add(DecodeLiteral("Description:"))
         '7 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset07 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue06 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (74):"))
         ItemsListView.Items(6).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(6).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(6).SubItems.Add(DecodeLiteral("Description:"))
         '8 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset08 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue07 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (78):"))
         ItemsListView.Items(7).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(7).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(7).SubItems.Add(DecodeLiteral("Description:"))
         '9 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset09 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue08 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (7C):"))
         ItemsListView.Items(8).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(8).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(8).SubItems.Add(DecodeLiteral("Description:"))
         '10 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset10 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue09 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (80):"))
         ItemsListView.Items(9).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(9).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(9).SubItems.Add(DecodeLiteral("Description:"))
         '11 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset11 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue10 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (A8):"))
         ItemsListView.Items(10).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(10).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(10).SubItems.Add(DecodeLiteral("Description:"))
         '12 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset12 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue11 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (AC):"))
         ItemsListView.Items(11).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(11).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(11).SubItems.Add(DecodeLiteral("Description:"))
         '13 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset13 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue12 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (DC):"))
         ItemsListView.Items(12).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(12).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(12).SubItems.Add(DecodeLiteral("Description:"))
         '14 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset14 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue13 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (E0):"))
         ItemsListView.Items(13).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(13).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(13).SubItems.Add(DecodeLiteral("Description:"))
         '15 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset15 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue14 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (1B0):"))
         ItemsListView.Items(14).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(14).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(14).SubItems.Add(DecodeLiteral("Description:"))
         '16 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset16 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue15 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (1B4):"))
         ItemsListView.Items(15).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(15).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(15).SubItems.Add(DecodeLiteral("Description:"))
         '17 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset17 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue16 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (1B8):"))
         ItemsListView.Items(16).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(16).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(16).SubItems.Add(DecodeLiteral("Description:"))
         '18 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset18 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue17 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (1C8):"))
         ItemsListView.Items(17).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(17).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(17).SubItems.Add(DecodeLiteral("Description:"))
         '19 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset19 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue18 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (1D0):"))
         ItemsListView.Items(18).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(18).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(18).SubItems.Add(DecodeLiteral("Description:"))
         '20 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset20 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue19 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (1E0):"))
         ItemsListView.Items(19).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(19).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(19).SubItems.Add(DecodeLiteral("Description:"))
         '21 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset21 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue20 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (1E4):"))
         ItemsListView.Items(20).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(20).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(20).SubItems.Add(DecodeLiteral("Description:"))
         '22 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset22 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue21 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (1E8):"))
         ItemsListView.Items(21).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(21).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(21).SubItems.Add(DecodeLiteral("Description:"))
         '23 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset23 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue22 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (1EC):"))
         ItemsListView.Items(22).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(22).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(22).SubItems.Add(DecodeLiteral("Description:"))
         '24 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset24 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue23 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (1F0):"))
         ItemsListView.Items(23).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(23).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(23).SubItems.Add(DecodeLiteral("Description:"))
         '25 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset25 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue24 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (1F4):"))
         ItemsListView.Items(24).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(24).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(24).SubItems.Add(DecodeLiteral("Description:"))
         '26 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset26 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue25 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (1F8):"))
         ItemsListView.Items(25).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(25).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(25).SubItems.Add(DecodeLiteral("Description:"))
         '27 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset27 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue26 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (1FC):"))
         ItemsListView.Items(26).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(26).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(26).SubItems.Add(DecodeLiteral("Description:"))
         '28 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset28 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue27 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (200):"))
         ItemsListView.Items(27).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(27).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(27).SubItems.Add(DecodeLiteral("Description:"))
         '29 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset29 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue28 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (204):"))
         ItemsListView.Items(28).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(28).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(28).SubItems.Add(DecodeLiteral("Description:"))
         '30 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset30 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue29 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (208):"))
         ItemsListView.Items(29).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(29).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(29).SubItems.Add(DecodeLiteral("Description:"))
         '31 Area Value
-        Address.StreamPosition = CStr(_baseOffset + CDec(_areaOffset31 + 52))
+        Address.StreamPosition = CStr(_baseOffset + CDec(ListTwoValue30 + 52))
         ItemsListView.Items.Add(DecodeLiteral("Pre-Lock (20C):"))
         ItemsListView.Items(30).SubItems.Add(Address.Reader.ReadUInt16())
         ItemsListView.Items(30).SubItems.Add(Address.Reader.ReadString(&H32))
