@@ -12,7 +12,7 @@ Partial Public Class MainForm
     Dim ListOneValue43 As String
     Dim ListOneValue44 As String
     Dim _selectedValue As String
-    Private Sub OnCategoryChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCategoryChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         If GetCategoryList().SelectedItem = GetCategoryList().Items.Item(0) Then
             PopulateList(_filePath)
             GetSecondList().Visible = False

@@ -5,7 +5,7 @@ Partial Public Class MainForm
     Private Property IsSecondaryMode As Boolean
     Private Property IsPrimaryMode As Boolean
 
-    Private Sub OnLoadPrimaryClick(sender As Object, e As EventArgs)
+    Private Sub OnLoadPrimaryClick(sender As Object, e As EventArgs) Handles OpenToolStripMenuItem.Click
         _filePath = BrowseForFile()
         If Not _filePath = Nothing Then
             Dim patch As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
@@ -95,7 +95,7 @@ Partial Public Class MainForm
             Return Nothing
         End If
     End Function
-    Private Sub OnOpenDataClick(sender As Object, e As EventArgs)
+    Private Sub OnOpenDataClick(sender As Object, e As EventArgs) Handles OpenSavedataPs3ToolStripMenuItem.Click
         _filePath = BrowseForDataFile()
         If Not _filePath = Nothing Then
             Dim patch As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
@@ -200,7 +200,7 @@ Partial Public Class MainForm
         patch.Writer.WriteText(_offsetB)
         patch.CloseStream()
     End Sub
-    Private Sub OnOpenSecondaryClick(sender As Object, e As EventArgs)
+    Private Sub OnOpenSecondaryClick(sender As Object, e As EventArgs) Handles button12.Click
         If IsPrimaryMode Then
             SecondaryPath = BrowseForSecondaryFile()
             If Not SecondaryPath = Nothing Then
