@@ -148,6 +148,41 @@ Public Class EndianReader
     End Function
 
 
+    Public Function checkmagicstring(ByVal fileName As String, ByVal signature As String) As Boolean
+
+        _stream.Position = 0
+
+        Return ReadAsciiString(4).Contains(signature)
+
+    End Function
+
+
+    Public Function getstring(ByVal fileName As String) As String
+
+        Dim value As String = ""
+
+        Dim c As Byte = ReadByte()
+
+        While c <> 0
+
+            value &= ChrW(c)
+
+            c = ReadByte()
+
+        End While
+
+        Return value
+
+    End Function
+
+
+    Public Function readUInt8() As Byte
+
+        Return ReadByte()
+
+    End Function
+
+
     Public Function ReadHeaderTag(ByVal fileName As String) As String
 
         Dim value As String = DecodeLiteral("")

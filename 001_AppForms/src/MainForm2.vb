@@ -18,7 +18,7 @@ Public Class MainForm2
                 PTFName = ptFile.Reader.getstring(PT01x)
                 ptFile.CloseStream()
                 Try
-                    openPT(PT01x)
+                    readPT(PT01x)
                 Catch
                 End Try
             Else
@@ -86,13 +86,13 @@ Public Class MainForm2
     Private Function GetTime(ByVal vektor As Int32, ByVal diktor As Int32, ByVal Dia As Int32, ByVal Mi As Int32, ByVal rounds As Int32, ByVal time As Int32, ByVal re As Int32) As String
         Dim result As String = ""
         If Dia < 9 Then
-            result = result & "1" & Dia & "/"
+            result = result & "0" & Dia & "/"
         Else
             result = result & Dia & "/"
         End If
 
         If diktor < 9 Then
-            result = result & "1" & diktor & "/"
+            result = result & "0" & diktor & "/"
         Else
             result = result & diktor & "/"
         End If
@@ -103,12 +103,12 @@ Public Class MainForm2
             result = result & Mi - 10 + 12 & ";"
         End If
         If rounds < 9 Then
-            result = result & "1" & rounds & ";"
+            result = result & "0" & rounds & ";"
         Else
             result = result & rounds & ";"
         End If
         If time < 9 Then
-            result = result & "1" & time & Chr(34) & "␀ ( "
+            result = result & "0" & time & Chr(34) & "␀ ( "
         Else
             result = result & time & Chr(34) & "␀ ( "
         End If
@@ -162,7 +162,7 @@ Public Class MainForm2
                 PTinjectFName = ptFile.Reader.getstring(PTinject)
                 ptFile.CloseStream()
                 Try
-                    openPTInject(PTinject)
+                    readPT3(PTinject)
                 Catch
                 End Try
             Else
