@@ -65,7 +65,7 @@ Public Class MainForm2Tests
             Try
                 For Each menu In {"Xbox360PTToolStripMenuItem_Click", "Xbox360PTToolStripMenuItem1_Click"}
                     Assert.Empty(ClickMenu(form, menu, path))
-                    Dim list = CType(form.Controls.Find(If(menu.EndsWith("1_Click"), "ListView2", "ListView1"), True)(0), ListView)
+                    Dim list = If(menu.EndsWith("1_Click"), form.ListView2, form.ListView1)
                     Assert.Equal(20, list.Items.Count)
                     Dim rows = list.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))).ToArray()
                     Assert.Equal("ID1|100y7|05/03/2013708;04""␀ ( MENS, LW", rows(0))
@@ -85,8 +85,8 @@ Public Class MainForm2Tests
             Try
                 Assert.Equal({"Error"}, ClickMenu(form, "Xbox360PTToolStripMenuItem_Click", path))
                 Assert.Equal({"Error"}, ClickMenu(form, "Xbox360PTToolStripMenuItem1_Click", path))
-                Assert.Empty(CType(form.Controls.Find("ListView1", True)(0), ListView).Items)
-                Assert.Empty(CType(form.Controls.Find("ListView2", True)(0), ListView).Items)
+                Assert.Empty(form.ListView1.Items)
+                Assert.Empty(form.ListView2.Items)
             Finally
                 IO.File.Delete(path)
             End Try

@@ -180,13 +180,6 @@ Public Class EndianReader
     End Function
 
 
-    Public Function readUInt8() As Byte
-
-        Return ReadByte()
-
-    End Function
-
-
     Public Function ReadHeaderTag(ByVal fileName As String) As String
 
         Dim value As String = DecodeLiteral("")
