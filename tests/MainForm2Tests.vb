@@ -59,6 +59,18 @@ Public Class MainForm2Tests
     End Function
 
     <Fact>
+    Public Sub MainWindowMenuOpensThePTWindow()
+        Dim main As New App.Forms.MainForm()
+        Try
+            main.PTWindowToolStripMenuItem.PerformClick()
+            Assert.True(Application.OpenForms.OfType(Of App.Forms.MainForm2)().Single().Visible)
+        Finally
+            Application.OpenForms.OfType(Of App.Forms.MainForm2)().ToList().ForEach(Sub(f) f.Close())
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BothXbox360MenusListTheSlotsOfAPTFile()
         Dim path = WritePT("V.01")
         Using form As New App.Forms.MainForm2()

@@ -376,4 +376,8 @@ Partial Public Class MainForm
     Private settingText199 As String
     Private selectedFolder3 As String
 
+    Private Sub PTWindowToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PTWindowToolStripMenuItem.Click
+        MainForm2.Show()
+    End Sub
+
 End Class
