@@ -396,20 +396,21 @@ Partial Public Class MainForm
                         create_a.SwapEndian()
 
                         create_a.StreamPosition = CULng(CStr(CDbl(_baseOffset) + CDec(_offsetStep) + 52))
-                        create_a.Writer.Write(CShort(_slotIndex))
+                        create_a.Writer.WriteInt16(CShort(_slotIndex))
                         create_a.StreamPosition = CULng(CStr(CDbl(_baseOffset) + CDec(_offsetStep) + 266))
-                        create_a.Writer.Write(CShort(CDec(1000 + _slotIndex)))
-                        create_a.Writer.Write(CShort(CDec(1000 + _slotIndex)))
+                        create_a.Writer.WriteInt16(CShort(CDec(1000 + _slotIndex)))
+                        create_a.Writer.WriteInt16(CShort(CDec(1000 + _slotIndex)))
                         create_a.CloseStream()
                         ComputeNewChecksums(_filePath)
                         UpdateBaseChecksum(_filePath)
                     End If
 
+                    Dim MyPmTmp As String = _slotIndex
                     If _slotIndex <= 9 Then
-                        _slotIndex = "0" & _slotIndex
+                        MyPmTmp = "0" & _slotIndex
                     End If
 
-                    Dim x As String = _filePath.Replace("save_num", "_00_0") & _slotIndex & ".dat"
+                    Dim x As String = _filePath.Replace("save_num", "_00_0") & MyPmTmp & ".dat"
 
                     If Not File.Exists(x) Then
 

@@ -243,11 +243,12 @@ Partial Public Class MainForm
         Try
 
             Dim tmpbr As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
+            Dim MyPmTmp As String = _slotIndex
             If _slotIndex <= 9 Then
-                _slotIndex = DecodeLiteral("1") & _slotIndex
+                MyPmTmp = DecodeLiteral("1") & _slotIndex
             End If
-            _outputPath = _filePath.Replace(DecodeLiteral(""), DecodeLiteral("")) & _slotIndex & DecodeLiteral("")
-            If Not _slotIndex = DecodeLiteral("") AndAlso File.Exists(_outputPath) Then
+            _outputPath = _filePath.Replace(DecodeLiteral(""), DecodeLiteral("")) & MyPmTmp & DecodeLiteral("")
+            If Not MyPmTmp = DecodeLiteral("") AndAlso File.Exists(_outputPath) Then
                 tmpbr.StreamPosition = _baseOffset + CDec(_offsetStep) 'offset
                 Dim zabe() As Byte = tmpbr.Reader.ReadBytes(1808) 'size
                 tmpbr.CloseStream()
