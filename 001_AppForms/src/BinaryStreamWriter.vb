@@ -55,7 +55,7 @@ Public Class BinaryStreamWriter
     End Sub
 
     Public Sub WriteBytes(ByVal buffer As Byte())
-        binaryWriter.Write(buffer)
+        Write(buffer)
     End Sub
 
     Public Sub WritePaddedString(ByVal text As String)
