@@ -353,7 +353,7 @@ Partial Public Class MainForm
 
     End Function
 
-    Private Sub ImportSelectedFile(o As Object, e As EventArgs)
+    Private Sub ImportSelectedFile(o As Object, e As EventArgs) Handles Button18.Click
 
         Try
 

@@ -7,7 +7,7 @@ Partial Public Class MainForm
 
 #Region " Functions "
 
-    Private Sub OnItemSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnItemSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listView5.SelectedIndexChanged
         If GetListView32().Items(0).Selected Then
             _offsetStep = Value01
             _slotIndex = 0
@@ -317,7 +317,7 @@ Partial Public Class MainForm
             End If
         End If
     End Sub
-    Private Sub CaptureSelectedValues(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CaptureSelectedValues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listView4.SelectedIndexChanged
         _patchCountText = 0
         If GetListView4().Items(0).Selected Then
             _patchCountText = Value01
@@ -471,7 +471,7 @@ Partial Public Class MainForm
             _fileSuffix = 49
         End If
     End Sub
-    Private Sub OnApplyClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnApplyClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         If IsPrimaryMode = True Then
             WriteSaveFile()
         ElseIf IsSecondaryMode = True Then

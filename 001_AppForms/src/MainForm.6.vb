@@ -239,7 +239,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub ExtractSelectedEntry(ByVal s As Object, ByVal e As System.EventArgs)
+    Private Sub ExtractSelectedEntry(ByVal s As Object, ByVal e As System.EventArgs) Handles button11.Click
         Try
 
             Dim tmpbr As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
