@@ -23,7 +23,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnSelectFirstFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSelectFirstFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
         firstFilePath = ShowFirstFileDialog()
         If Not (firstFilePath = Nothing) Then
             LoadEntries2(firstFilePath)
@@ -33,7 +33,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnSelectSecondFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSelectSecondFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         secondFilePath = ShowSecondFileDialog()
         If Not (secondFilePath = Nothing) Then
             Dim sourcealign As String
@@ -49,13 +49,13 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnFirstModeChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFirstModeChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton8.CheckedChanged
         If GetRadioButton1().Checked Then
             GetLabel6().Text = DecodeLiteral("RosterSelect")
         End If
     End Sub
 
-    Private Sub OnSecondModeChecked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSecondModeChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton9.CheckedChanged
         If GetRadioButton2().Checked Then
             GetLabel6().Text = DecodeLiteral("RosterSelect")
         End If
@@ -87,7 +87,7 @@ Partial Public Class MainForm
         End If
     End Function
 
-    Private Sub OnListItemsSelected(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnListItemsSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListView9.SelectedIndexChanged
         For index As Integer = 0 To 49
             If GetListView1().Items(index).Selected Then
                 selectedIndex = GetListView1().Items(index).Index
@@ -101,7 +101,7 @@ Partial Public Class MainForm
     End Sub
 #End Region
 #Region "Replace Asset Routines"
-    Private Sub OnPatchClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnPatchClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         If firstFilePath = Nothing Then
             MsgBox(DecodeLiteral("Utilities_CustomRosterBackgrounds_MSG5"))
             Exit Sub

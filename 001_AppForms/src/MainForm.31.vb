@@ -103,6 +103,7 @@ Partial Public Class MainForm
                 End If
             Else
                 MsgBox("Aucune sauvegarde effectué...")
+                Exit Sub
             End If
 
 
@@ -203,7 +204,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub HandleSlotAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleSlotAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
 
 
         If IsPrimaryMode Then
@@ -222,7 +223,7 @@ Partial Public Class MainForm
             MyPmTmp = DecodeLiteral("1") & _slotIndex
         End If
 
-        Dim PathPmInput As String = _filePath.Replace("\Export", "") & MyPmTmp & "\"
+        Dim PathPmInput As String = _filePath.Replace("\Export", "") & MyPmTmp
 
         If File.Exists(PathPmInput) Then
 
@@ -283,7 +284,7 @@ Partial Public Class MainForm
 
     Private Sub ImportSlot()
 
-        Dim PathPmInput As String = _filePath.Replace("\Export", "") & "\"
+        Dim PathPmInput As String = _filePath.Replace("\Export", "")
 
         If File.Exists(PathPmInput) Then
 
@@ -357,7 +358,7 @@ Partial Public Class MainForm
         Return Nothing
     End Function
 
-    Private Sub ImportPage(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ImportPage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button5.Click
 
         selectedFile = PickFile()
 
@@ -404,9 +405,11 @@ Partial Public Class MainForm
 
                 If number003 <= 9 Then
                     SuffixeOutput = DecodeLiteral("1") & number003
+                Else
+                    SuffixeOutput = number003
                 End If
 
-                Dim dir2Out As String = _filePath.Replace("\Export", "") & SuffixeOutput & "\"
+                Dim dir2Out As String = _filePath.Replace("\Export", "") & SuffixeOutput
                 Dim PmOutvar As String = selectedFile
 
                 If File.Exists(PmOutvar) Then
@@ -430,7 +433,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub UpdateSelectedPage(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateSelectedPage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listView3.SelectedIndexChanged
         Dim I As Integer = 0
 
         While Not GetListView3().Items.Item(I).Selected
@@ -440,7 +443,7 @@ Partial Public Class MainForm
         number003 = I
     End Sub
 
-    Private Sub UpdateSelectedSlot(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpdateSelectedSlot(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listView6.SelectedIndexChanged
         Dim I As Integer = 0
 
         While Not GetListView2().Items.Item(I).Selected
@@ -474,7 +477,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub BrowseAndLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BrowseAndLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button6.Click
         selectedFile = PickLoadFile()
         If selectedFile <> Nothing Then
             FillSlotList(selectedFile, GetListView2())
@@ -530,7 +533,7 @@ Partial Public Class MainForm
     End Function
 
 
-    Private Sub ExportSlot(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExportSlot(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button7.Click
         If MsgBox("Importer: Slot " & GetListView2().SelectedItems(0).Index & " -> " & GetListView3().SelectedItems(0).Index, vbQuestion & vbYesNo, "File choisi!") = MsgBoxResult.Yes Then
 
             If selectedFile <> Nothing Then

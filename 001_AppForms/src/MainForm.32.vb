@@ -105,7 +105,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnItemSelected(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnItemSelected(ByVal sender As Object, ByVal e As EventArgs) Handles ListView12.SelectedIndexChanged
         Dim index As Integer = 0
         If ListView12.Items.Count = 0 Then Return
         While Not ListView12.Items(index).Selected
@@ -120,7 +120,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnSelectSource(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectSource(ByVal sender As Object, ByVal e As EventArgs) Handles Button22.Click
         selectedFile2 = PickLoadFile()
         If selectedFile2 <> Nothing Then
             FillSlotList(selectedFile2, ListView12)
@@ -130,7 +130,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnSelectTarget(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectTarget(ByVal sender As Object, ByVal e As EventArgs) Handles Button21.Click
         settingText199 = PickFile() : Dim fileName As String
         If settingText199 <> Nothing Then
             fileName = IO.Path.GetFileName(settingText199)
@@ -145,7 +145,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnApplyClick2(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnApplyClick2(ByVal sender As Object, ByVal e As EventArgs) Handles Button20.Click
         If selectedFile2 = Nothing Then MsgBox(DecodeLiteral("")) : Return
         If settingText199 = Nothing Then MsgBox(DecodeLiteral("")) : Return
         If GetRadioButton5.Checked Then
@@ -218,11 +218,11 @@ Partial Public Class MainForm
 
     End Function
 
-    Private Sub OnModeOneChecked(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnModeOneChecked(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButton13.CheckedChanged
         If GetRadioButton5.Checked Then Label70.Text = DecodeLiteral("")
     End Sub
 
-    Private Sub OnModeTwoChecked(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnModeTwoChecked(ByVal sender As Object, ByVal e As EventArgs) Handles RadioButton12.CheckedChanged
         If RadioButton12.Checked Then Label70.Text = DecodeLiteral("")
     End Sub
 
