@@ -1,0 +1,199 @@
+Imports App.Forms
+
+''' <summary>Roster copy between a slot file and a save (MainForm.29-31) and the record file's list and conversion (MainForm.31-32).</summary>
+Public Class RosterRecordTests
+
+    Private Const SlotSize As Long = 62179352
+    Private Const RecordSize As Long = 626760
+
+    ''' <summary>LoadEntries2 lists the 50 slots: twelve spaces mark an empty slot, else the slot's number byte and name.</summary>
+    <Fact>
+    Public Sub LoadEntries2ListsTheFiftySlots()
+        WithForm(Sub(form, dir, boxes)
+                     Dim slots = Sparse(dir, "slots", 50 * SlotSize)
+                     Poke(slots, 0, Text.Encoding.ASCII.GetBytes(New String(" "c, 12)))
+                     Poke(slots, 3 * SlotSize, Text.Encoding.ASCII.GetBytes(New String(" "c, 12)))
+                     Poke(slots, SlotSize + 1353736, New Byte() {7})
+                     Poke(slots, SlotSize + 1353737, Text.Encoding.Unicode.GetBytes("Roster"))
+                     SetField(form, "firstFilePath", slots)
+                     Run(form, "LoadEntries2", slots)
+                     Dim rows = form.GetListView1().Items
+                     Assert.Equal(50, rows.Count)
+                     Assert.Equal("7", rows(1).Text)
+                     Assert.StartsWith("Roster", rows(1).SubItems(1).Text)
+                     Assert.Equal("0", rows(2).Text)
+                     Assert.NotEqual("0", rows(0).Text)
+                     Assert.Equal(rows(0).Text, rows(3).Text)
+                     Assert.Equal(rows(0).SubItems(1).Text, rows(3).SubItems(1).Text)
+                 End Sub)
+    End Sub
+
+    ''' <summary>Mode 1 copies the chosen slot into the save: the image word-swapped around the save's hole, without the slot's 1984 extra bytes, and the total less their sum in its three places.</summary>
+    <Fact>
+    Public Sub PatchCopiesSlotIntoSave()
+        WithForm(Sub(form, dir, boxes)
+                     Dim slots = Sparse(dir, "slots", 2 * SlotSize)
+                     Dim save = Sparse(dir, "save", 1427352)
+                     Poke(slots, SlotSize + 12, New Byte() {0, 1, &H86, &HA0})
+                     Poke(slots, SlotSize + 755572, New Byte() {1, 2, 3, 4})
+                     Poke(slots, SlotSize + 1355000, New Byte() {5})
+                     Poke(slots, SlotSize + 1356840, New Byte() {9})
+                     SetField(form, "firstFilePath", slots)
+                     SetField(form, "secondFilePath", save)
+                     SetField(form, "selectedIndex", 1)
+                     form.GetRadioButton1().Checked = True
+                     Run(form, "OnPatchClick", Nothing, EventArgs.Empty)
+                     Dim bytes = File.ReadAllBytes(save)
+                     Assert.Equal(New Byte() {2, 1, 4, 3}, bytes.Skip(825204).Take(4).ToArray())
+                     Assert.Equal(9, bytes(1424488))
+                     For Each place In {53260, 1426208, 1427348}
+                         Assert.Equal(New Byte() {0, 1, &H86, &H9B}, bytes.Skip(place).Take(4).ToArray())
+                     Next
+                     Assert.Equal(2, boxes.Count)
+                 End Sub)
+    End Sub
+
+    ''' <summary>Mode 2 copies the save into the slot with its ids and totals; a second copy onto the slot just written is refused and stops after its message.</summary>
+    <Fact>
+    Public Sub PatchCopiesSaveIntoSlotOnce()
+        WithForm(Sub(form, dir, boxes)
+                     Dim slots = Sparse(dir, "slots", 50 * SlotSize)
+                     Dim save = Sparse(dir, "save", 1427352)
+                     Poke(save, 53260, New Byte() {0, 1, &H86, &HA0})
+                     Poke(save, 825204, New Byte() {2, 1, 4, 3})
+                     Poke(save, 1424220, New Byte() {0, &HFE, 3, &HE8})
+                     Poke(save, 1426222, New Byte() {7})
+                     Dim before = File.ReadAllBytes(save)
+                     SetField(form, "firstFilePath", slots)
+                     SetField(form, "secondFilePath", save)
+                     SetField(form, "selectedIndex", 2)
+                     form.GetRadioButton2().Checked = True
+                     Run(form, "OnPatchClick", Nothing, EventArgs.Empty)
+                     Dim slot = Peek(slots, 2 * SlotSize, 1359704)
+                     Assert.Equal(New Byte() {1, 2, 3, 4}, slot.Skip(755572).Take(4).ToArray())
+                     Assert.Equal(New Byte() {&HF, &HA1, &HF, &HAB, &HF, &HC9, &HF, &HDD}, slot.Skip(1353938).Take(8).ToArray())
+                     Assert.Equal(New Byte() {2, &H27, 0, &HFF}, slot.Skip(1354588).Take(4).ToArray())
+                     Assert.Equal(7, slot(1358574))
+                     Dim total = 100000L - Sum(before, 1426212, 1136) - Sum(before, 1423570, 660) + Sum(slot, 1358564, 1136) + Sum(slot, 1353938, 660)
+                     For Each place In {12, 1358560, 1359700}
+                         Assert.Equal(BitConverter.GetBytes(CUInt(total)).Reverse().ToArray(), slot.Skip(place).Take(4).ToArray())
+                     Next
+                     Assert.Equal(2, boxes.Count)
+                     Poke(slots, 2 * SlotSize + 755572, New Byte() {0, 0, 0, 0})
+                     Run(form, "OnPatchClick", Nothing, EventArgs.Empty)
+                     Assert.Equal(3, boxes.Count)
+                     Assert.Equal(New Byte() {0, 0, 0, 0}, Peek(slots, 2 * SlotSize + 755572, 4))
+                 End Sub)
+    End Sub
+
+    ''' <summary>FillSlotList lists the record file's 50 records: a non-zero word at +4 marks a used record, named from +72.</summary>
+    <Fact>
+    Public Sub FillSlotListListsTheFiftyRecords()
+        WithForm(Sub(form, dir, boxes)
+                     Dim records = Sparse(dir, "records", 50 * RecordSize)
+                     Poke(records, 4, New Byte() {1})
+                     Poke(records, 72, Text.Encoding.ASCII.GetBytes("FIRST"))
+                     Poke(records, 49 * RecordSize + 4, New Byte() {0, 0, 0, 1})
+                     Poke(records, 49 * RecordSize + 72, Text.Encoding.ASCII.GetBytes("LAST"))
+                     Run(form, "FillSlotList", records, form.GetListView2())
+                     Dim rows = form.GetListView2().Items
+                     Assert.Equal(50, rows.Count)
+                     Assert.Equal("0", rows(0).Text)
+                     Assert.StartsWith("FIRST", rows(0).SubItems(1).Text)
+                     Assert.Equal("49", rows(49).Text)
+                     Assert.StartsWith("LAST", rows(49).SubItems(1).Text)
+                     Assert.NotEqual("1", rows(1).Text)
+                 End Sub)
+    End Sub
+
+    ''' <summary>Mode one copies a record into the single file word-swapped; mode two brings it back unchanged into another record.</summary>
+    <Fact>
+    Public Sub ConvertRecordRoundTrips()
+        WithForm(Sub(form, dir, boxes)
+                     Dim records = Sparse(dir, "records", 50 * RecordSize)
+                     Dim lone = Sparse(dir, "single", 53248 + RecordSize)
+                     Poke(records, RecordSize + 100, New Byte() {&HAA, &HBB})
+                     Poke(records, RecordSize + 2052, New Byte() {1, 2})
+                     Poke(records, RecordSize + 487430, New Byte() {3, 4, 5, 6})
+                     SetField(form, "selectedFile2", records)
+                     SetField(form, "settingText199", lone)
+                     SetField(form, "number005", 1)
+                     form.GetRadioButton5().Checked = True
+                     Run(form, "OnApplyClick2", Nothing, EventArgs.Empty)
+                     Dim copy = Peek(lone, 53248, CInt(RecordSize))
+                     Assert.Equal(New Byte() {&HAA, &HBB}, copy.Skip(100).Take(2).ToArray())
+                     Assert.Equal(New Byte() {2, 1}, copy.Skip(2052).Take(2).ToArray())
+                     Assert.Equal(New Byte() {4, 3, 5, 6}, copy.Skip(487430).Take(4).ToArray())
+                     SetField(form, "number005", 2)
+                     form.RadioButton12.Checked = True
+                     Run(form, "OnApplyClick2", Nothing, EventArgs.Empty)
+                     Assert.Equal(Peek(records, RecordSize, CInt(RecordSize)), Peek(records, 2 * RecordSize, CInt(RecordSize)))
+                     Assert.Equal(50, form.ListView12.Items.Count)
+                     Assert.Equal(2, boxes.Count)
+                 End Sub)
+    End Sub
+
+    ''' <summary>Runs a test on a new MainForm in a temporary folder, answering Yes to each message box and counting them.</summary>
+    Private Shared Sub WithForm(ByVal test As Action(Of MainForm, String, List(Of String)))
+        Dim boxes As New List(Of String)
+        Dim boxCloser As New Timer With {.Interval = 50}
+        AddHandler boxCloser.Tick, Sub()
+                                       For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                           boxes.Add(box.Text)
+                                           box.DialogResult = DialogResult.Yes
+                                       Next
+                                   End Sub
+        Dim dir = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(dir)
+        Dim form As New MainForm()
+        Try
+            boxCloser.Start()
+            test(form, dir, boxes)
+        Finally
+            boxCloser.Dispose()
+            form.Dispose()
+            Directory.Delete(dir, True)
+        End Try
+    End Sub
+
+    Private Shared Function Sparse(ByVal dir As String, ByVal name As String, ByVal length As Long) As String
+        Dim file = Path.Combine(dir, name)
+        Using stream As New FileStream(file, FileMode.Create)
+            stream.SetLength(length)
+        End Using
+        Return file
+    End Function
+
+    Private Shared Sub Poke(ByVal file As String, ByVal position As Long, ByVal bytes As Byte())
+        Using stream As New FileStream(file, FileMode.Open)
+            stream.Position = position
+            stream.Write(bytes, 0, bytes.Length)
+        End Using
+    End Sub
+
+    Private Shared Function Peek(ByVal file As String, ByVal position As Long, ByVal count As Integer) As Byte()
+        Dim bytes(count - 1) As Byte
+        Using stream As New FileStream(file, FileMode.Open)
+            stream.Position = position
+            stream.Read(bytes, 0, count)
+        End Using
+        Return bytes
+    End Function
+
+    Private Shared Function Sum(ByVal bytes As Byte(), ByVal position As Integer, ByVal count As Integer) As Long
+        Return bytes.Skip(position).Take(count).Sum(Function(b) CLng(b))
+    End Function
+
+    Private Shared Sub SetField(ByVal form As MainForm, ByVal name As String, ByVal value As Object)
+        GetType(MainForm).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, value)
+    End Sub
+
+    Private Shared Function Run(ByVal form As MainForm, ByVal name As String, ByVal ParamArray args As Object()) As Object
+        Try
+            Return GetType(MainForm).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(form, args)
+        Catch ex As Reflection.TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+End Class
