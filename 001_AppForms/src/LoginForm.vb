@@ -4,6 +4,7 @@ Public Class LoginForm
     Private tempauthperson As Boolean
     Private emaildefault As Boolean
     Private fadeValue As Integer
+    Private pfc As New System.Drawing.Text.PrivateFontCollection
 
     Public Sub New()
         Loadup = False
@@ -22,7 +23,6 @@ Public Class LoginForm
         Me.Top = -108
 
         '* Set Text Font *'
-        Dim pfc As New System.Drawing.Text.PrivateFontCollection
         pfc.AddFontFile(Application.StartupPath + "\Font.ttf")
         Me.UserNLabel.Font = New System.Drawing.Font(pfc.Families(0), 10, FontStyle.Regular)
         Me.GroupLabel.Font = New System.Drawing.Font(pfc.Families(0), 10, FontStyle.Regular)
@@ -573,10 +573,9 @@ Public Class LoginForm
         data = line
 
         data = data.Replace("vŦɮ̼", "").Replace("8Ĭɣ̿", "").Replace("-", "")
-        data = data.Replace("", "").Replace("(ŭɰͮѮԣ", "")
-        data = data.Replace("", "").Replace("", "").Replace(":", "").TrimStart()
-        data = data.Replace("", "").Replace("", "")
-        data = data.Replace("'Ħȣ̿У", "").Replace("", "").Replace("", "").Replace("", "")
+        data = data.Replace("(ŭɰͮѮԣ", "")
+        data = data.Replace(":", "").TrimStart()
+        data = data.Replace("'Ħȣ̿У", "")
         data = data.Replace(" Ŀ", "").Replace("#", "").Replace(">Ľ", "=")
 
         reader.Close()

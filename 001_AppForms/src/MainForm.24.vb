@@ -2,9 +2,8 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     'MISC VARIABLES
-    Private _valueOffset As String
 
-    Private Sub WriteNumericValues(ByVal fileName As String)
+    Private Sub WriteNumericValues(ByVal sender As Object, ByVal e As EventArgs) Handles button4.Click
         Try
             Dim IF4File As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
 
@@ -15,15 +14,13 @@ Partial Public Class MainForm
                 If LastNaValue < 1 Then LastNaValue = 1
                 If LastNaValue > 255 Then LastNaValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset))
 
                 IF4File.Writer.WriteByte(CByte(LastNaValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -36,15 +33,13 @@ Partial Public Class MainForm
                 If LastHoValue < 1 Then LastHoValue = 1
                 If LastHoValue > 255 Then LastHoValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 1)
 
                 IF4File.Writer.WriteByte(CByte(LastHoValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -57,15 +52,13 @@ Partial Public Class MainForm
                 If LastFiValue < 1 Then LastFiValue = 1
                 If LastFiValue > 255 Then LastFiValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 2)
 
                 IF4File.Writer.WriteByte(CByte(LastFiValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -78,15 +71,13 @@ Partial Public Class MainForm
                 If LastSeValue < 1 Then LastSeValue = 1
                 If LastSeValue > 255 Then LastSeValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 3)
 
                 IF4File.Writer.WriteByte(CByte(LastSeValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -99,15 +90,13 @@ Partial Public Class MainForm
                 If LastJoValue < 1 Then LastJoValue = 1
                 If LastJoValue > 255 Then LastJoValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 4)
 
                 IF4File.Writer.WriteByte(CByte(LastJoValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -120,15 +109,13 @@ Partial Public Class MainForm
                 If LastLkValue < 1 Then LastLkValue = 1
                 If LastLkValue > 255 Then LastLkValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 5)
 
                 IF4File.Writer.WriteByte(CByte(LastLkValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -141,15 +128,13 @@ Partial Public Class MainForm
                 If LastLsValue < 1 Then LastLsValue = 1
                 If LastLsValue > 255 Then LastLsValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 6)
 
                 IF4File.Writer.WriteByte(CByte(LastLsValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -162,15 +147,13 @@ Partial Public Class MainForm
                 If LastLoValue < 1 Then LastLoValue = 1
                 If LastLoValue > 255 Then LastLoValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 7)
 
                 IF4File.Writer.WriteByte(CByte(LastLoValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -183,15 +166,13 @@ Partial Public Class MainForm
                 If LastNiValue < 1 Then LastNiValue = 1
                 If LastNiValue > 255 Then LastNiValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 8)
 
                 IF4File.Writer.WriteByte(CByte(LastNiValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -204,15 +185,13 @@ Partial Public Class MainForm
                 If LastTeValue < 1 Then LastTeValue = 1
                 If LastTeValue > 255 Then LastTeValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 9)
 
                 IF4File.Writer.WriteByte(CByte(LastTeValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -225,15 +204,13 @@ Partial Public Class MainForm
                 If LastElValue < 1 Then LastElValue = 1
                 If LastElValue > 255 Then LastElValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 10)
 
                 IF4File.Writer.WriteByte(CByte(LastElValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -246,15 +223,13 @@ Partial Public Class MainForm
                 If LastTwValue < 1 Then LastTwValue = 1
                 If LastTwValue > 255 Then LastTwValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 11)
 
                 IF4File.Writer.WriteByte(CByte(LastTwValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -267,15 +242,13 @@ Partial Public Class MainForm
                 If LastThValue < 1 Then LastThValue = 1
                 If LastThValue > 255 Then LastThValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 12)
 
                 IF4File.Writer.WriteByte(CByte(LastThValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -288,15 +261,13 @@ Partial Public Class MainForm
                 If LastFoValue < 1 Then LastFoValue = 1
                 If LastFoValue > 255 Then LastFoValue = 255
 
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
+                IF4File.Writer.Position = CLng(CDec(_baseOffset) + CDec(_entryOffset) + 13)
 
                 IF4File.Writer.WriteByte(CByte(LastFoValue))
 
                 With IF4File.Writer
                     .Position += 13
                 End With
-
-                IF4File.Writer.Position = CLng(_baseOffset + _valueOffset)
 
                 IF4File.Writer.WriteByte(&HFF)
 
@@ -309,193 +280,193 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub SyncChannel01TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel01TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown2.ValueChanged
 
         GetTrackBar01.Value = Convert.ToInt32(GetNumericUpDown01.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel01NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel01NumericFromTrack(sender As Object, e As EventArgs) Handles TrackBar15.Scroll
 
         GetNumericUpDown01.Value = GetTrackBar01.Value
 
     End Sub
 
-    Private Sub SyncChannel02TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel02TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown84.ValueChanged
 
         GetTrackBar02.Value = Convert.ToInt32(GetAmountBox12.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel02NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel02NumericFromTrack(sender As Object, e As EventArgs) Handles TrackBar16.Scroll
 
         GetAmountBox12.Value = GetTrackBar02.Value
 
     End Sub
 
 
-    Private Sub SyncChannel03TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel03TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown85.ValueChanged
 
         GetLevelTrackBar06.Value = Convert.ToInt32(GetAmountBox11.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel03NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel03NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar17.Scroll
 
         GetAmountBox11.Value = GetLevelTrackBar06.Value
 
     End Sub
 
-    Private Sub SyncChannel04TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel04TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown86.ValueChanged
 
         GetChannel04TrackBar.Value = Convert.ToInt32(GetAmountBox10.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel04NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel04NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar18.Scroll
 
         GetAmountBox10.Value = GetChannel04TrackBar.Value
 
     End Sub
 
-    Private Sub SyncChannel05TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel05TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown87.ValueChanged
 
         GetChannel05TrackBar.Value = Convert.ToInt32(GetAmountBox09.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel05NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel05NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar19.Scroll
 
         GetAmountBox09.Value = GetChannel05TrackBar.Value
 
     End Sub
 
 
-    Private Sub SyncChannel06TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel06TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown88.ValueChanged
 
         GetLevelTrackBar03.Value = Convert.ToInt32(GetAmountBox08.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel06NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel06NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar20.Scroll
 
         GetAmountBox08.Value = GetLevelTrackBar03.Value
 
     End Sub
 
-    Private Sub SyncChannel07TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel07TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown89.ValueChanged
 
         GetTrackBar08.Value = Convert.ToInt32(GetNumericUpDown02.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel07NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel07NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar21.Scroll
 
         GetNumericUpDown02.Value = GetTrackBar08.Value
 
     End Sub
 
-    Private Sub SyncChannel08TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel08TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown90.ValueChanged
 
         GetLevelTrackBar02.Value = Convert.ToInt32(GetAmountBox07.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel08NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel08NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar22.Scroll
 
         GetAmountBox07.Value = GetLevelTrackBar02.Value
 
     End Sub
 
 
-    Private Sub SyncChannel09TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel09TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown91.ValueChanged
 
         GetTrackBar07.Value = Convert.ToInt32(GetAmountBox06.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel09NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel09NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar23.Scroll
 
         GetAmountBox06.Value = GetTrackBar07.Value
 
     End Sub
 
-    Private Sub SyncChannel10TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel10TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown92.ValueChanged
 
         GetTrackBar06.Value = Convert.ToInt32(GetAmountBox05.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel10NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel10NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar24.Scroll
 
         GetAmountBox05.Value = GetTrackBar06.Value
 
     End Sub
 
-    Private Sub SyncChannel11TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel11TrackFromNumeric(sender As Object, e As EventArgs) Handles NumericUpDown82.ValueChanged
 
         GetChannel11TrackBar.Value = Convert.ToInt32(GetAmountBox04.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel11NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel11NumericFromTrack(sender As Object, e As EventArgs) Handles TrackBar25.Scroll
 
         GetAmountBox04.Value = GetChannel11TrackBar.Value
 
     End Sub
 
-    Private Sub SyncChannel12TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel12TrackFromNumeric(sender As Object, e As EventArgs) Handles NumericUpDown83.ValueChanged
 
         GetChannel12TrackBar.Value = Convert.ToInt32(GetChannel12UpDown.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel12NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel12NumericFromTrack(sender As Object, e As EventArgs) Handles TrackBar26.Scroll
 
         GetChannel12UpDown.Value = GetChannel12TrackBar.Value
 
     End Sub
 
 
-    Private Sub SyncChannel13TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel13TrackFromNumeric(sender As Object, e As EventArgs) Handles NumericUpDown93.ValueChanged
 
         GetTrackBar04.Value = Convert.ToInt32(GetChannel13UpDown.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel13NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel13NumericFromTrack(sender As Object, e As EventArgs) Handles TrackBar27.Scroll
 
         GetChannel13UpDown.Value = GetTrackBar04.Value
 
     End Sub
 
-    Private Sub SyncChannel14TrackFromNumeric(sender As Object, e As EventArgs)
+    Private Sub SyncChannel14TrackFromNumeric(sender As Object, e As EventArgs) Handles numericUpDown3.ValueChanged
 
         GetTrackBar03.Value = Convert.ToInt32(GetChannel14UpDown.Value)
 
     End Sub
 
 
-    Private Sub SyncChannel14NumericFromTrack(sender As Object, e As EventArgs)
+    Private Sub SyncChannel14NumericFromTrack(sender As Object, e As EventArgs) Handles trackBar28.Scroll
 
         GetChannel14UpDown.Value = GetTrackBar03.Value
 
     End Sub
 
-    Private Sub CheckItemsByPreset(sender As Object, e As EventArgs)
+    Private Sub CheckItemsByPreset(sender As Object, e As EventArgs) Handles EnableCheck.CheckedChanged
 
         Dim iCount As Integer
         If GetPresetTextBox.Text = DecodeLiteral("") Then
@@ -528,7 +499,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub WriteDeviceClick(sender As Object, e As EventArgs)
+    Private Sub WriteDeviceClick(sender As Object, e As EventArgs) Handles Button19.Click
         Try
             If GetBlockRangeCheck.Checked Then
                 WriteBlockRange(_filePath)
@@ -595,7 +566,7 @@ Partial Public Class MainForm
                 IF4File.Writer.WriteSByte(1)
             End If
 
-            If GetSecureCheck.Checked Then
+            If GetCaseCheck.Checked Then
                 IF4File.StreamPosition = CULng(CStr(CDbl(_baseOffset) + Convert.ToDouble(CDec(ListFourValue11)) + 264.0))
                 IF4File.Writer.WriteSByte(1)
             End If
