@@ -2257,6 +2257,7 @@ Partial Public Class MainForm
         Me.Button8.Name = "Button8"
         Me.Button8.Size = New System.Drawing.Size(100, 25)
         Me.Button8.Text = "Apply"
+        Me.Button8.Enabled = False
         Me.Button8.TabIndex = 4
         '
         'GroupBox12
