@@ -140,7 +140,9 @@ Public Class ImageJobsTests
             form.radioButton5.Checked = True
             Assert.True(form.groupBox6.Visible And form.groupBox7.Visible)
             Assert.False(form.GroupBox3.Visible Or form.GroupBox4.Visible Or form.Button8.Enabled)
-            form.GetListView32().Items.Add("slot")
+            For k = 0 To 49
+                form.GetListView32().Items.Add(CStr(k)).SubItems.Add("slot")
+            Next
             form.radioButton7.PerformClick()
             Assert.True(form.GroupBox4.Visible And form.Button13.Enabled)
             Assert.False(form.GroupBox3.Visible Or form.groupBox6.Visible Or form.Button8.Enabled)
