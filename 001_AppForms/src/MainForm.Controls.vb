@@ -7,6 +7,9 @@ Partial Public Class MainForm
     Friend WithEvents EnableCheck As System.Windows.Forms.CheckBox
     Friend WithEvents CheckJ As System.Windows.Forms.CheckBox
     Friend WithEvents PTWindowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FolderBrowseButton As System.Windows.Forms.Button
+    Friend WithEvents DataFolderBrowseButton As System.Windows.Forms.Button
+    Friend WithEvents ImageImportButton As System.Windows.Forms.Button
 
     ' The names under which the pieces reach the form's controls (several names, one control).
     Friend Function GetPaddingUpDown() As NumericUpDown

@@ -6,6 +6,9 @@ Partial Public Class MainForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
+        Me.FolderBrowseButton = New System.Windows.Forms.Button()
+        Me.DataFolderBrowseButton = New System.Windows.Forms.Button()
+        Me.ImageImportButton = New System.Windows.Forms.Button()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.OpenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Panel1 = New System.Windows.Forms.Panel()
@@ -1501,6 +1504,7 @@ Partial Public Class MainForm
         Me.GroupBox4.Controls.Add(Me.groupBox15)
         Me.GroupBox4.Controls.Add(Me.groupBox16)
         Me.GroupBox4.Controls.Add(Me.groupBox17)
+        Me.GroupBox4.Controls.Add(Me.ImageImportButton)
         Me.GroupBox4.Location = New System.Drawing.Point(6, 410)
         Me.GroupBox4.Name = "GroupBox4"
         Me.GroupBox4.Size = New System.Drawing.Size(564, 266)
@@ -2633,6 +2637,27 @@ Partial Public Class MainForm
         Me.Button19.Text = "Button19"
         Me.Button19.TabIndex = 3
         '
+        'FolderBrowseButton
+        '
+        Me.FolderBrowseButton.Location = New System.Drawing.Point(218, 274)
+        Me.FolderBrowseButton.Name = "FolderBrowseButton"
+        Me.FolderBrowseButton.Size = New System.Drawing.Size(90, 25)
+        Me.FolderBrowseButton.Text = "Browse"
+        '
+        'DataFolderBrowseButton
+        '
+        Me.DataFolderBrowseButton.Location = New System.Drawing.Point(314, 274)
+        Me.DataFolderBrowseButton.Name = "DataFolderBrowseButton"
+        Me.DataFolderBrowseButton.Size = New System.Drawing.Size(90, 25)
+        Me.DataFolderBrowseButton.Text = "Browse data"
+        '
+        'ImageImportButton
+        '
+        Me.ImageImportButton.Location = New System.Drawing.Point(374, 20)
+        Me.ImageImportButton.Name = "ImageImportButton"
+        Me.ImageImportButton.Size = New System.Drawing.Size(100, 25)
+        Me.ImageImportButton.Text = "Import"
+        '
         'GroupBox27
         '
         Me.GroupBox27.Controls.Add(Me.listView8)
@@ -2640,6 +2665,8 @@ Partial Public Class MainForm
         Me.GroupBox27.Controls.Add(Me.checkBox29)
         Me.GroupBox27.Controls.Add(Me.button9)
         Me.GroupBox27.Controls.Add(Me.button10)
+        Me.GroupBox27.Controls.Add(Me.FolderBrowseButton)
+        Me.GroupBox27.Controls.Add(Me.DataFolderBrowseButton)
         Me.GroupBox27.Location = New System.Drawing.Point(6, 258)
         Me.GroupBox27.Name = "GroupBox27"
         Me.GroupBox27.Size = New System.Drawing.Size(418, 305)
@@ -4226,6 +4253,7 @@ Partial Public Class MainForm
         'galleryListView
         '
         Me.galleryListView.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.columnHeader26})
+        Me.galleryListView.Items.AddRange(New System.Windows.Forms.ListViewItem() {New System.Windows.Forms.ListViewItem("Background1"), New System.Windows.Forms.ListViewItem("Background2"), New System.Windows.Forms.ListViewItem("Background3")})
         Me.galleryListView.FullRowSelect = True
         Me.galleryListView.HideSelection = False
         Me.galleryListView.UseCompatibleStateImageBehavior = False
