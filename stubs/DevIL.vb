@@ -2,7 +2,6 @@
 ' no package serves here. It is not that wrapper: it hands the decoding of the .dds file to the
 ' native DevIL library (Debian's libdevil1c2, libIL.so.1) through P/Invoke and copies the pixels
 ' into a Bitmap.
-Imports System.Runtime.InteropServices
 
 Namespace Global.DevIL
 

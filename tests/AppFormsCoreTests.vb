@@ -1,5 +1,3 @@
-Imports App.Forms
-
 Public Class AppFormsCoreTests
 
     Private Shared Function TempFile(ByVal size As Integer) As String

@@ -1,5 +1,3 @@
-Imports App.Forms
-
 ''' <summary>MainForm.20-25: the brand table, the four meters, the description, the stat boost and the lock flags.</summary>
 Public Class BrandStatFlagsTests
 
@@ -92,7 +90,7 @@ Public Class BrandStatFlagsTests
                           form.brandListView.Items(3).Selected = True
                           Run(form, "OnSubmitClicked", form.brandListView, EventArgs.Empty)
                           Assert.Equal("Brand3", form.brandnameTextBox1.Text)
-                          Assert.Equal("5", GetField(form, "selectedCode"))
+                          Assert.Equal("5", GetMember(form, "selectedCode"))
                           Assert.Equal("63", form.logosize.Text)
                           Assert.True(form.checkBox3.Enabled)
                       End Sub)
@@ -129,7 +127,7 @@ Public Class BrandStatFlagsTests
         IO.File.WriteAllBytes(path, New Byte(2999) {})
         WithBoxCloser(Sub(form)
                           OpenDataFile(form, path)
-                          SetField(form, "_entryOffset", "1000")
+                          SetMember(form, "_entryOffset", "1000")
                           Dim bases = {form.Numv1, form.Numv2, form.Numv3, form.Numv4, form.Numv14}
                           Dim amounts = {form.numericUpDown2, form.numericUpDown84, form.numericUpDown85, form.numericUpDown86, form.numericUpDown3}
                           Dim values = {100, 20, 200, 50, 7}
@@ -150,9 +148,9 @@ Public Class BrandStatFlagsTests
 
     ''' <summary>The form's fields as the data file's open command sets them (MainForm.4: base offset 0).</summary>
     Private Shared Sub OpenDataFile(ByVal form As MainForm, ByVal path As String)
-        SetField(form, "_filePath", path)
-        SetField(form, "_baseOffset", "0")
-        GetType(MainForm).GetProperty("IsSecondaryMode", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, True)
+        SetMember(form, "_filePath", path)
+        SetMember(form, "_baseOffset", "0")
+        SetMember(form, "IsSecondaryMode", True)
     End Sub
 
     ''' <summary>Runs a test on a new MainForm, closing any message box it shows.</summary>
@@ -172,21 +170,5 @@ Public Class BrandStatFlagsTests
             form.Dispose()
         End Try
     End Sub
-
-    Private Shared Sub SetField(ByVal form As MainForm, ByVal name As String, ByVal value As Object)
-        GetType(MainForm).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, value)
-    End Sub
-
-    Private Shared Function GetField(ByVal form As MainForm, ByVal name As String) As Object
-        Return GetType(MainForm).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form)
-    End Function
-
-    Private Shared Function Run(ByVal form As MainForm, ByVal name As String, ByVal ParamArray args As Object()) As Object
-        Try
-            Return GetType(MainForm).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, args)
-        Catch ex As Reflection.TargetInvocationException
-            Throw ex.InnerException
-        End Try
-    End Function
 
 End Class

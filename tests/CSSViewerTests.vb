@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class CSSViewerTests
 
     ''' <summary>Writes an uncompressed 32-bit .dds texture of one colour, as the viewer's files are.</summary>

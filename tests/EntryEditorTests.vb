@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports App.Forms
-
 ''' <summary>Issue 11: an entry loaded into the editor, edited through the form's handlers and saved.</summary>
 Public Class EntryEditorTests
     Implements IDisposable
@@ -13,13 +10,6 @@ Public Class EntryEditorTests
     Public Sub Dispose() Implements IDisposable.Dispose
         App.Forms.My.MyProject.Forms.MainForm = Nothing
     End Sub
-
-    Private Shared Function Invoke(ByVal name As String, ByVal ParamArray args() As Object) As Object
-        Return GetType(MainForm).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Form, args)
-    End Function
-    Private Shared Function Field(ByVal name As String) As FieldInfo
-        Return GetType(MainForm).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic)
-    End Function
 
     Private Shared Function UpDowns() As NumericUpDown()
         Return {Form.Numv1, Form.Numv2, Form.Numv3, Form.Numv4, Form.Numv5, Form.Numv6, Form.Numv7,
@@ -42,7 +32,7 @@ Public Class EntryEditorTests
 
     <Fact>
     Public Sub ValuesRefuseZeroMoveTheirTrackBarsAndGiveTheRating()
-        Field("_filePath").SetValue(Form, "entry.sav")
+        SetMember(Form, "_filePath", "entry.sav")
         Dim boxes = UpDowns(), tracks = TrackBars()
         For i = 0 To 13
             boxes(i).Value = 5
@@ -76,7 +66,7 @@ Public Class EntryEditorTests
         Form.NumericUpDown1.Value = 182
         Assert.Equal("6", Form.Label18.Text.Substring(0, 1))
         Assert.Equal("0", Form.Label18.Text.Substring(2, 1))
-        Assert.Equal(3931, Field("_scaleRaw").GetValue(Form))
+        Assert.Equal(3931, GetMember(Form, "_scaleRaw"))
         Form.NumericUpDown1.Value = Form.NumericUpDown1.Maximum
         Assert.Equal(218D, Form.NumericUpDown1.Value)
         Assert.Equal("7", Form.Label18.Text.Substring(0, 1))
@@ -92,12 +82,12 @@ Public Class EntryEditorTests
         Dim boxes = SelectionBoxes()
         For i = 0 To 6
             boxes(i).SelectedIndex = 2
-            Assert.Equal(7, Field(CodeFields(i)).GetValue(Form))
+            Assert.Equal(7, GetMember(Form, CodeFields(i)))
             boxes(i).SelectedIndex = 9
-            Assert.Equal(24, Field(CodeFields(i)).GetValue(Form))
-            Field(CodeFields(i)).SetValue(Form, 11)
+            Assert.Equal(24, GetMember(Form, CodeFields(i)))
+            SetMember(Form, CodeFields(i), 11)
         Next
-        Invoke("RestoreSelections")
+        Run(Form, "RestoreSelections")
         For i = 0 To 6
             Assert.Equal(4, boxes(i).SelectedIndex)
         Next
@@ -139,11 +129,11 @@ Public Class EntryEditorTests
         Next
         Form.ComboBoxBrand.SelectedIndex = 5                ' the two combos of .21: team 5, mode 5 (its fifth item)
         Form.ComboBoxUbrand.SelectedIndex = 4
-        Field("_filePath").SetValue(Form, path)
-        Field("_baseOffset").SetValue(Form, "100")
-        Field("_entryOffset").SetValue(Form, "200")        ' as the list handlers set it from _selectedValue
+        SetMember(Form, "_filePath", path)
+        SetMember(Form, "_baseOffset", "100")
+        SetMember(Form, "_entryOffset", "200")        ' as the list handlers set it from _selectedValue
 
-        Invoke("PopulateControls", path)
+        Run(Form, "PopulateControls", path)
         Assert.Equal(CDec(23), Form.Numv14.Value)
         Assert.Equal(-5, Form.tBarBODY.Value)
         Assert.Equal("Alpha", Form.TBoxName1.Text)
@@ -162,7 +152,7 @@ Public Class EntryEditorTests
         Form.RadioButton1.Checked = True
         Form.CBoxslot1.SelectedIndex = 3
         Form.TBoxName1.Text = "Om"
-        Invoke("SaveSettings", path)
+        Run(Form, "SaveSettings", path)
 
         Dim saved = IO.File.ReadAllBytes(path)
         IO.File.Delete(path)

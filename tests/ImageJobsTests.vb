@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports App.Forms
-
 ''' <summary>The save editor's batch extraction, image export and import, panels and gallery
 ''' (MainForm.25-28, .29, .32), on files and folders the tests write.</summary>
 Public Class ImageJobsTests
@@ -241,23 +238,6 @@ Public Class ImageJobsTests
         Finally
             answerer.Dispose()
         End Try
-    End Sub
-
-    Private Shared Function Run(ByVal form As MainForm, ByVal name As String, ByVal ParamArray args As Object()) As Object
-        Try
-            Return GetType(MainForm).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, args)
-        Catch ex As TargetInvocationException
-            Throw ex.InnerException
-        End Try
-    End Function
-
-    Private Shared Sub SetMember(ByVal form As MainForm, ByVal name As String, ByVal value As Object)
-        Dim field = GetType(MainForm).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance)
-        If field IsNot Nothing Then
-            field.SetValue(form, value)
-        Else
-            GetType(MainForm).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(form, value)
-        End If
     End Sub
 
     ' A replacement file: ids and length as little-endian Int32 at 12, 16, 20; the payload from 128.

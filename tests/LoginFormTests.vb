@@ -75,12 +75,4 @@ Public Class LoginFormTests
         End Try
     End Sub
 
-    Private Shared Function Run(ByVal form As App.Forms.LoginForm, ByVal name As String, ByVal ParamArray args As Object()) As Object
-        Try
-            Return GetType(App.Forms.LoginForm).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, args)
-        Catch ex As Reflection.TargetInvocationException
-            Throw ex.InnerException
-        End Try
-    End Function
-
 End Class

@@ -1,5 +1,3 @@
-Imports App.Forms
-
 Public Class MainFormTests
 
     ''' <summary>The main window opens with its tab pages, the editor's lists and the menu item of the PT window.</summary>

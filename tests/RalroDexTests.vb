@@ -1,5 +1,3 @@
-Imports RalroDex
-
 Public Class RalroDexTests
 
     Private Shared Function Draw(c As Control) As Bitmap

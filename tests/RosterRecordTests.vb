@@ -1,5 +1,3 @@
-Imports App.Forms
-
 ''' <summary>Roster copy between a slot file and a save (MainForm.29-31) and the record file's list and conversion (MainForm.31-32).</summary>
 Public Class RosterRecordTests
 
@@ -15,7 +13,7 @@ Public Class RosterRecordTests
                      Poke(slots, 3 * SlotSize, Text.Encoding.ASCII.GetBytes(New String(" "c, 12)))
                      Poke(slots, SlotSize + 1353736, New Byte() {7})
                      Poke(slots, SlotSize + 1353737, Text.Encoding.Unicode.GetBytes("Roster"))
-                     SetField(form, "firstFilePath", slots)
+                     SetMember(form, "firstFilePath", slots)
                      Run(form, "LoadEntries2", slots)
                      Dim rows = form.GetListView1().Items
                      Assert.Equal(50, rows.Count)
@@ -38,9 +36,9 @@ Public Class RosterRecordTests
                      Poke(slots, SlotSize + 755572, New Byte() {1, 2, 3, 4})
                      Poke(slots, SlotSize + 1355000, New Byte() {5})
                      Poke(slots, SlotSize + 1356840, New Byte() {9})
-                     SetField(form, "firstFilePath", slots)
-                     SetField(form, "secondFilePath", save)
-                     SetField(form, "selectedIndex", 1)
+                     SetMember(form, "firstFilePath", slots)
+                     SetMember(form, "secondFilePath", save)
+                     SetMember(form, "selectedIndex", 1)
                      form.GetRadioButton1().Checked = True
                      Run(form, "OnPatchClick", Nothing, EventArgs.Empty)
                      Dim bytes = File.ReadAllBytes(save)
@@ -64,9 +62,9 @@ Public Class RosterRecordTests
                      Poke(save, 1424220, New Byte() {0, &HFE, 3, &HE8})
                      Poke(save, 1426222, New Byte() {7})
                      Dim before = File.ReadAllBytes(save)
-                     SetField(form, "firstFilePath", slots)
-                     SetField(form, "secondFilePath", save)
-                     SetField(form, "selectedIndex", 2)
+                     SetMember(form, "firstFilePath", slots)
+                     SetMember(form, "secondFilePath", save)
+                     SetMember(form, "selectedIndex", 2)
                      form.GetRadioButton2().Checked = True
                      Run(form, "OnPatchClick", Nothing, EventArgs.Empty)
                      Dim slot = Peek(slots, 2 * SlotSize, 1359704)
@@ -115,16 +113,16 @@ Public Class RosterRecordTests
                      Poke(records, RecordSize + 100, New Byte() {&HAA, &HBB})
                      Poke(records, RecordSize + 2052, New Byte() {1, 2})
                      Poke(records, RecordSize + 487430, New Byte() {3, 4, 5, 6})
-                     SetField(form, "selectedFile2", records)
-                     SetField(form, "settingText199", lone)
-                     SetField(form, "number005", 1)
+                     SetMember(form, "selectedFile2", records)
+                     SetMember(form, "settingText199", lone)
+                     SetMember(form, "number005", 1)
                      form.GetRadioButton5().Checked = True
                      Run(form, "OnApplyClick2", Nothing, EventArgs.Empty)
                      Dim copy = Peek(lone, 53248, CInt(RecordSize))
                      Assert.Equal(New Byte() {&HAA, &HBB}, copy.Skip(100).Take(2).ToArray())
                      Assert.Equal(New Byte() {2, 1}, copy.Skip(2052).Take(2).ToArray())
                      Assert.Equal(New Byte() {4, 3, 5, 6}, copy.Skip(487430).Take(4).ToArray())
-                     SetField(form, "number005", 2)
+                     SetMember(form, "number005", 2)
                      form.RadioButton12.Checked = True
                      Run(form, "OnApplyClick2", Nothing, EventArgs.Empty)
                      Assert.Equal(Peek(records, RecordSize, CInt(RecordSize)), Peek(records, 2 * RecordSize, CInt(RecordSize)))
@@ -182,18 +180,6 @@ Public Class RosterRecordTests
 
     Private Shared Function Sum(ByVal bytes As Byte(), ByVal position As Integer, ByVal count As Integer) As Long
         Return bytes.Skip(position).Take(count).Sum(Function(b) CLng(b))
-    End Function
-
-    Private Shared Sub SetField(ByVal form As MainForm, ByVal name As String, ByVal value As Object)
-        GetType(MainForm).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, value)
-    End Sub
-
-    Private Shared Function Run(ByVal form As MainForm, ByVal name As String, ByVal ParamArray args As Object()) As Object
-        Try
-            Return GetType(MainForm).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(form, args)
-        Catch ex As Reflection.TargetInvocationException
-            Throw ex.InnerException
-        End Try
     End Function
 
 End Class

@@ -1,25 +1,5 @@
-Imports System.Reflection
-Imports System.Text
-Imports App.Forms
-
 ''' <summary>The save editor's slot jobs: apply a source entry to a slot, the companion file's image pairs, the checksums.</summary>
 Public Class SaveSlotTests
-
-    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
-
-    ''' <summary>Sets a field or property of the form, as the open commands set it.</summary>
-    Private Shared Sub SetMember(ByVal form As MainForm, ByVal name As String, ByVal value As Object)
-        Dim f = GetType(MainForm).GetField(name, Flags)
-        If f Is Nothing Then
-            GetType(MainForm).GetProperty(name, Flags).SetValue(form, value)
-        Else
-            f.SetValue(form, value)
-        End If
-    End Sub
-
-    Private Shared Function Run(ByVal form As MainForm, ByVal name As String, ByVal ParamArray args As Object()) As Object
-        Return GetType(MainForm).GetMethod(name, Flags).Invoke(form, args)
-    End Function
 
     Private Shared Function Sum(ByVal data As Byte(), ByVal start As Integer) As UInteger
         Return CUInt(data.Skip(start).Sum(Function(b) CLng(b)))
@@ -69,7 +49,7 @@ Public Class SaveSlotTests
             sources.Items(2).Selected = True
             slots.Items(12).Selected = True
             Run(form, "OnApplyClick", Nothing, EventArgs.Empty)
-            Assert.Equal(0UI, GetType(MainForm).GetField("_baseChecksum", Flags).GetValue(form))
+            Assert.Equal(0UI, GetMember(form, "_baseChecksum"))
         End Using
 
         Dim after = File.ReadAllBytes(save)
@@ -132,7 +112,7 @@ Public Class SaveSlotTests
         File.WriteAllBytes(companion, data)
         Using form As New MainForm()
             Run(form, "ComputeEntryChecksum", companion, Enumerable.Repeat(CByte(5), 1808).ToArray())
-            Assert.Equal(CUInt(100000 - 1808 * 3 + 1808 * 5), GetType(MainForm).GetField("_patchChecksum", Flags).GetValue(form))
+            Assert.Equal(CUInt(100000 - 1808 * 3 + 1808 * 5), GetMember(form, "_patchChecksum"))
         End Using
         Assert.All(File.ReadAllBytes(companion).Skip(1423316).Take(1808), Sub(b) Assert.Equal(CByte(5), b))
         File.Delete(companion)
