@@ -326,15 +326,7 @@ Imports System.Drawing.Drawing2D
             BR.InterpolationColors = X
             e.Graphics.FillRectangle(BR, R1)
         End If
-        If BorderSet Then
-            Dim RB As New Rectangle(margins.Left, margins.Top, Width - margins.Left - margins.Right, Height - margins.Top - margins.Bottom)
-            If Borderpaint = Borderoptionen.Yes Then
-                Dim Band As New Region(R1)
-                Band.Exclude(RB)
-                e.Graphics.FillRegion(BC1, Band)
-            End If
-            If Bordervalue > 0 Then e.Graphics.DrawRectangle(New Pen(BC, Bordervalue), RB)
-        End If
+        If BorderSet Then DrawBorder(e.Graphics, New Rectangle(Point.Empty, Size), margins, Borderpaint = Borderoptionen.Yes, BC1, BC, Bordervalue)
         If Not IM Is Nothing Then
             I = CType(IM.Clone(), Image)
             I.RotateFlip(_BackgroundImageRF)
