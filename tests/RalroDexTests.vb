@@ -61,19 +61,23 @@ Public Class RalroDexTests
         Using g = Graphics.FromImage(img)
             g.FillRectangle(Brushes.Red, 0, 0, 10, 10)
             g.FillRectangle(Brushes.Blue, 10, 0, 10, 10)
+            g.FillRectangle(Brushes.Lime, 0, 0, 20, 5)
         End Using
         Dim box As New PR_Rev1_Picturebox With {.Size = New Size(60, 60), .Image = img}
         box.PictureRF = PR_Rev1_Picturebox.RotateImageRF.RotateNoneFlipXY
         Dim bm = Draw(box)
-        ' Centred at 20,25 and turned: blue now on the left.
-        Assert.True(Near(bm.GetPixel(25, 30), Color.Blue))
-        Assert.True(Near(bm.GetPixel(35, 30), Color.Red))
+        ' Centred at 20,25 and turned: blue now on the left, the green band at the bottom.
+        Assert.True(Near(bm.GetPixel(25, 27), Color.Blue))
+        Assert.True(Near(bm.GetPixel(35, 27), Color.Red))
+        Assert.True(Near(bm.GetPixel(35, 32), Color.Lime))
         box.PictureReflection = True
         bm = Draw(box)
-        ' Picture plus mirror, 24 high, centred at y 18; the mirror starts at y 30.
+        ' Picture plus mirror, 24 high, centred at y 18; the mirror starts at y 30 with the
+        ' picture's last row, the green band.
         Assert.True(Near(bm.GetPixel(35, 22), Color.Red))
+        Assert.True(Near(bm.GetPixel(35, 26), Color.Lime))
         Dim mirror = bm.GetPixel(35, 31)
-        Assert.True(mirror.R > mirror.G + 60 AndAlso mirror.R > mirror.B + 60)
+        Assert.True(mirror.G > mirror.R + 60 AndAlso mirror.G > mirror.B + 60, "mirror starts with the last row")
     End Sub
 
     <Fact>
@@ -111,6 +115,23 @@ Public Class RalroDexTests
         Assert.Equal(HorizontalAlignment.Center, inner.TextAlign)
         Assert.True(inner.Multiline)
         Assert.Equal("*"c, inner.PasswordChar)
+    End Sub
+
+    <Fact>
+    Public Sub ProgressBarTextureTakesAFlipOnlyPictureRF()
+        Dim texture As New Bitmap(30, 30)
+        Using g = Graphics.FromImage(texture)
+            g.Clear(Color.Blue)
+            g.FillRectangle(Brushes.Red, 0, 0, 15, 30)
+        End Using
+        Dim bar As New PR_Rev1_ProgressBar With {.Style = PR_Rev1_ProgressBar.ProgressBarStyle.Progress_Image, .Progress_Picture = texture}
+        bar.Value = 50
+        ' Taken by number: RotateFlipType 4, a flip along X alone.
+        bar.PictureRF = PR_Rev1_ProgressBar.RotateImageRF.Rotate180FlipY
+        Dim bm = Draw(bar)
+        ' The 18-pixel square ends 2 pixels past the bar's end at x 60: red now on the right.
+        Assert.True(Near(bm.GetPixel(48, 12), Color.Blue))
+        Assert.True(Near(bm.GetPixel(58, 12), Color.Red))
     End Sub
 
     <Fact>

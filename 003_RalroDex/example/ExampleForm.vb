@@ -19,7 +19,7 @@ Public Class ExampleForm
         Picture.SetResolution(96, 96)
         Using G = Graphics.FromImage(Picture)
             G.Clear(Color.Gold)
-            G.FillEllipse(Brushes.DarkRed, 8, 4, 32, 24)
+            G.FillEllipse(Brushes.DarkRed, 8, 2, 32, 16)
         End Using
 
         Label1.LabelRotation = PR_Rev1_Label.RotationLabel.None

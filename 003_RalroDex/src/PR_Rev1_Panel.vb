@@ -249,7 +249,7 @@ Imports System.Drawing.Drawing2D
             Dim imgg As Bitmap = CType(Picture, Bitmap)
             g.DrawImage(imgg, 0, 0, Picture.Width, Picture.Height)
             ' The flip is done on a copy so the caller's image is never mirrored.
-            Dim imgg2 As New Bitmap(Picture)
+            Dim imgg2 As Bitmap = CType(Picture.Clone(), Bitmap)
             imgg2.RotateFlip(RotateFlipType.RotateNoneFlipY)
             g.DrawImage(imgg2, 0, Picture.Height + 2)
             Dim rc As New Rectangle(0, Picture.Height + 2, Picture.Width, reflHeight)

@@ -328,7 +328,7 @@ Public Class PR_Rev1_Picturebox
             Dim B3 As Bitmap = Picture
 
             g.DrawImage(B3, 0, 0, Picture.Width, Picture.Height)
-            Dim B4 As Bitmap = New Bitmap(Picture)
+            Dim B4 As Bitmap = CType(Picture.Clone(), Bitmap)
             ' The copy is flipped, so the original Picture is left unchanged.
             B4.RotateFlip(RotateFlipType.RotateNoneFlipY)
             g.DrawImage(B4, 0, Picture.Height + 2)

@@ -746,22 +746,22 @@ System.ComponentModel.Localizable(True)>
                 ' The picture is scaled to a square three pixels short of the bar thickness on
                 ' each side, so any rotate or flip keeps its size and the placement below. Height
                 ' must exceed 6 here, as Bitmap rejects a non-positive size.
-                TI1 = New Bitmap(TI, Me.Height - 6, Me.Height - 6)
+                TI1 = CType(New Bitmap(TI, Me.Height - 6, Me.Height - 6).Clone(), Bitmap)
                 TI1.RotateFlip(_TextureImageRF)
                 ' The right edge of the picture sits two pixels past R5's width, so it moves with
                 ' R5.
                 e.Graphics.DrawImage(TI1, CInt(R5.Width - TI1.Width) + 2, 1 + 2)
             ElseIf Me.ProgressAlign = eProgressPosition.Right Then
-                TI1 = New Bitmap(TI, Me.Height - 6, Me.Height - 6)
+                TI1 = CType(New Bitmap(TI, Me.Height - 6, Me.Height - 6).Clone(), Bitmap)
                 TI1.RotateFlip(_TextureImageRF)
                 e.Graphics.DrawImage(TI1, R5.X, 1 + 2)
             ElseIf Me.ProgressAlign = eProgressPosition.Up Then
                 ' For vertical bars the square is based on Width, which must exceed 6.
-                TI1 = New Bitmap(TI, Me.Width - 6, Me.Width - 6)
+                TI1 = CType(New Bitmap(TI, Me.Width - 6, Me.Width - 6).Clone(), Bitmap)
                 TI1.RotateFlip(_TextureImageRF)
                 e.Graphics.DrawImage(TI1, 3, CInt(R5.Height - TI1.Height) + 3)
             ElseIf Me.ProgressAlign = eProgressPosition.Down Then
-                TI1 = New Bitmap(TI, Me.Width - 6, Me.Width - 6)
+                TI1 = CType(New Bitmap(TI, Me.Width - 6, Me.Width - 6).Clone(), Bitmap)
                 TI1.RotateFlip(_TextureImageRF)
                 e.Graphics.DrawImage(TI1, 3, R5.Y - 3)
             End If
