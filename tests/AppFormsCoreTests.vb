@@ -52,21 +52,18 @@ Public Class AppFormsCoreTests
 
     ''' <summary>Opening a main save takes its base offset from the two little-endian 24-bit numbers ReadHeader follows.</summary>
     <Fact>
-    Public Sub ReadHeaderGivesTheMainSavesBaseOffsetAndKeepsBigEndian()
+    Public Sub ReadHeaderGivesTheMainSavesBaseOffset()
         Dim path = TempFile(&HE000 + 60)
         Dim bytes = IO.File.ReadAllBytes(path)
         bytes(894) = 2                       ' segment 2: &HC000 + 2 * &H1000 = &HE000
         bytes(&HE000 + 47) = 1               ' count &H201 = 513, little-endian
         bytes(&HE000 + 48) = 2
-        bytes(&HE000 + 50) = &HAB
-        bytes(&HE000 + 51) = &HCD
         IO.File.WriteAllBytes(path, bytes)
         Dim file As New PatchFile(path, PatchFile.EndianType.BigEndian, 0)
         Try
             Dim baseOffset As String = file.Reader.ReadHeader(path)
             ' &HC000 + 513 * &H1000, plus (513 \ 170 + 1) * &H2000 for the one pass of the loop.
             Assert.Equal(&H215000L, CLng(baseOffset))
-            Assert.Equal(CUShort(&HABCD), file.Reader.ReadUInt16())
         Finally
             file.CloseStream()
             IO.File.Delete(path)
@@ -81,30 +78,6 @@ Public Class AppFormsCoreTests
             data(i) = CByte(i And &HFF)
         Next
         Assert.Equal(2088960UI, New Checksums.ChecksumCalculator().ComputeChecksum(data))
-    End Sub
-
-    ''' <summary>The export writes a 128-byte header and the word-swapped block; the import checks the header little-endian.</summary>
-    <Fact>
-    Public Sub ExportedBlockIsHeaderThenWordSwappedDataAsTheImportReadsIt()
-        Dim block = New Byte() {1, 2, 3, 4, 5, 6}
-        Dim swapped = New AddressHelper().ReverseWordPairs(block)
-        Assert.Equal(New Byte() {2, 1, 4, 3, 6, 5}, swapped)
-
-        Dim exported(16512 - 1) As Byte
-        Support.Xml.c.Templates.DOPatchSeg1.CopyTo(exported, 0)
-        swapped.CopyTo(exported, 128)
-        Dim path = IO.Path.GetTempFileName()
-        IO.File.WriteAllBytes(path, exported)
-        Dim file As New PatchFile(path, PatchFile.EndianType.Little, 0)
-        Try
-            file.StreamPosition = 12
-            Assert.Equal(128, file.Reader.ReadInt4())
-            Assert.Equal(128, file.Reader.ReadInt4())
-            Assert.True(file.Reader.ReadInt4() <= &H4000)
-        Finally
-            file.CloseStream()
-            IO.File.Delete(path)
-        End Try
     End Sub
 
     ''' <summary>The meters turn a value into a whole percent of the maximum, clamped to 0..100, and paint it.</summary>

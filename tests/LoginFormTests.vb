@@ -35,15 +35,15 @@ Public Class LoginFormTests
     <Fact>
     Public Sub ConvertAuthAcceptsAndRefusesTheGroupCodes()
         Dim accepted = New Integer() {2, 5, 6, 7, 9, 10, 11, 12, 15, 16, 20, 21, 22, 23, 24, 27, 28, 29, 30, 31, 33, 34}
-        WithStandIn(Sub(form)
-                        For code = 0 To 35
-                            Assert.Equal(accepted.Contains(code), CBool(Run(form, "ConvertAuth", CStr(code))))
-                        Next
-                    End Sub)
+        WithBoxCloser(Sub(form)
+                          For code = 0 To 35
+                              Assert.Equal(accepted.Contains(code), CBool(Run(form, "ConvertAuth", CStr(code))))
+                          Next
+                      End Sub)
     End Sub
 
-    ''' <summary>Runs a test on a new LoginForm with the sign-in stand-in (stubs/SignInStandIn) on a free
-    ''' port as the web proxy, closing each message box the form shows.</summary>
+    ''' <summary>Runs a test as WithBoxCloser does, with the sign-in stand-in (stubs/SignInStandIn) on a free
+    ''' port as the web proxy.</summary>
     Private Shared Sub WithStandIn(ByVal test As Action(Of App.Forms.LoginForm))
         Dim users = IO.Path.GetTempFileName()
         IO.File.WriteAllLines(users, {"tester letmein 9", "other secret 3"})
@@ -54,24 +54,32 @@ Public Class LoginFormTests
         Dim exe = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SignInStandIn.exe")
         Dim standIn = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " """ & users & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         standIn.StandardOutput.ReadLine()
+        Dim proxy = Net.WebRequest.DefaultWebProxy
+        Try
+            Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", port)
+            WithBoxCloser(test)
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+            standIn.Kill()
+            IO.File.Delete(users)
+        End Try
+    End Sub
+
+    ''' <summary>Runs a test on a new LoginForm, closing each message box the form shows.</summary>
+    Private Shared Sub WithBoxCloser(ByVal test As Action(Of App.Forms.LoginForm))
         Dim boxCloser As New Timer With {.Interval = 50}
         AddHandler boxCloser.Tick, Sub()
                                        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
                                            box.Close()
                                        Next
                                    End Sub
-        Dim proxy = Net.WebRequest.DefaultWebProxy
         Dim form As New App.Forms.LoginForm()
         Try
-            Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", port)
             boxCloser.Start()
             test(form)
         Finally
             boxCloser.Dispose()
             form.Dispose()
-            Net.WebRequest.DefaultWebProxy = proxy
-            standIn.Kill()
-            IO.File.Delete(users)
         End Try
     End Sub
 

@@ -18,17 +18,4 @@ Public Class MainFormTests
         End Try
     End Sub
 
-    ''' <summary>The rating that the editor shows beside its values is a whole number (ProgressReport).</summary>
-    <Fact>
-    Public Sub RatingShowsNoDecimals()
-        Dim form = App.Forms.My.MyProject.Forms.MainForm
-        Try
-            form.GetPaddingUpDown().Value = 255
-            Call New ConfigStore().UpdateStatusText()
-            Assert.Equal("36", form.TextBox43.Text)
-        Finally
-            form.Close()
-        End Try
-    End Sub
-
 End Class

@@ -66,8 +66,6 @@ Public Class EndianReader
 
         _stream.Position = 894
 
-        Dim order As PatchFile.EndianType = _endian
-
         _endian = PatchFile.EndianType.Little
 
         Dim entry As Integer = ReadInt24()
@@ -77,8 +75,6 @@ Public Class EndianReader
         _stream.Position = (address + 47)
 
         Dim count As Integer = ReadInt24()
-
-        _endian = order
 
         Dim result As Integer
 
