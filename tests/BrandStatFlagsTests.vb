@@ -1,4 +1,4 @@
-''' <summary>MainForm.20-25: the brand table, the four meters, the description, the stat boost and the lock flags.</summary>
+''' <summary>MainForm.20-25: the brand table, the four meters, the description, the stat boost, the lock flags and tick all.</summary>
 Public Class BrandStatFlagsTests
 
     Private Const BrandTable As Integer = 823996   ' data mode: 14 records 52 bytes apart
@@ -97,26 +97,42 @@ Public Class BrandStatFlagsTests
         IO.File.Delete(path)
     End Sub
 
-    ''' <summary>WriteBlockRange sets each clear flag byte to 1; ApplyOffsetPatches clears each byte that is 1.</summary>
+    ''' <summary>The Flags tab's write: with checkBox1 each clear flag byte becomes 1, with checkBox2 each 1 becomes 0,
+    ''' other bytes are kept, and the checksum at 24 follows.</summary>
     <Fact>
-    Public Sub BlockRangeSetsAndOffsetPatchesClearTheFlagBytes()
+    Public Sub WriteDeviceSetsAndClearsTheFlagBytesAndTheChecksum()
         Dim path = IO.Path.GetTempFileName()
         Dim bytes(FlagBytes + 130) As Byte
         For k = 0 To 127
-            bytes(FlagBytes + k) = CByte(k Mod 3)      ' 0, 1 and 2 in turn
+            bytes(FlagBytes + k) = CByte(k Mod 3)      ' 0, 1 and 2 in turn: 43 zeros, 43 ones, 42 twos
         Next
-        bytes(FlagBytes + 128) = 0
+        bytes(27) = 127                                ' the checksum, the sum of the bytes from 28
         IO.File.WriteAllBytes(path, bytes)
         WithBoxCloser(Sub(form)
                           OpenDataFile(form, path)
-                          Run(form, "WriteBlockRange", path)
-                          Dim flags = IO.File.ReadAllBytes(path).Skip(FlagBytes).Take(129).ToArray()
-                          Assert.Equal(Enumerable.Range(0, 128).Select(Function(k) CByte(If(k Mod 3 = 2, 2, 1))).Concat({CByte(0)}).ToArray(), flags)
-                          Run(form, "ApplyOffsetPatches", path)
-                          flags = IO.File.ReadAllBytes(path).Skip(FlagBytes - 1).Take(130).ToArray()
-                          Assert.Equal({CByte(0)}.Concat(Enumerable.Range(0, 128).Select(Function(k) CByte(If(k Mod 3 = 2, 2, 0)))).Concat({CByte(0)}).ToArray(), flags)
+                          form.checkBox1.Checked = True
+                          Run(form, "WriteDeviceClick", form.Button19, EventArgs.Empty)
+                          Dim written = IO.File.ReadAllBytes(path)
+                          Assert.Equal(Enumerable.Range(0, 128).Select(Function(k) CByte(If(k Mod 3 = 2, 2, 1))).Concat({CByte(0)}).ToArray(), written.Skip(FlagBytes).Take(129).ToArray())
+                          Assert.Equal(170, written(27))
+                          form.checkBox1.Checked = False
+                          form.checkBox2.Checked = True
+                          Run(form, "WriteDeviceClick", form.Button19, EventArgs.Empty)
+                          written = IO.File.ReadAllBytes(path)
+                          Assert.Equal({CByte(0)}.Concat(Enumerable.Range(0, 128).Select(Function(k) CByte(If(k Mod 3 = 2, 2, 0)))).Concat({CByte(0)}).ToArray(), written.Skip(FlagBytes - 1).Take(130).ToArray())
+                          Assert.Equal(84, written(27))
                       End Sub)
         IO.File.Delete(path)
+    End Sub
+
+    ''' <summary>"Check all" with the category blank ticks every row of the first list.</summary>
+    <Fact>
+    Public Sub CheckAllTicksEveryRowOfTheFirstList()
+        Using form As New MainForm()
+            form.ListView2.Items.AddRange({New ListViewItem("a"), New ListViewItem("b"), New ListViewItem("c")})
+            form.EnableCheck.Checked = True
+            Assert.True(form.ListView2.Items.Cast(Of ListViewItem).All(Function(row) row.Checked))
+        End Using
     End Sub
 
     ''' <summary>The stat tab's write puts base + amount, held to 1-255, at +k of the loaded entry and 255 at +14+k;
