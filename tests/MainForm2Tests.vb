@@ -4,12 +4,12 @@ Public Class MainForm2Tests
     Private Const Hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
     Private Const SlotSize = 328808
 
-    ''' <summary>A PT file: the magic, used slots 1 and 2 (numbers a, b and a date), the rest empty.</summary>
+    ''' <summary>A PT file: the magic, used slots 1 and 3 (numbers a, b and a date), the rest empty.</summary>
     Private Shared Function WritePT(magic As String) As String
         Dim data(8 + 20 * SlotSize - 1) As Byte
         Text.Encoding.ASCII.GetBytes(magic).CopyTo(data, 0)
         PutSlot(data, 0, 100, 7, 2013, 3, 5, 7, 8, 4, 2)
-        PutSlot(data, 1, 250, 3, 2012, 11, 25, 14, 30, 59, 5)
+        PutSlot(data, 2, 250, 3, 2012, 11, 25, 14, 30, 59, 5)
         Dim path = IO.Path.GetTempFileName()
         IO.File.WriteAllBytes(path, data)
         Return path
@@ -81,8 +81,8 @@ Public Class MainForm2Tests
                     Assert.Equal(20, list.Items.Count)
                     Dim rows = list.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))).ToArray()
                     Assert.Equal("ID1|100y7|05/03/2013708;04""␀ ( MENS, LW", rows(0))
-                    Assert.Equal("ID2|250y3|25/11/201216;30;59""␀ ( FEMALE, HW", rows(1))
-                    Assert.All(rows.Skip(2), Sub(row) Assert.Equal("|,|,", row))
+                    Assert.Equal("ID3|250y3|25/11/201216;30;59""␀ ( FEMALE, HW", rows(2))
+                    Assert.All(rows.Skip(1).Where(Function(row, i) i <> 1), Sub(row) Assert.Equal("|,|,", row))
                 Next
             Finally
                 IO.File.Delete(path)

@@ -1,8 +1,9 @@
-''' <summary>Roster copy between a slot file and a save (MainForm.29-31) and the record file's list and conversion (MainForm.31-32).</summary>
+''' <summary>Roster copy between a slot file and a save (MainForm.29-31), a slot's flag, the record import, and the record file's list and conversion (MainForm.31-32).</summary>
 Public Class RosterRecordTests
 
     Private Const SlotSize As Long = 62179352
     Private Const RecordSize As Long = 626760
+    Private Const Hidden = BindingFlags.NonPublic Or BindingFlags.Instance
 
     ''' <summary>LoadEntries2 lists the 50 slots: twelve spaces mark an empty slot, else the slot's number byte and name.</summary>
     <Fact>
@@ -84,6 +85,68 @@ Public Class RosterRecordTests
                  End Sub)
     End Sub
 
+    ''' <summary>Cleaning a slot's flag in the data file's mode: the companion file beside the Export folder loses the
+    ''' flagged size from its total in three places and its flag, and the data file takes the new total.</summary>
+    <Fact>
+    Public Sub CleanSlotFlagWritesTheCompanionFileBesideTheExportFolder()
+        WithForm(Sub(form, dir, boxes)
+                     Directory.CreateDirectory(Path.Combine(dir, "Export"))
+                     Dim save = Sparse(Path.Combine(dir, "Export"), "DATA", 2453032)
+                     Dim companion = Sparse(dir, "DATA", 2 * SlotSize)
+                     Poke(companion, SlotSize + 12, New Byte() {0, 1, &H86, &HA0})
+                     Poke(companion, SlotSize + 1359601, New Byte() {5})
+                     SetMember(form, "_filePath", save)
+                     SetMember(form, "_baseOffset", "0")
+                     SetMember(form, "IsSecondaryMode", True)
+                     Run(form, "InitializeValues") ' numbers in place of the hidden slot table
+                     Dim slots = CType(Run(form, "GetListView32"), ListView)
+                     For row = 0 To 49
+                         slots.Items.Add(CStr(row)).SubItems.Add("Slot " & row)
+                     Next
+                     slots.Handle.ToString()
+                     slots.Items(1).Selected = True
+                     Run(form, "HandleSlotAction", Nothing, EventArgs.Empty)
+                     For Each place In {12, 1358560, 1359700}
+                         Assert.Equal(New Byte() {0, 1, &H86, &H9B}, Peek(companion, SlotSize + place, 4))
+                     Next
+                     Assert.Equal(New Byte() {0}, Peek(companion, SlotSize + 1359601, 1))
+                     Assert.Equal(New Byte() {0, 1, &H86, &H9B}, Peek(save, 446464 + 3792, 4))
+                     Assert.Equal(1, boxes.Count)
+                 End Sub)
+    End Sub
+
+    ''' <summary>Importing a record file: its header goes into the data file's record table at the picked row, and
+    ''' the file is copied beside the Export folder, named with the row (from 10 up; below, a hidden prefix), with the offsets written in.</summary>
+    <Fact>
+    Public Sub ImportRecordWritesTheHeaderAndTheNumberedCopy()
+        WithForm(Sub(form, dir, boxes)
+                     Directory.CreateDirectory(Path.Combine(dir, "Export"))
+                     Dim save = Sparse(Path.Combine(dir, "Export"), "DATA", 2453032)
+                     Dim record = Sparse(dir, "record.bdat", 53400)
+                     Dim header = Enumerable.Range(1, 128).Select(Function(i) CByte(i)).ToArray()
+                     Poke(record, &HD004, header.Take(56).ToArray())
+                     Poke(record, &HD044, header.Skip(56).ToArray())
+                     Poke(record, &HD08E, New Byte() {0, 1, 0, 2, 0, 3, 0, 4, 0, 5})
+                     SetMember(form, "_filePath", save)
+                     SetMember(form, "_baseOffset", "0")
+                     SetMember(form, "_offsetA", "AABB")
+                     SetMember(form, "_offsetB", "CCDD")
+                     SetMember(form, "IsSecondaryMode", True)
+                     Run(form, "FillDumpList", save)
+                     Dim rows = form.GetListView3()
+                     rows.Handle.ToString()
+                     rows.Items(12).Selected = True
+                     Run(form.Button17, "OnClick", EventArgs.Empty)
+                     Assert.Equal(header, Peek(save, 295072 + 12 * 204, 128))
+                     Assert.Equal(New Byte() {0, 1, 0, 2, 0, 4, 0, 5, 0, 3}, Peek(save, 295072 + 12 * 204 + 192, 10))
+                     Dim copy = File.ReadAllBytes(Path.Combine(dir, "DATA12"))
+                     Assert.Equal(header.Take(56), copy.Skip(&HD004).Take(56))
+                     Assert.Equal(New Byte() {&HAA, &HBB}, copy.Skip(881).Take(2))
+                     Assert.Equal(New Byte() {&HCC, &HDD}, copy.Skip(1021).Take(2))
+                     Assert.Equal(2, boxes.Count)
+                 End Sub, "record.bdat")
+    End Sub
+
     ''' <summary>FillSlotList lists the record file's 50 records: a non-zero word at +4 marks a used record, named from +72.</summary>
     <Fact>
     Public Sub FillSlotListListsTheFiftyRecords()
@@ -131,17 +194,24 @@ Public Class RosterRecordTests
                  End Sub)
     End Sub
 
-    ''' <summary>Runs a test on a new MainForm in a temporary folder, answering Yes to each message box and counting them.</summary>
-    Private Shared Sub WithForm(ByVal test As Action(Of MainForm, String, List(Of String)))
+    ''' <summary>Runs a test on a new MainForm in a temporary folder, answering Yes to each message box and counting them;
+    ''' a file dialog gets the file pick of that folder.</summary>
+    Private Shared Sub WithForm(ByVal test As Action(Of MainForm, String, List(Of String)), Optional ByVal pick As String = "")
         Dim boxes As New List(Of String)
         Dim boxCloser As New Timer With {.Interval = 50}
+        Dim dir = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         AddHandler boxCloser.Tick, Sub()
                                        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                                           boxes.Add(box.Text)
-                                           box.DialogResult = DialogResult.Yes
+                                           Dim dialog = TryCast(box.GetType().GetField("owner", Hidden)?.GetValue(box), FileDialog)
+                                           If dialog IsNot Nothing Then
+                                               CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox).Text = Path.Combine(dir, pick)
+                                               CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
+                                           Else
+                                               boxes.Add(box.Text)
+                                               box.DialogResult = DialogResult.Yes
+                                           End If
                                        Next
                                    End Sub
-        Dim dir = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(dir)
         Dim form As New MainForm()
         Try

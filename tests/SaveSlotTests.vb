@@ -47,17 +47,17 @@ Public Class SaveSlotTests
             sources.Handle.ToString()
             slots.Handle.ToString()
             sources.Items(2).Selected = True
-            slots.Items(12).Selected = True
+            slots.Items(3).Selected = True
             Run(form, "OnApplyClick", Nothing, EventArgs.Empty)
             Assert.Equal(0UI, GetMember(form, "_baseChecksum"))
         End Using
 
         Dim after = File.ReadAllBytes(save)
-        Dim at = Base + 489980 ' slot row 13, index 12
+        Dim at = Base + 454376 ' slot row 4, index 3: its ids are 3 and 1003, without the companion name's prefix
         For i = 0 To 1919
             If i < 52 OrElse (i > 53 AndAlso i < 266) OrElse i > 269 Then Assert.Equal(entry(i), after(at + i))
         Next
-        Assert.Equal(New Byte() {0, 12, 3, &HF4, 3, &HF4}, {after(at + 52), after(at + 53), after(at + 266), after(at + 267), after(at + 268), after(at + 269)})
+        Assert.Equal(New Byte() {0, 3, 3, &HEB, 3, &HEB}, {after(at + 52), after(at + 53), after(at + 266), after(at + 267), after(at + 268), after(at + 269)})
         Assert.Equal(Sum(after, Base + 28), BE32(after, Base + 24))
         File.Delete(save)
         File.Delete(source)

@@ -223,7 +223,7 @@ Partial Public Class MainForm
             MyPmTmp = DecodeLiteral("1") & _slotIndex
         End If
 
-        Dim PathPmInput As String = _filePath.Replace("\Export", "") & MyPmTmp
+        Dim PathPmInput As String = _filePath.Replace(Path.DirectorySeparatorChar & "Export", "") & MyPmTmp
 
         If File.Exists(PathPmInput) Then
 
@@ -284,7 +284,7 @@ Partial Public Class MainForm
 
     Private Sub ImportSlot()
 
-        Dim PathPmInput As String = _filePath.Replace("\Export", "")
+        Dim PathPmInput As String = _filePath.Replace(Path.DirectorySeparatorChar & "Export", "")
 
         If File.Exists(PathPmInput) Then
 
@@ -358,7 +358,7 @@ Partial Public Class MainForm
         Return Nothing
     End Function
 
-    Private Sub ImportPage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button5.Click
+    Private Sub ImportPage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
 
         selectedFile = PickFile()
 
@@ -409,7 +409,7 @@ Partial Public Class MainForm
                     SuffixeOutput = number003
                 End If
 
-                Dim dir2Out As String = _filePath.Replace("\Export", "") & SuffixeOutput
+                Dim dir2Out As String = _filePath.Replace(Path.DirectorySeparatorChar & "Export", "") & SuffixeOutput
                 Dim PmOutvar As String = selectedFile
 
                 If File.Exists(PmOutvar) Then

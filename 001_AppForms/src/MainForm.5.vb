@@ -479,6 +479,7 @@ Partial Public Class MainForm
         End If
     End Sub
     Private Sub WriteSaveFile()
+        Dim MyPmTmp As String = _slotIndex
         Try
             Dim BR As PatchFile = New PatchFile(SecondaryPath, PatchFile.EndianType.BigEndian, 0L)
             Dim BR2 As PatchFile = New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
@@ -486,7 +487,7 @@ Partial Public Class MainForm
                 _fileSuffix = DecodeLiteral("0") & _fileSuffix
             End If
             If _slotIndex <= 9 Then
-                _slotIndex = DecodeLiteral("0") & _slotIndex
+                MyPmTmp = DecodeLiteral("0") & _slotIndex
             End If
 
             If Not _patchCountText = 0 Then
@@ -519,7 +520,7 @@ Partial Public Class MainForm
             MsgBox(DecodeLiteral("Fehler beim Speichern. Um die Textur zu übernehmen, selektiere diese in der Liste zweimal."))
         End Try
         Try
-            Dim den1 As String = _filePath.Replace(DecodeLiteral("ps3"), DecodeLiteral("")) & _slotIndex & DecodeLiteral("")
+            Dim den1 As String = _filePath.Replace(DecodeLiteral("ps3"), DecodeLiteral("")) & MyPmTmp & DecodeLiteral("")
             Dim den2 As String = SecondaryPath.Replace(DecodeLiteral("\"), DecodeLiteral("/")) & _fileSuffix & DecodeLiteral("")
             If IO.File.Exists(den2) Then
                 If Not IO.File.Exists(den1) Then

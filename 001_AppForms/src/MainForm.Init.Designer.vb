@@ -289,7 +289,6 @@ Partial Public Class MainForm
         Me.label34 = New System.Windows.Forms.Label()
         Me.listView3 = New System.Windows.Forms.ListView()
         Me.columnHeader7 = New System.Windows.Forms.ColumnHeader()
-        Me.columnHeader8 = New System.Windows.Forms.ColumnHeader()
         Me.columnHeader9 = New System.Windows.Forms.ColumnHeader()
         Me.tabControl2 = New System.Windows.Forms.TabControl()
         Me.tabPage3 = New System.Windows.Forms.TabPage()
@@ -1655,7 +1654,7 @@ Partial Public Class MainForm
         Me.TableLayoutPanel14.RowCount = 14
         Me.TableLayoutPanel14.Location = New System.Drawing.Point(6, 6)
         Me.TableLayoutPanel14.Name = "TableLayoutPanel14"
-        Me.TableLayoutPanel14.Size = New System.Drawing.Size(522, 684)
+        Me.TableLayoutPanel14.Size = New System.Drawing.Size(522, 812)
         Me.TableLayoutPanel14.TabIndex = 0
         '
         'Panel3
@@ -1836,7 +1835,7 @@ Partial Public Class MainForm
         '
         'Label103
         '
-        Me.Label103.Location = New System.Drawing.Point(238, 696)
+        Me.Label103.Location = New System.Drawing.Point(238, 824)
         Me.Label103.Name = "Label103"
         Me.Label103.Size = New System.Drawing.Size(110, 20)
         Me.Label103.Text = "Label103"
@@ -1844,7 +1843,7 @@ Partial Public Class MainForm
         '
         'Label104
         '
-        Me.Label104.Location = New System.Drawing.Point(354, 696)
+        Me.Label104.Location = New System.Drawing.Point(354, 824)
         Me.Label104.Name = "Label104"
         Me.Label104.Size = New System.Drawing.Size(110, 20)
         Me.Label104.Text = "Label104"
@@ -1852,7 +1851,7 @@ Partial Public Class MainForm
         '
         'Label105
         '
-        Me.Label105.Location = New System.Drawing.Point(470, 696)
+        Me.Label105.Location = New System.Drawing.Point(470, 824)
         Me.Label105.Name = "Label105"
         Me.Label105.Size = New System.Drawing.Size(110, 20)
         Me.Label105.Text = "Label105"
@@ -1860,7 +1859,7 @@ Partial Public Class MainForm
         '
         'Label106
         '
-        Me.Label106.Location = New System.Drawing.Point(586, 696)
+        Me.Label106.Location = New System.Drawing.Point(586, 824)
         Me.Label106.Name = "Label106"
         Me.Label106.Size = New System.Drawing.Size(110, 20)
         Me.Label106.Text = "Label106"
@@ -1868,7 +1867,7 @@ Partial Public Class MainForm
         '
         'Label107
         '
-        Me.Label107.Location = New System.Drawing.Point(702, 696)
+        Me.Label107.Location = New System.Drawing.Point(702, 824)
         Me.Label107.Name = "Label107"
         Me.Label107.Size = New System.Drawing.Size(110, 20)
         Me.Label107.Text = "Label107"
@@ -2521,7 +2520,6 @@ Partial Public Class MainForm
         Me.GroupBox24.Controls.Add(Me.Button14)
         Me.GroupBox24.Controls.Add(Me.Button15)
         Me.GroupBox24.Controls.Add(Me.Button16)
-        Me.GroupBox24.Controls.Add(Me.Button17)
         Me.GroupBox24.Location = New System.Drawing.Point(296, 6)
         Me.GroupBox24.Name = "GroupBox24"
         Me.GroupBox24.Size = New System.Drawing.Size(360, 134)
@@ -2610,10 +2608,10 @@ Partial Public Class MainForm
         '
         'Button17
         '
-        Me.Button17.Location = New System.Drawing.Point(112, 103)
+        Me.Button17.Location = New System.Drawing.Point(112, 246)
         Me.Button17.Name = "Button17"
         Me.Button17.Size = New System.Drawing.Size(100, 25)
-        Me.Button17.Text = "Button17"
+        Me.Button17.Text = "Import"
         Me.Button17.TabIndex = 10
         '
         'TabPage10
@@ -2653,7 +2651,7 @@ Partial Public Class MainForm
         '
         'ImageImportButton
         '
-        Me.ImageImportButton.Location = New System.Drawing.Point(374, 20)
+        Me.ImageImportButton.Location = New System.Drawing.Point(374, 190)
         Me.ImageImportButton.Name = "ImageImportButton"
         Me.ImageImportButton.Size = New System.Drawing.Size(100, 25)
         Me.ImageImportButton.Text = "Import"
@@ -2675,7 +2673,7 @@ Partial Public Class MainForm
         '
         'ListView11
         '
-        Me.ListView11.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader31, Me.ColumnHeader32})
+        Me.ListView11.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader31, Me.ColumnHeader32, Me.columnHeader10})
         Me.ListView11.FullRowSelect = True
         Me.ListView11.HideSelection = False
         Me.ListView11.UseCompatibleStateImageBehavior = False
@@ -2696,8 +2694,8 @@ Partial Public Class MainForm
         'ColumnHeader32
         '
         Me.ColumnHeader32.Name = "ColumnHeader32"
-        Me.ColumnHeader32.Text = "Name"
-        Me.ColumnHeader32.Width = 200
+        Me.ColumnHeader32.Text = "Id"
+        Me.ColumnHeader32.Width = 60
         '
         'Button18
         '
@@ -3191,7 +3189,7 @@ Partial Public Class MainForm
         '
         'listView3
         '
-        Me.listView3.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.columnHeader7, Me.columnHeader8, Me.columnHeader9})
+        Me.listView3.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.columnHeader7, Me.columnHeader9})
         Me.listView3.FullRowSelect = True
         Me.listView3.HideSelection = False
         Me.listView3.UseCompatibleStateImageBehavior = False
@@ -3207,12 +3205,6 @@ Partial Public Class MainForm
         Me.columnHeader7.Name = "columnHeader7"
         Me.columnHeader7.Text = "#"
         Me.columnHeader7.Width = 60
-        '
-        'columnHeader8
-        '
-        Me.columnHeader8.Name = "columnHeader8"
-        Me.columnHeader8.Text = "Id"
-        Me.columnHeader8.Width = 60
         '
         'columnHeader9
         '
@@ -3277,7 +3269,7 @@ Partial Public Class MainForm
         '
         'listView4
         '
-        Me.listView4.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.columnHeader10, Me.columnHeader11, Me.columnHeader12})
+        Me.listView4.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.columnHeader11, Me.columnHeader12})
         Me.listView4.FullRowSelect = True
         Me.listView4.HideSelection = False
         Me.listView4.UseCompatibleStateImageBehavior = False
@@ -3291,8 +3283,8 @@ Partial Public Class MainForm
         'columnHeader10
         '
         Me.columnHeader10.Name = "columnHeader10"
-        Me.columnHeader10.Text = "#"
-        Me.columnHeader10.Width = 60
+        Me.columnHeader10.Text = "Name"
+        Me.columnHeader10.Width = 200
         '
         'columnHeader11
         '
@@ -3843,7 +3835,7 @@ Partial Public Class MainForm
         '
         'label110
         '
-        Me.label110.Location = New System.Drawing.Point(6, 696)
+        Me.label110.Location = New System.Drawing.Point(6, 824)
         Me.label110.Name = "label110"
         Me.label110.Size = New System.Drawing.Size(110, 20)
         Me.label110.Text = "label110"
@@ -3851,7 +3843,7 @@ Partial Public Class MainForm
         '
         'label111
         '
-        Me.label111.Location = New System.Drawing.Point(122, 696)
+        Me.label111.Location = New System.Drawing.Point(122, 824)
         Me.label111.Name = "label111"
         Me.label111.Size = New System.Drawing.Size(110, 20)
         Me.label111.Text = "label111"
@@ -4420,6 +4412,7 @@ Partial Public Class MainForm
         '
         Me.groupBox10.Controls.Add(Me.listView6)
         Me.groupBox10.Controls.Add(Me.button5)
+        Me.groupBox10.Controls.Add(Me.Button17)
         Me.groupBox10.Location = New System.Drawing.Point(278, 6)
         Me.groupBox10.Name = "groupBox10"
         Me.groupBox10.Size = New System.Drawing.Size(418, 277)

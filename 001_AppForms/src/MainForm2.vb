@@ -54,6 +54,7 @@ Public Class MainForm2
                 ListView1.Items.Add("")
                 ListView1.Items(count).SubItems.Add(",")
                 ListView1.Items(count).SubItems.Add(",")
+                ptFile.StreamPosition += 328800
             Else
                 ListView1.Items.Add("ID" & count + 1)
                 ptFile.StreamPosition += 60
@@ -186,6 +187,7 @@ Public Class MainForm2
                 ListView2.Items.Add("")
                 ListView2.Items(count).SubItems.Add(",")
                 ListView2.Items(count).SubItems.Add(",")
+                ptFile.StreamPosition += 328800
             Else
                 ListView2.Items.Add("ID" & count + 1)
                 ptFile.StreamPosition += 60
