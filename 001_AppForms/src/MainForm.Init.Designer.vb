@@ -3258,7 +3258,7 @@ Partial Public Class MainForm
         'columnHeader13
         '
         Me.columnHeader13.Name = "columnHeader13"
-        Me.columnHeader13.Text = "#"
+        Me.columnHeader13.Text = "Id"
         Me.columnHeader13.Width = 60
         '
         'columnHeader14
