@@ -24,7 +24,7 @@ Public Class BrandStatFlagsTests
     ''' <summary>Typing a third line into the description is refused: its last character goes.</summary>
     <Fact>
     Public Sub DescriptionRefusesAThirdLine()
-        WithBoxCloser(Sub(form)
+        WithBoxCloser(Of MainForm)(Sub(form)
                           form.TBoxName2.Text = "one" & vbLf & "two"
                           Assert.Equal("one" & vbLf & "two", form.TBoxName2.Text)
                           form.TBoxName2.Text = "one" & vbLf & "two" & vbLf & "x"
@@ -81,7 +81,7 @@ Public Class BrandStatFlagsTests
             bytes(BrandTable + 52 * k + 49) = CByte(60 + k)
         Next
         IO.File.WriteAllBytes(path, bytes)
-        WithBoxCloser(Sub(form)
+        WithBoxCloser(Of MainForm)(Sub(form)
                           OpenDataFile(form, path)
                           Run(form, "LoadRecords", path)
                           Dim names = Enumerable.Range(0, 14).Select(Function(k) "Brand" & k).ToArray()
@@ -108,7 +108,7 @@ Public Class BrandStatFlagsTests
         Next
         bytes(27) = 127                                ' the checksum, the sum of the bytes from 28
         IO.File.WriteAllBytes(path, bytes)
-        WithBoxCloser(Sub(form)
+        WithBoxCloser(Of MainForm)(Sub(form)
                           OpenDataFile(form, path)
                           form.checkBox1.Checked = True
                           Run(form, "WriteDeviceClick", form.Button19, EventArgs.Empty)
@@ -141,7 +141,7 @@ Public Class BrandStatFlagsTests
     Public Sub WriteNumericValuesWritesBoostedValuesClamped()
         Dim path = IO.Path.GetTempFileName()
         IO.File.WriteAllBytes(path, New Byte(2999) {})
-        WithBoxCloser(Sub(form)
+        WithBoxCloser(Of MainForm)(Sub(form)
                           OpenDataFile(form, path)
                           SetMember(form, "_entryOffset", "1000")
                           Dim bases = {form.Numv1, form.Numv2, form.Numv3, form.Numv4, form.Numv14}
@@ -167,24 +167,6 @@ Public Class BrandStatFlagsTests
         SetMember(form, "_filePath", path)
         SetMember(form, "_baseOffset", "0")
         SetMember(form, "IsSecondaryMode", True)
-    End Sub
-
-    ''' <summary>Runs a test on a new MainForm, closing any message box it shows.</summary>
-    Private Shared Sub WithBoxCloser(ByVal test As Action(Of MainForm))
-        Dim boxCloser As New Timer With {.Interval = 50}
-        AddHandler boxCloser.Tick, Sub()
-                                       For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                                           box.Close()
-                                       Next
-                                   End Sub
-        Dim form As New MainForm()
-        Try
-            boxCloser.Start()
-            test(form)
-        Finally
-            boxCloser.Dispose()
-            form.Dispose()
-        End Try
     End Sub
 
 End Class

@@ -26,4 +26,32 @@ Friend Module FormReflection
         Return form.GetType().GetField(name, Flags).GetValue(form)
     End Function
 
+    ''' <summary>Runs a test on a new form, closing each message box it shows.</summary>
+    Friend Sub WithBoxCloser(Of T As {Form, New})(ByVal test As Action(Of T))
+        Dim boxCloser As New Timer With {.Interval = 50}
+        AddHandler boxCloser.Tick, Sub()
+                                       For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                           box.Close()
+                                       Next
+                                   End Sub
+        Dim form As New T()
+        Try
+            boxCloser.Start()
+            test(form)
+        Finally
+            boxCloser.Dispose()
+            form.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Where the window is a file dialog's, types the path into it and opens it.</summary>
+    Friend Function AnswerFileDialog(ByVal window As Form, ByVal path As String) As Boolean
+        Const Hidden = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim dialog = TryCast(window.GetType().GetField("owner", Hidden)?.GetValue(window), FileDialog)
+        If dialog Is Nothing Then Return False
+        CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox).Text = path
+        CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
+        Return True
+    End Function
+
 End Module

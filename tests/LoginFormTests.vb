@@ -35,7 +35,7 @@ Public Class LoginFormTests
     <Fact>
     Public Sub ConvertAuthAcceptsAndRefusesTheGroupCodes()
         Dim accepted = New Integer() {2, 5, 6, 7, 9, 10, 11, 12, 15, 16, 20, 21, 22, 23, 24, 27, 28, 29, 30, 31, 33, 34}
-        WithBoxCloser(Sub(form)
+        WithBoxCloser(Of App.Forms.LoginForm)(Sub(form)
                           For code = 0 To 35
                               Assert.Equal(accepted.Contains(code), CBool(Run(form, "ConvertAuth", CStr(code))))
                           Next
@@ -62,24 +62,6 @@ Public Class LoginFormTests
             Net.WebRequest.DefaultWebProxy = proxy
             standIn.Kill()
             IO.File.Delete(users)
-        End Try
-    End Sub
-
-    ''' <summary>Runs a test on a new LoginForm, closing each message box the form shows.</summary>
-    Private Shared Sub WithBoxCloser(ByVal test As Action(Of App.Forms.LoginForm))
-        Dim boxCloser As New Timer With {.Interval = 50}
-        AddHandler boxCloser.Tick, Sub()
-                                       For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                                           box.Close()
-                                       Next
-                                   End Sub
-        Dim form As New App.Forms.LoginForm()
-        Try
-            boxCloser.Start()
-            test(form)
-        Finally
-            boxCloser.Dispose()
-            form.Dispose()
         End Try
     End Sub
 

@@ -37,12 +37,8 @@ Public Class MainForm2Tests
         AddHandler pump.Tick,
             Sub()
                 For Each shown In Application.OpenForms.Cast(Of Form)().ToArray()
-                    Dim owner = shown.GetType().GetField("owner", Hidden)
-                    Dim dialog = If(owner Is Nothing, Nothing, TryCast(owner.GetValue(shown), FileDialog))
                     If shown Is form Then
-                    ElseIf dialog IsNot Nothing AndAlso DateTime.Now - started < TimeSpan.FromSeconds(20) Then
-                        CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox).Text = path
-                        CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
+                    ElseIf DateTime.Now - started < TimeSpan.FromSeconds(20) AndAlso AnswerFileDialog(shown, path) Then
                     Else
                         boxes.Add(shown.Text)
                         shown.Close()

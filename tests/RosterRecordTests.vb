@@ -3,7 +3,6 @@ Public Class RosterRecordTests
 
     Private Const SlotSize As Long = 62179352
     Private Const RecordSize As Long = 626760
-    Private Const Hidden = BindingFlags.NonPublic Or BindingFlags.Instance
 
     ''' <summary>LoadEntries2 lists the 50 slots: twelve spaces mark an empty slot, else the slot's number byte and name.</summary>
     <Fact>
@@ -202,11 +201,7 @@ Public Class RosterRecordTests
         Dim dir = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         AddHandler boxCloser.Tick, Sub()
                                        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                                           Dim dialog = TryCast(box.GetType().GetField("owner", Hidden)?.GetValue(box), FileDialog)
-                                           If dialog IsNot Nothing Then
-                                               CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox).Text = Path.Combine(dir, pick)
-                                               CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
-                                           Else
+                                           If Not AnswerFileDialog(box, Path.Combine(dir, pick)) Then
                                                boxes.Add(box.Text)
                                                box.DialogResult = DialogResult.Yes
                                            End If
