@@ -176,7 +176,7 @@ Public Class ImageJobsTests
         probe.Start()
         Dim port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
         probe.Stop()
-        Dim exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SignInStandIn.exe")
+        Dim exe = Path.Combine(Path.GetDirectoryName(GetType(ImageJobsTests).Assembly.Location), "SignInStandIn.exe")
         Dim standIn = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " users.txt """ & gallery & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         standIn.StandardOutput.ReadLine()
         Dim address = App.Forms.My.MySettings.Default.GalleryAddress

@@ -51,7 +51,7 @@ Public Class LoginFormTests
         probe.Start()
         Dim port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
         probe.Stop()
-        Dim exe = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SignInStandIn.exe")
+        Dim exe = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(LoginFormTests).Assembly.Location), "SignInStandIn.exe")
         Dim standIn = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " """ & users & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         standIn.StandardOutput.ReadLine()
         Dim proxy = Net.WebRequest.DefaultWebProxy
