@@ -44,6 +44,19 @@ Friend Module FormReflection
         End Try
     End Sub
 
+    ''' <summary>Starts the sign-in stand-in (stubs/SignInStandIn, built beside the tests) on a free port
+    ''' with the files it is given, and returns once it listens.</summary>
+    Friend Function StartStandIn(ByVal files As String, ByRef port As Integer) As Process
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        Dim exe = Path.Combine(Path.GetDirectoryName(GetType(FormReflection).Assembly.Location), "SignInStandIn.exe")
+        Dim standIn = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " " & files) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        standIn.StandardOutput.ReadLine()
+        Return standIn
+    End Function
+
     ''' <summary>Where the window is a file dialog's, types the path into it and opens it.</summary>
     Friend Function AnswerFileDialog(ByVal window As Form, ByVal path As String) As Boolean
         Const Hidden = BindingFlags.NonPublic Or BindingFlags.Instance

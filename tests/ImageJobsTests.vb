@@ -172,13 +172,8 @@ Public Class ImageJobsTests
                 picture.Save(Path.Combine(gallery, "Background2", n & ".png"), Imaging.ImageFormat.Png)
             End Using
         Next
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
-        Dim exe = Path.Combine(Path.GetDirectoryName(GetType(ImageJobsTests).Assembly.Location), "SignInStandIn.exe")
-        Dim standIn = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " users.txt """ & gallery & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        standIn.StandardOutput.ReadLine()
+        Dim port As Integer
+        Dim standIn = StartStandIn("users.txt """ & gallery & """", port)
         Dim address = App.Forms.My.MySettings.Default.GalleryAddress
         Dim form As New MainForm()
         Try

@@ -47,13 +47,8 @@ Public Class LoginFormTests
     Private Shared Sub WithStandIn(ByVal test As Action(Of App.Forms.LoginForm))
         Dim users = IO.Path.GetTempFileName()
         IO.File.WriteAllLines(users, {"tester letmein 9", "other secret 3"})
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
-        Dim exe = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(LoginFormTests).Assembly.Location), "SignInStandIn.exe")
-        Dim standIn = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & port & " """ & users & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        standIn.StandardOutput.ReadLine()
+        Dim port As Integer
+        Dim standIn = StartStandIn("""" & users & """", port)
         Dim proxy = Net.WebRequest.DefaultWebProxy
         Try
             Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", port)
