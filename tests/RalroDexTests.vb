@@ -78,6 +78,14 @@ Public Class RalroDexTests
         Assert.True(Near(bm.GetPixel(35, 26), Color.Lime))
         Dim mirror = bm.GetPixel(35, 31)
         Assert.True(mirror.G > mirror.R + 60 AndAlso mirror.G > mirror.B + 60, "mirror starts with the last row")
+        ' Rotate270FlipY stands the picture on its side, 10 wide and 20 high at 25,20: the green
+        ' band down its left side, red above blue.
+        box.PictureReflection = False
+        box.PictureRF = PR_Rev1_Picturebox.RotateImageRF.Rotate270FlipY
+        bm = Draw(box)
+        Assert.True(Near(bm.GetPixel(27, 30), Color.Lime))
+        Assert.True(Near(bm.GetPixel(32, 24), Color.Red))
+        Assert.True(Near(bm.GetPixel(32, 36), Color.Blue))
     End Sub
 
     <Fact>
@@ -105,16 +113,19 @@ Public Class RalroDexTests
         tb.TextMaxLength = 5
         tb.Text = "abcdefgh"
         Assert.Equal("abcde", inner.Text)
+        tb.TextMaxLength = 0
+        tb.Text = "no limit"
+        Assert.Equal("no limit", inner.Text)
         inner.Text = "typed"
         Assert.Equal("typed", tb.Text)
         tb.CharacterCasing = PR_Rev1_Textbox.AutoFormatsettings.Upper
         tb.TextAlign = PR_Rev1_Textbox.DrawTextpos.Center
         tb.TextMultiline = True
-        tb.PasswordChar = "*"c
+        tb.PasswordChar = "#"c
         Assert.Equal(CharacterCasing.Upper, inner.CharacterCasing)
         Assert.Equal(HorizontalAlignment.Center, inner.TextAlign)
         Assert.True(inner.Multiline)
-        Assert.Equal("*"c, inner.PasswordChar)
+        Assert.Equal("#"c, inner.PasswordChar)
     End Sub
 
     <Fact>
@@ -126,12 +137,33 @@ Public Class RalroDexTests
         End Using
         Dim bar As New PR_Rev1_ProgressBar With {.Style = PR_Rev1_ProgressBar.ProgressBarStyle.Progress_Image, .Progress_Picture = texture}
         bar.Value = 50
-        ' Taken by number: RotateFlipType 4, a flip along X alone.
+        ' Rotate180FlipY comes to a flip along X alone.
         bar.PictureRF = PR_Rev1_ProgressBar.RotateImageRF.Rotate180FlipY
         Dim bm = Draw(bar)
         ' The 18-pixel square ends 2 pixels past the bar's end at x 60: red now on the right.
         Assert.True(Near(bm.GetPixel(48, 12), Color.Blue))
         Assert.True(Near(bm.GetPixel(58, 12), Color.Red))
+        ' RotateNoneFlipY turns top and bottom only: red stays on the left, down to the bottom.
+        bar.PictureRF = PR_Rev1_ProgressBar.RotateImageRF.RotateNoneFlipY
+        bm = Draw(bar)
+        Assert.True(Near(bm.GetPixel(48, 18), Color.Red))
+        Assert.True(Near(bm.GetPixel(58, 18), Color.Blue))
+    End Sub
+
+    <Fact>
+    Public Sub ProgressBarZoomsItsBackgroundImageKeepingItsShape()
+        Dim square As New Bitmap(12, 12)
+        Using g = Graphics.FromImage(square)
+            g.Clear(Color.Red)
+        End Using
+        Dim bar As New PR_Rev1_ProgressBar With {.BackColor = Color.White, .Color3Effect = Color.White, .Color4Effect = Color.White}
+        bar.BackgroundImage = square
+        bar.BackgroundImageLayout = ImageLayout.Zoom
+        Dim bm = Draw(bar)
+        ' Zoomed to the bar's height: a 24-pixel square in the middle of the 120 x 24 bar.
+        Assert.True(Near(bm.GetPixel(60, 12), Color.Red))
+        Assert.True(Near(bm.GetPixel(20, 12), Color.White))
+        Assert.True(Near(bm.GetPixel(100, 12), Color.White))
     End Sub
 
     <Fact>

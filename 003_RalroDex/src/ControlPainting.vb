@@ -13,8 +13,20 @@ Friend Module ControlPainting
             Dim Band As New Region(bounds)
             Band.Exclude(RB)
             g.FillRegion(fillBrush, Band)
+            Band.Dispose()
         End If
-        If thickness > 0 Then g.DrawRectangle(New Pen(frameBrush, thickness), RB)
+        If thickness > 0 Then
+            Using P As New Pen(frameBrush, thickness)
+                g.DrawRectangle(P, RB)
+            End Using
+        End If
     End Sub
+
+    ''' <summary>
+    ''' The RotateFlipType that each member of the controls' RotateImageRF names, in the members'
+    ''' order (the members' numbers are not those of RotateFlipType).
+    ''' </summary>
+    Friend ReadOnly PictureRFTypes As RotateFlipType() = {RotateFlipType.RotateNoneFlipNone, RotateFlipType.RotateNoneFlipY, RotateFlipType.RotateNoneFlipXY, RotateFlipType.Rotate90FlipXY,
+        RotateFlipType.Rotate180FlipY, RotateFlipType.Rotate270FlipX, RotateFlipType.Rotate270FlipY, RotateFlipType.Rotate270FlipXY}
 
 End Module

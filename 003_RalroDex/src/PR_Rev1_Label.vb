@@ -208,10 +208,10 @@ Imports System.Drawing.Drawing2D
 
     <Category("Darstellung"), Browsable(True), Localizable(True), Description("Set Image Style")> Property PictureRF As RotateImageRF
         Get
-            Return _BackgroundImageRF
+            Return Array.IndexOf(PictureRFTypes, _BackgroundImageRF)
         End Get
         Set(value As RotateImageRF)
-            _BackgroundImageRF = value
+            _BackgroundImageRF = PictureRFTypes(value)
             Invalidate()
         End Set
     End Property
@@ -262,10 +262,12 @@ Imports System.Drawing.Drawing2D
             Dim imgg2 As Bitmap = CType(Picture.Clone(), Bitmap)
             imgg2.RotateFlip(RotateFlipType.RotateNoneFlipY)
             gfx.DrawImage(imgg2, 0, Picture.Height + 2)
+            imgg2.Dispose()
             Dim rc As New Rectangle(0, Picture.Height + 2, Picture.Width, reflHeight)
             gfx.FillRectangle(fadeBrush, rc)
         Finally
             If Not gfx Is Nothing Then CType(gfx, IDisposable).Dispose()
+            fadeBrush.Dispose()
 
         End Try
 
@@ -335,6 +337,7 @@ Imports System.Drawing.Drawing2D
                     MyBase.OnPaint(e)
 
             End Select
+            _Brush.Dispose()
 
         End If
     End Sub
@@ -362,6 +365,7 @@ Imports System.Drawing.Drawing2D
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
         R1 = ClientRectangle
         If BGStyle = Backgroundstyleoption.Brush AndAlso R1.Width > 0 AndAlso R1.Height > 0 Then
+            BR.Dispose()
             BR = New LinearGradientBrush(R1, C1, C2, LGR1)
             UpdateColors()
             X.Colors = Array.ConvertAll(X.Colors, Function(k) Color.FromArgb(_LinearGradientAlpha, k))

@@ -172,10 +172,10 @@ Imports System.Drawing.Drawing2D
 
     <Category("Darstellung"), Browsable(True), Localizable(True), Description("Set Image Style")> Property PictureRF As RotateImageRF
         Get
-            Return _BackgroundImageRF
+            Return Array.IndexOf(PictureRFTypes, _BackgroundImageRF)
         End Get
         Set(value As RotateImageRF)
-            _BackgroundImageRF = value
+            _BackgroundImageRF = PictureRFTypes(value)
             Invalidate()
         End Set
     End Property
@@ -252,12 +252,14 @@ Imports System.Drawing.Drawing2D
             Dim imgg2 As Bitmap = CType(Picture.Clone(), Bitmap)
             imgg2.RotateFlip(RotateFlipType.RotateNoneFlipY)
             g.DrawImage(imgg2, 0, Picture.Height + 2)
+            imgg2.Dispose()
             Dim rc As New Rectangle(0, Picture.Height + 2, Picture.Width, reflHeight)
             g.FillRectangle(fadeBrush, rc)
         Finally
             ' The Graphics is released even when drawing throws; img goes back to the caller, who
             ' owns it.
             If Not g Is Nothing Then CType(g, IDisposable).Dispose()
+            fadeBrush.Dispose()
 
         End Try
 
@@ -284,13 +286,14 @@ Imports System.Drawing.Drawing2D
 
     ''' <summary>
     ''' The blend runs C1, C2, C2, C1, so both edges show colour 1 and the middle band colour 2. C3
-    ''' and C4 become new border brushes on every call.
+    ''' and C4 become new border brushes on every call, in place of the old ones, released here.
     ''' </summary>
     Public Sub UpdateColors()
         ' InterpolationColors needs X.Positions to hold the same count of values, starting at 0
         ' and ending at 1.
         X.Colors = {C1, C2, C2, C1}
         BR.InterpolationColors = X
+        If Not BC Is Nothing Then BC.Dispose() : BC1.Dispose()
         BC = New SolidBrush(C3)
         BC1 = New SolidBrush(C4)
     End Sub
@@ -320,6 +323,7 @@ Imports System.Drawing.Drawing2D
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
         R1 = ClientRectangle
         If BGStyle = Backgroundstyleoption.Brush AndAlso R1.Width > 0 AndAlso R1.Height > 0 Then
+            BR.Dispose()
             BR = New LinearGradientBrush(R1, C1, C2, LGR1)
             UpdateColors()
             X.Colors = Array.ConvertAll(X.Colors, Function(k) Color.FromArgb(_LinearGradientAlpha, k))

@@ -166,12 +166,11 @@ Public Class PR_Rev1_Picturebox
     <Description("Set Image Style"), Category("Darstellung"), Browsable(True), Localizable(True)>
     Public Property PictureRF() As RotateImageRF
         Get
-            Return _BackgroundImageRF
+            Return Array.IndexOf(PictureRFTypes, _BackgroundImageRF)
         End Get
         Set(value As RotateImageRF)
-            ' The conversion goes by number, not by name. RotateFlipType receives whichever member
-            ' has the same number.
-            _BackgroundImageRF = value
+            ' Each member stands for the RotateFlipType of the same name.
+            _BackgroundImageRF = PictureRFTypes(value)
             Invalidate()
         End Set
     End Property
@@ -332,12 +331,14 @@ Public Class PR_Rev1_Picturebox
             ' The copy is flipped, so the original Picture is left unchanged.
             B4.RotateFlip(RotateFlipType.RotateNoneFlipY)
             g.DrawImage(B4, 0, Picture.Height + 2)
+            B4.Dispose()
             Dim rec As New Rectangle(0, Picture.Height + 2, Picture.Width, H1)
             g.FillRectangle(Gra, rec)
         Finally
             If (g IsNot Nothing) Then
                 g.Dispose()
             End If
+            Gra.Dispose()
         End Try
         Return bitmap
     End Function
@@ -351,6 +352,8 @@ Public Class PR_Rev1_Picturebox
         X.Colors = New Color() {C1, C2, C2, C1}
         BR.InterpolationColors = X
 
+        ' The brushes replaced are released first.
+        If BC IsNot Nothing Then BC.Dispose() : BC1.Dispose()
         BC = New SolidBrush(C3)
         BC1 = New SolidBrush(C4)
     End Sub
@@ -381,6 +384,7 @@ Public Class PR_Rev1_Picturebox
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
         R1 = ClientRectangle
         If BGStyle = Backgroundstyleoption.Brush AndAlso R1.Width > 0 AndAlso R1.Height > 0 Then
+            BR.Dispose()
             BR = New LinearGradientBrush(R1, C1, C2, LGR1)
             UpdateColors()
             X.Colors = Array.ConvertAll(X.Colors, Function(k) Color.FromArgb(_LinearGradientAlpha, k))

@@ -58,6 +58,9 @@ Partial Public Class PR_Rev1_ProgressBar
         R5 = R2
         R6 = New Rectangle(R2.X + 1, R2.Y + 1, R2.Width - 3, R2.Height - 3)
 
+        ' The brushes of the last layout are released before they are replaced.
+        If Not B1 Is Nothing Then B1.Dispose() : B4.Dispose()
+        B2.Dispose()
         B1 = New Drawing2D.LinearGradientBrush(R1, Color.FromArgb(_AlphaEffect, C7), Color.FromArgb(_AlphaEffect, C8), LGR1)
         B2 = New Drawing2D.LinearGradientBrush(R1, C2, C3, LGR1)
         B2.InterpolationColors = X

@@ -440,12 +440,11 @@ System.ComponentModel.Description("Set Image Style")>
             System.ComponentModel.Localizable(True)>
     Public Property PictureRF As RotateImageRF
         Get
-            ' The conversion goes by number, not by name. Each RotateImageRF member takes the
-            ' RotateFlipType whose value equals its position, 0..7.
-            Return CType(_TextureImageRF, RotateImageRF)
+            ' Each RotateImageRF member stands for the RotateFlipType of the same name.
+            Return CType(Array.IndexOf(PictureRFTypes, _TextureImageRF), RotateImageRF)
         End Get
         Set(ByVal value As RotateImageRF)
-            _TextureImageRF = value
+            _TextureImageRF = PictureRFTypes(value)
             ' _TextureImageRF is only read in OnPaint, so a repaint is enough and UpdateProgress
             ' is not called.
             Invalidate()
@@ -659,6 +658,7 @@ System.ComponentModel.Localizable(True)>
                     End If
             End Select
         End If
+        If Not _Brush Is Nothing Then _Brush.Dispose()
     End Sub
 
     ''' <summary>
@@ -723,7 +723,10 @@ System.ComponentModel.Localizable(True)>
                 End If
                 e.Graphics.DrawImage(DBI, Ix, Iy)
             ElseIf Me.BackgroundImageLayout = ImageLayout.Zoom Then
-                DBI = New Bitmap(BI, Width, Height)
+                ' Scaled by the smaller of the two ratios, so the whole image fits and keeps its
+                ' shape; a thin strip keeps at least one pixel, as Bitmap rejects a zero size.
+                Dim Z As Double = Math.Min(Width / BI.Width, Height / BI.Height)
+                DBI = New Bitmap(BI, Math.Max(1, CInt(BI.Width * Z)), Math.Max(1, CInt(BI.Height * Z)))
                 Ix = Width / 2 - DBI.Width / 2
                 Iy = Height / 2 - DBI.Height / 2
                 e.Graphics.DrawImage(DBI, Ix, Iy)
@@ -734,37 +737,49 @@ System.ComponentModel.Localizable(True)>
                 For iX = 0 To Width Step BI.Width
                     DBI = New Bitmap(BI, BI.Width, BI.Height)
                     e.Graphics.DrawImage(DBI, iX, 0)
+                    DBI.Dispose()
                     For iY = BI.Height To Height Step BI.Height
                         DBI = New Bitmap(BI, BI.Width, BI.Height)
                         e.Graphics.DrawImage(DBI, iX, iY)
+                        DBI.Dispose()
                     Next
                 Next
             End If
+            DBI.Dispose()
         End If
         If _ProgressBarStyle = ProgressBarStyle.Progress_Image AndAlso Not Me.TI Is Nothing Then
             If Me.ProgressAlign = eProgressPosition.Left Then
                 ' The picture is scaled to a square three pixels short of the bar thickness on
                 ' each side, so any rotate or flip keeps its size and the placement below. Height
                 ' must exceed 6 here, as Bitmap rejects a non-positive size.
-                TI1 = CType(New Bitmap(TI, Me.Height - 6, Me.Height - 6).Clone(), Bitmap)
+                Using S As New Bitmap(TI, Me.Height - 6, Me.Height - 6)
+                    TI1 = CType(S.Clone(), Bitmap)
+                End Using
                 TI1.RotateFlip(_TextureImageRF)
                 ' The right edge of the picture sits two pixels past R5's width, so it moves with
                 ' R5.
                 e.Graphics.DrawImage(TI1, CInt(R5.Width - TI1.Width) + 2, 1 + 2)
             ElseIf Me.ProgressAlign = eProgressPosition.Right Then
-                TI1 = CType(New Bitmap(TI, Me.Height - 6, Me.Height - 6).Clone(), Bitmap)
+                Using S As New Bitmap(TI, Me.Height - 6, Me.Height - 6)
+                    TI1 = CType(S.Clone(), Bitmap)
+                End Using
                 TI1.RotateFlip(_TextureImageRF)
                 e.Graphics.DrawImage(TI1, R5.X, 1 + 2)
             ElseIf Me.ProgressAlign = eProgressPosition.Up Then
                 ' For vertical bars the square is based on Width, which must exceed 6.
-                TI1 = CType(New Bitmap(TI, Me.Width - 6, Me.Width - 6).Clone(), Bitmap)
+                Using S As New Bitmap(TI, Me.Width - 6, Me.Width - 6)
+                    TI1 = CType(S.Clone(), Bitmap)
+                End Using
                 TI1.RotateFlip(_TextureImageRF)
                 e.Graphics.DrawImage(TI1, 3, CInt(R5.Height - TI1.Height) + 3)
             ElseIf Me.ProgressAlign = eProgressPosition.Down Then
-                TI1 = CType(New Bitmap(TI, Me.Width - 6, Me.Width - 6).Clone(), Bitmap)
+                Using S As New Bitmap(TI, Me.Width - 6, Me.Width - 6)
+                    TI1 = CType(S.Clone(), Bitmap)
+                End Using
                 TI1.RotateFlip(_TextureImageRF)
                 e.Graphics.DrawImage(TI1, 3, R5.Y - 3)
             End If
+            TI1.Dispose()
         End If
         G.Dispose()
         B.Dispose()

@@ -242,12 +242,12 @@ Public Class PR_Rev1_Textbox
             ' The character is stored on the inner box, which does the masking. The getter reads
             ' it back from there.
             Tbox.PasswordChar = value
-            ' A Char of Nothing (code 0) turns masking off. Any other character switches on the
-            ' system password mask.
+            ' A Char of Nothing (code 0) turns masking off; any other character masks the text
+            ' itself. Either way the system password mask stays off, as it would take its place.
             If value = Nothing Then
                 Tbox.UseSystemPasswordChar = False
             Else
-                Tbox.UseSystemPasswordChar = True
+                Tbox.UseSystemPasswordChar = False
             End If
             Invalidate()
         End Set
@@ -263,8 +263,8 @@ Public Class PR_Rev1_Textbox
         Set(ByVal value As String)
             ' Only the first MaxLength characters are kept. For example, MaxLength 5 and
             ' "abcdefgh" gives "abcde". When the length equals MaxLength, the remove count is 0
-            ' and the text is unchanged.
-            If value.Length >= Tbox.MaxLength Then
+            ' and the text is unchanged. MaxLength 0 sets no limit.
+            If Tbox.MaxLength > 0 AndAlso value.Length >= Tbox.MaxLength Then
                 Tbox.Text = value.Remove(Tbox.MaxLength, value.Length - Tbox.MaxLength)
             Else
                 Tbox.Text = value
@@ -403,7 +403,8 @@ Public Class PR_Rev1_Textbox
         BR.InterpolationColors = X
 
         ' SB is built from the base fore colour, so it must be rebuilt here whenever ForeColor
-        ' changes.
+        ' changes. The brushes replaced are released first.
+        If Not SB Is Nothing Then SB.Dispose() : BC.Dispose() : BC1.Dispose()
         SB = New SolidBrush(MyBase.ForeColor)
         BC = New SolidBrush(C4)
         BC1 = New SolidBrush(C5)
@@ -440,6 +441,7 @@ Public Class PR_Rev1_Textbox
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
         R1 = ClientRectangle
         If _Backgroundstyle = Backgroundstyleoption.Brush AndAlso R1.Width > 0 AndAlso R1.Height > 0 Then
+            BR.Dispose()
             BR = New LinearGradientBrush(R1, C1, C2, LGR1)
             UpdateColors()
             X.Colors = Array.ConvertAll(X.Colors, Function(k) Color.FromArgb(_LinearGradientAlpha, k))
