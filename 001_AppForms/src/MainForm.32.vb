@@ -66,7 +66,7 @@ Partial Public Class MainForm
 
         werslistfile.Writer.WriteSByte(1)
 
-        werslistfile.StreamPosition += 229
+        werslistfile.StreamPosition = number003 + 458
 
         werslistfile.Writer.WriteSByte(1)
 
