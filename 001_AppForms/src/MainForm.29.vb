@@ -118,8 +118,9 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ApplyPatchToFirstFile()
+        Dim myASMOD As PatchFile = Nothing
         Try
-            Dim myASMOD As New PatchFile(firstFilePath, PatchFile.EndianType.BigEndian, 0)
+            myASMOD = New PatchFile(firstFilePath, PatchFile.EndianType.BigEndian, 0)
 
             Dim sourcebuf(1357719) As Byte
             Dim maxlenbak As UInteger = 0
@@ -135,6 +136,7 @@ Partial Public Class MainForm
             Dim tmpbuf3 As Byte() = myASMOD.Reader.ReadBytes(&HB30, PatchFile.EndianType.Little)
 
             myASMOD.CloseStream()
+            myASMOD = Nothing
 
             'Fix buffer
             tmpbuf2.CopyTo(sourcebuf, 0)
@@ -190,6 +192,7 @@ Partial Public Class MainForm
 
             If GetLabel5().Text = DecodeLiteral("RosterQ30") Then
                 MsgBox(DecodeLiteral("Utilities_CustomRosterBackgrounds_MSG5"))
+                Exit Sub
             ElseIf MsgBox(DecodeLiteral("RosterQ40") & GetLabel5().Text & DecodeLiteral("RosterQ50") & GetLabel4().Text, CInt(CStr(32) & CStr(4)), DecodeLiteral("RosterTitle")) = MsgBoxResult.Yes Then
                 WriteSecondFileData(secondFilePath, sourcebuf, maxlenbak)
             Else
@@ -198,27 +201,31 @@ Partial Public Class MainForm
             End If
             MsgBox(DecodeLiteral("Utilities_CustomRosterBackgrounds_MSG8"))
         Catch ex As Exception
+            If myASMOD IsNot Nothing Then myASMOD.CloseStream()
             MsgBox(ex.Message.ToString())
         End Try
     End Sub
 
     Private Sub WriteSecondFileData(ByVal baseFile As String, ByVal buf As Byte(), ByVal len As UInteger)
         Dim Mylittle As New PatchFile(baseFile, PatchFile.EndianType.Little, 0)
-        Mylittle.StreamPosition = &HD000
-        Mylittle.Writer.WriteBytes(buf, &HA9000)
+        Try
+            Mylittle.StreamPosition = &HD000
+            Mylittle.Writer.WriteBytes(buf, &HA9000)
 
-        Mylittle.StreamPosition += &H4000
-        Mylittle.Writer.WriteBytes(buf, &HA9000, &HA2798)
+            Mylittle.StreamPosition += &H4000
+            Mylittle.Writer.WriteBytes(buf, &HA9000, &HA2798)
 
-        Mylittle.SwapEndian()
+            Mylittle.SwapEndian()
 
-        Mylittle.StreamPosition = &HD00C
-        Mylittle.Writer.WriteUInt32(len)
-        Mylittle.StreamPosition = &H15C320
-        Mylittle.Writer.WriteUInt32(len)
-        Mylittle.StreamPosition = &H15C794
-        Mylittle.Writer.WriteUInt32(len)
-        Mylittle.CloseStream()
+            Mylittle.StreamPosition = &HD00C
+            Mylittle.Writer.WriteUInt32(len)
+            Mylittle.StreamPosition = &H15C320
+            Mylittle.Writer.WriteUInt32(len)
+            Mylittle.StreamPosition = &H15C794
+            Mylittle.Writer.WriteUInt32(len)
+        Finally
+            Mylittle.CloseStream()
+        End Try
     End Sub
 #End Region
 End Class
