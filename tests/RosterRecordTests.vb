@@ -85,7 +85,8 @@ Public Class RosterRecordTests
     End Sub
 
     ''' <summary>Cleaning a slot's flag in the data file's mode: the companion file beside the Export folder loses the
-    ''' flagged size from its total in three places and its flag, and the data file takes the new total.</summary>
+    ''' flagged size from its total in three places and its flag, and the data file takes the new total; in the save's
+    ''' mode the same for the companion named with the slot (from 10 up; below, a hidden prefix) and the save.</summary>
     <Fact>
     Public Sub CleanSlotFlagWritesTheCompanionFileBesideTheExportFolder()
         WithForm(Sub(form, dir, boxes)
@@ -111,6 +112,24 @@ Public Class RosterRecordTests
                      Assert.Equal(New Byte() {0}, Peek(companion, SlotSize + 1359601, 1))
                      Assert.Equal(New Byte() {0, 1, &H86, &H9B}, Peek(save, 446464 + 3792, 4))
                      Assert.Equal(1, boxes.Count)
+                     Dim primary = Sparse(Path.Combine(dir, "Export"), "SAVE", 1427352)
+                     Dim numbered = Sparse(dir, "SAVE12", 1427352)
+                     Poke(numbered, 53260, New Byte() {0, 1, &H86, &HA0})
+                     Poke(numbered, 1427249, New Byte() {5})
+                     Poke(primary, 489980 + 1877, New Byte() {9})
+                     SetMember(form, "_filePath", primary)
+                     SetMember(form, "IsSecondaryMode", False)
+                     SetMember(form, "IsPrimaryMode", True)
+                     slots.Items(1).Selected = False
+                     slots.Items(12).Selected = True
+                     Run(form, "HandleSlotAction", Nothing, EventArgs.Empty)
+                     For Each place In {53260, 1426208, 1427348}
+                         Assert.Equal(New Byte() {0, 1, &H86, &H9B}, Peek(numbered, place, 4))
+                     Next
+                     Assert.Equal(New Byte() {0}, Peek(numbered, 1427249, 1))
+                     Assert.Equal(New Byte() {0, 1, &H86, &H9B}, Peek(primary, 489980 + 1808, 4))
+                     Assert.Equal(New Byte() {0}, Peek(primary, 489980 + 1877, 1))
+                     Assert.Equal(2, boxes.Count)
                  End Sub)
     End Sub
 
