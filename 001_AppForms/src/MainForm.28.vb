@@ -388,9 +388,9 @@ Partial Public Class MainForm
 
                     fpci_handler.CloseStream()
                     ' Update for Player 1 Create A wrestler save offset
-                    Dim create_a As New PatchFile(_filePath, PatchFile.EndianType.Little, 0L)
 
                     If _offsetStep <> 0 Then
+                        Dim create_a As New PatchFile(_filePath, PatchFile.EndianType.Little, 0L)
                         create_a.StreamPosition = CULng(CStr(CDbl(_baseOffset) + CDec(_offsetStep)))
                         create_a.Writer.Write(personal_a)
                         create_a.SwapEndian()
