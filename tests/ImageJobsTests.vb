@@ -123,7 +123,8 @@ Public Class ImageJobsTests
         End Try
     End Sub
 
-    ''' <summary>The radios show their own group of controls and hide the others.</summary>
+    ''' <summary>The radios show their own group of controls and hide the others; the slot panel shows
+    ''' with the slot list still empty, as before a save is opened.</summary>
     <Fact>
     Public Sub RadiosShowTheirPanels()
         Dim form As New MainForm()
@@ -137,6 +138,7 @@ Public Class ImageJobsTests
             form.radioButton5.Checked = True
             Assert.True(form.groupBox6.Visible And form.groupBox7.Visible)
             Assert.False(form.GroupBox3.Visible Or form.GroupBox4.Visible Or form.Button8.Enabled)
+            form.radioButton7.PerformClick()
             For k = 0 To 49
                 form.GetListView32().Items.Add(CStr(k)).SubItems.Add("slot")
             Next

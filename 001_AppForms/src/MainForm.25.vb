@@ -401,7 +401,7 @@ Partial Public Class MainForm
             GetGroupBox7().SendToBack()
             GetGroupBox4().Visible = True
             GetGroupBox4().BringToFront()
-            GetListView32().Items(0).Selected = True
+            If GetListView32().Items.Count > 0 Then GetListView32().Items(0).Selected = True
             GetButton8().Enabled = False
             GetButton72().Enabled = False
             GetButton62().Enabled = False
