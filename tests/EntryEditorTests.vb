@@ -168,6 +168,16 @@ Public Class EntryEditorTests
         Assert.Equal(New Byte() {0, 2}, saved.Skip(E + 252).Take(2))
         Assert.Equal(New Byte() {9, 1, 7, 9, 11, 14, 24}, saved.Skip(E + 270).Take(7))
         Assert.Equal(record.Skip(E + 300).Take(20), saved.Skip(E + 300).Take(20))
+
+        ' LoadSettings reads the entry as PopulateControls does: saved again, the scale, unit and codes are the file's.
+        IO.File.WriteAllBytes(path, record)
+        Run(Form, "LoadSettings", path)
+        Run(Form, "SaveSettings", path)
+        saved = IO.File.ReadAllBytes(path)
+        IO.File.Delete(path)
+        Assert.Equal(New Byte() {&HF, &H5B, &HF, &H5B}, saved.Skip(E + 48).Take(4))
+        Assert.Equal(New Byte() {1, 2}, saved.Skip(E + 252).Take(2))
+        Assert.Equal(codes, saved.Skip(E + 270).Take(7))
     End Sub
 
 End Class

@@ -18,70 +18,75 @@ Partial Public Class MainForm
     Private Sub LoadSettings(ByVal offset As String)
         Try
             Dim br As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
-            br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset)))
+            Try
+                br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset)))
 
-            GetPaddingUpDown().Value = br.Reader.ReadU8()
-            GetMarginUpDown().Value = br.Reader.ReadU8()
-            GetOffsetYUpDown().Value = br.Reader.ReadU8()
-            GetOffsetXUpDown().Value = br.Reader.ReadU8()
-            GetDepthUpDown().Value = br.Reader.ReadU8()
-            GetHeightUpDown().Value = br.Reader.ReadU8()
-            GetWidthUpDown().Value = br.Reader.ReadU8()
-            GetUpDown08().Value = br.Reader.ReadU8()
-            GetUpDown09().Value = br.Reader.ReadU8()
-            GetUpDown10().Value = br.Reader.ReadU8()
-            GetUpDown11().Value = br.Reader.ReadU8()
-            GetUpDown12().Value = br.Reader.ReadU8()
-            GetUpDown13().Value = br.Reader.ReadU8()
-            GetUpDown14().Value = br.Reader.ReadU8()
-            br.StreamPosition += 14
-            _valueA = br.Reader.ReadS8()
-            br.StreamPosition += 2
-            _valueB = br.Reader.ReadS8()
-            br.StreamPosition += 8
+                GetPaddingUpDown().Value = br.Reader.ReadU8()
+                GetMarginUpDown().Value = br.Reader.ReadU8()
+                GetOffsetYUpDown().Value = br.Reader.ReadU8()
+                GetOffsetXUpDown().Value = br.Reader.ReadU8()
+                GetDepthUpDown().Value = br.Reader.ReadU8()
+                GetHeightUpDown().Value = br.Reader.ReadU8()
+                GetWidthUpDown().Value = br.Reader.ReadU8()
+                GetUpDown08().Value = br.Reader.ReadU8()
+                GetUpDown09().Value = br.Reader.ReadU8()
+                GetUpDown10().Value = br.Reader.ReadU8()
+                GetUpDown11().Value = br.Reader.ReadU8()
+                GetUpDown12().Value = br.Reader.ReadU8()
+                GetUpDown13().Value = br.Reader.ReadU8()
+                GetUpDown14().Value = br.Reader.ReadU8()
+                br.StreamPosition += 14
+                _valueA = br.Reader.ReadS8()
+                br.StreamPosition += 2
+                _valueB = br.Reader.ReadS8()
+                br.StreamPosition += 8
 
-            GetTrackBar1().Value = br.Reader.ReadS8()
-            GetTrackBar2().Value = br.Reader.ReadS8()
-            GetTrackBar3().Value = br.Reader.ReadS8()
-            GetTrackBar4().Value = br.Reader.ReadS8()
+                GetTrackBar1().Value = br.Reader.ReadS8()
+                GetTrackBar2().Value = br.Reader.ReadS8()
+                GetTrackBar3().Value = br.Reader.ReadS8()
+                GetTrackBar4().Value = br.Reader.ReadS8()
+                br.StreamPosition += 6
+                _scaleRaw = br.Reader.ReadInt16()
+                GetScaleUpDown().Value = _scaleRaw / 21.6
 
-            br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 54))
-            GetNameTextBox().Text = br.Reader.ReadString(30)
-            br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 122))
-            GetSecondTextBox().Text = br.Reader.ReadString(40)
-            br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 214))
-            GetThirdTextBox().Text = br.Reader.ReadString(20)
+                br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 54))
+                GetNameTextBox().Text = br.Reader.ReadString(30)
+                br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 122))
+                GetSecondTextBox().Text = br.Reader.ReadString(40)
+                br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 214))
+                GetThirdTextBox().Text = br.Reader.ReadString(20)
 
-            br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 252))
-            _modeFlag = br.Reader.ReadS8()
-            _secondFlag = br.Reader.ReadS8()
-            br.StreamPosition += 16
-            _extra1 = br.Reader.ReadS8()
-            _extra2 = br.Reader.ReadS8()
-            _extra3 = br.Reader.ReadS8()
-            _extra4 = br.Reader.ReadS8()
-            _extra5 = br.Reader.ReadS8()
-            _extra6 = br.Reader.ReadS8()
-            _extra7 = br.Reader.ReadS8()
+                br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 252))
+                unitChoice = br.Reader.ReadS8()
+                unitIndex = br.Reader.ReadS8()
+                br.StreamPosition += 16
+                firstSelectionCode = br.Reader.ReadS8()
+                secondSelectionCode = br.Reader.ReadS8()
+                thirdSelectionCode = br.Reader.ReadS8()
+                fourthSelectionCode = br.Reader.ReadS8()
+                fifthSelectionCode = br.Reader.ReadS8()
+                sixthSelectionCode = br.Reader.ReadS8()
+                seventhSelectionCode = br.Reader.ReadS8()
 
-            br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 300))
-            choice1 = br.Reader.ReadInt16()
-            choice2 = br.Reader.ReadInt16()
-            choice3 = br.Reader.ReadInt16()
-            choice4 = br.Reader.ReadInt16()
-            choice5 = br.Reader.ReadInt16()
-            choice6 = br.Reader.ReadInt16()
-            choice7 = br.Reader.ReadInt16()
-            choice8 = br.Reader.ReadInt16()
-            choice9 = br.Reader.ReadInt16()
-            choice10 = br.Reader.ReadInt16()
+                br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 300))
+                choice1 = br.Reader.ReadInt16()
+                choice2 = br.Reader.ReadInt16()
+                choice3 = br.Reader.ReadInt16()
+                choice4 = br.Reader.ReadInt16()
+                choice5 = br.Reader.ReadInt16()
+                choice6 = br.Reader.ReadInt16()
+                choice7 = br.Reader.ReadInt16()
+                choice8 = br.Reader.ReadInt16()
+                choice9 = br.Reader.ReadInt16()
+                choice10 = br.Reader.ReadInt16()
+            Finally
+                br.CloseStream()
+            End Try
 
-            br.CloseStream()
-
-            If _modeFlag = 0 Then
+            If unitChoice = 0 Then
                 GetModeOneRadio().Checked = False
                 GetModeZeroRadio().Checked = True
-            ElseIf _modeFlag = 1 Then
+            ElseIf unitChoice = 1 Then
                 GetModeZeroRadio().Checked = False
                 GetModeOneRadio().Checked = True
             End If
