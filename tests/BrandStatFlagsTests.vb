@@ -97,6 +97,29 @@ Public Class BrandStatFlagsTests
         IO.File.Delete(path)
     End Sub
 
+    ''' <summary>WriteFullRecord (the brand write) with a value over 255 shows its message, leaves the record as it was and
+    ''' releases the file. The test sets offsetText, which OnSubmitClicked takes from a hidden value.</summary>
+    <Fact>
+    Public Sub BrandWriteWithABadValueLeavesTheRecordAndTheFile()
+        Dim path = IO.Path.GetTempFileName()
+        Dim bytes(BrandTable + 14 * 52) As Byte
+        Text.Encoding.ASCII.GetBytes("Brand3").CopyTo(bytes, BrandTable + 52 * 3)
+        bytes(BrandTable + 52 * 3 + 48) = 5 : bytes(BrandTable + 52 * 3 + 49) = 63
+        IO.File.WriteAllBytes(path, bytes)
+        WithBoxCloser(Of MainForm)(Sub(form)
+                          OpenDataFile(form, path)
+                          SetMember(form, "offsetText", CStr(BrandTable + 52 * 3))
+                          SetMember(form, "selectedCode", "7")
+                          form.brandnameTextBox1.Text = "Other"
+                          form.logosize.Text = "300"
+                          Run(form, "WriteFullRecord", path)
+                          Using New IO.FileStream(path, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
+                          End Using
+                          Assert.Equal(bytes.Skip(BrandTable + 52 * 3).Take(52), IO.File.ReadAllBytes(path).Skip(BrandTable + 52 * 3).Take(52))
+                      End Sub)
+        IO.File.Delete(path)
+    End Sub
+
     ''' <summary>The Flags tab's write: with checkBox1 each clear flag byte becomes 1, with checkBox2 each 1 becomes 0,
     ''' other bytes are kept, and the checksum at 24 follows.</summary>
     <Fact>

@@ -176,18 +176,22 @@ Partial Public Class MainForm
     Private Sub WriteFullRecord(ByVal fileName As String)
         Try
             Dim patch As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
-            patch.StreamPosition = _baseOffset + CDec(offsetText)
-            For i As Integer = 0 To 19
-                patch.Writer.WriteHexString(DecodeLiteral("2ı"))
-            Next
-            patch.StreamPosition = _baseOffset + CDec(offsetText)
-            patch.Writer.WriteString(nameTextBox.Text)
+            Try
+                Dim value As Byte = CByte(valueTextBox.Text)
+                patch.StreamPosition = _baseOffset + CDec(offsetText)
+                For i As Integer = 0 To 19
+                    patch.Writer.WriteHexString(DecodeLiteral("2ı"))
+                Next
+                patch.StreamPosition = _baseOffset + CDec(offsetText)
+                patch.Writer.WriteString(nameTextBox.Text)
 
 
-            patch.StreamPosition = _baseOffset + CDec(offsetText) + 48
-            patch.Writer.WriteSByte(CSByte(selectedCode))
-            patch.Writer.WriteByte(CByte(valueTextBox.Text))
-            patch.CloseStream()
+                patch.StreamPosition = _baseOffset + CDec(offsetText) + 48
+                patch.Writer.WriteSByte(CSByte(selectedCode))
+                patch.Writer.WriteByte(value)
+            Finally
+                patch.CloseStream()
+            End Try
         Catch
             MsgBox(DecodeLiteral("@Ŷɱͭѳ"))
         End Try
