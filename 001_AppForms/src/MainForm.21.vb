@@ -57,296 +57,299 @@ Partial Public Class MainForm
         subIDCB.Text = DecodeLiteral("")
         cpuLeftyChkBox.Checked = 0
         Dim table As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
-        If offsetCB.Items.Item(0).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("0")
-                levelCB_3.Text = offsetCB.Items.Item(0).Text
-                table.StreamPosition = CStr(_baseOffset + 447036 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 0
-                offsetText = DecodeLiteral("")
+        Try
+            If offsetCB.Items.Item(0).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("0")
+                    levelCB_3.Text = offsetCB.Items.Item(0).Text
+                    table.StreamPosition = CStr(_baseOffset + 447036 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 0
+                    offsetText = DecodeLiteral("")
 
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("0")
-                levelCB_3.Text = offsetCB.Items.Item(0).Text
-                table.StreamPosition = CStr(_baseOffset + 823996 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 0
-                offsetText = DecodeLiteral("")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("0")
+                    levelCB_3.Text = offsetCB.Items.Item(0).Text
+                    table.StreamPosition = CStr(_baseOffset + 823996 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 0
+                    offsetText = DecodeLiteral("")
+                End If
+
+
+            ElseIf offsetCB.Items.Item(1).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("3")
+                    levelCB_3.Text = offsetCB.Items.Item(1).Text
+                    table.StreamPosition = CStr(_baseOffset + 447088 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 0
+                    offsetText = DecodeLiteral("")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("3")
+                    levelCB_3.Text = offsetCB.Items.Item(1).Text
+                    table.StreamPosition = CStr(_baseOffset + 824048 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 0
+                    offsetText = DecodeLiteral("")
+                End If
+
+            ElseIf offsetCB.Items.Item(2).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("2")
+                    levelCB_3.Text = offsetCB.Items.Item(2).Text
+                    table.StreamPosition = CStr(_baseOffset + 447140 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("2")
+                    levelCB_3.Text = offsetCB.Items.Item(2).Text
+                    table.StreamPosition = CStr(_baseOffset + 824100 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                End If
+
+            ElseIf offsetCB.Items.Item(3).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("5")
+                    levelCB_3.Text = offsetCB.Items.Item(3).Text
+                    table.StreamPosition = CStr(_baseOffset + 447192 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("5")
+                    levelCB_3.Text = offsetCB.Items.Item(3).Text
+                    table.StreamPosition = CStr(_baseOffset + 824152 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                End If
+
+            ElseIf offsetCB.Items.Item(4).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("4")
+                    levelCB_3.Text = offsetCB.Items.Item(4).Text
+                    table.StreamPosition = CStr(_baseOffset + 447244 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 0
+                    offsetText = DecodeLiteral("")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("4")
+                    levelCB_3.Text = offsetCB.Items.Item(4).Text
+                    table.StreamPosition = CStr(_baseOffset + 824204 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 0
+                    offsetText = DecodeLiteral("")
+                End If
+
+            ElseIf offsetCB.Items.Item(5).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("7")
+                    levelCB_3.Text = offsetCB.Items.Item(5).Text
+                    table.StreamPosition = CStr(_baseOffset + 447296 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 0
+                    offsetText = DecodeLiteral("")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("7")
+                    levelCB_3.Text = offsetCB.Items.Item(5).Text
+                    table.StreamPosition = CStr(_baseOffset + 824256 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 0
+                    offsetText = DecodeLiteral("")
+                End If
+
+            ElseIf offsetCB.Items.Item(6).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("6")
+                    levelCB_3.Text = offsetCB.Items.Item(6).Text
+                    table.StreamPosition = CStr(_baseOffset + 447348 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 0
+                    offsetText = DecodeLiteral("")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("6")
+                    levelCB_3.Text = offsetCB.Items.Item(6).Text
+                    table.StreamPosition = CStr(_baseOffset + 824308 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 0
+                    offsetText = DecodeLiteral("")
+                End If
+
+            ElseIf offsetCB.Items.Item(7).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("9")
+                    levelCB_3.Text = offsetCB.Items.Item(7).Text
+                    table.StreamPosition = CStr(_baseOffset + 447400 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("9")
+                    levelCB_3.Text = offsetCB.Items.Item(7).Text
+                    table.StreamPosition = CStr(_baseOffset + 824360 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                End If
+
+            ElseIf offsetCB.Items.Item(8).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("8")
+                    levelCB_3.Text = offsetCB.Items.Item(8).Text
+                    table.StreamPosition = CStr(_baseOffset + 447452 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("8")
+                    levelCB_3.Text = offsetCB.Items.Item(8).Text
+                    table.StreamPosition = CStr(_baseOffset + 824412 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                End If
+
+
+            ElseIf offsetCB.Items.Item(9).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("3ı")
+                    levelCB_3.Text = offsetCB.Items.Item(9).Text
+                    table.StreamPosition = CStr(_baseOffset + 447504 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("3ı")
+                    levelCB_3.Text = offsetCB.Items.Item(9).Text
+                    table.StreamPosition = CStr(_baseOffset + 824464 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                End If
+
+
+            ElseIf offsetCB.Items.Item(10).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("3İ")
+                    levelCB_3.Text = offsetCB.Items.Item(10).Text
+                    table.StreamPosition = CStr(_baseOffset + 447556 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("3İ")
+                    levelCB_3.Text = offsetCB.Items.Item(10).Text
+                    table.StreamPosition = CStr(_baseOffset + 824516 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                End If
+
+            ElseIf offsetCB.Items.Item(11).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("3ĳ")
+                    levelCB_3.Text = offsetCB.Items.Item(11).Text
+                    table.StreamPosition = CStr(_baseOffset + 447608 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("3ĳ")
+                    levelCB_3.Text = offsetCB.Items.Item(11).Text
+                    table.StreamPosition = CStr(_baseOffset + 824568 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                End If
+
+            ElseIf offsetCB.Items.Item(12).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("3Ĳ")
+                    levelCB_3.Text = offsetCB.Items.Item(12).Text
+                    table.StreamPosition = CStr(_baseOffset + 447660 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("3Ĳ")
+                    levelCB_3.Text = offsetCB.Items.Item(12).Text
+                    table.StreamPosition = CStr(_baseOffset + 824620 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 1
+                    offsetText = DecodeLiteral("")
+                    If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
+                End If
+
+            ElseIf offsetCB.Items.Item(13).Selected = True Then
+                If IsPrimaryMode = True Then
+                    codeText = DecodeLiteral("3ĵ")
+                    levelCB_3.Text = offsetCB.Items.Item(13).Text
+                    table.StreamPosition = CStr(_baseOffset + 447712 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 0
+                    offsetText = DecodeLiteral("")
+                ElseIf IsSecondaryMode = True Then
+                    codeText = DecodeLiteral("3ĵ")
+                    levelCB_3.Text = offsetCB.Items.Item(13).Text
+                    table.StreamPosition = CStr(_baseOffset + 824672 + &H30)
+                    selectedCode = CStr(CInt(table.Reader.ReadCode()))
+                    subIDCB.Text = CStr(table.Reader.ReadValue())
+                    cpuLeftyChkBox.Enabled = 0
+                    offsetText = DecodeLiteral("")
+                End If
+
             End If
-
-
-        ElseIf offsetCB.Items.Item(1).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("3")
-                levelCB_3.Text = offsetCB.Items.Item(1).Text
-                table.StreamPosition = CStr(_baseOffset + 447088 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 0
-                offsetText = DecodeLiteral("")
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("3")
-                levelCB_3.Text = offsetCB.Items.Item(1).Text
-                table.StreamPosition = CStr(_baseOffset + 824048 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 0
-                offsetText = DecodeLiteral("")
-            End If
-
-        ElseIf offsetCB.Items.Item(2).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("2")
-                levelCB_3.Text = offsetCB.Items.Item(2).Text
-                table.StreamPosition = CStr(_baseOffset + 447140 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("2")
-                levelCB_3.Text = offsetCB.Items.Item(2).Text
-                table.StreamPosition = CStr(_baseOffset + 824100 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            End If
-
-        ElseIf offsetCB.Items.Item(3).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("5")
-                levelCB_3.Text = offsetCB.Items.Item(3).Text
-                table.StreamPosition = CStr(_baseOffset + 447192 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("5")
-                levelCB_3.Text = offsetCB.Items.Item(3).Text
-                table.StreamPosition = CStr(_baseOffset + 824152 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            End If
-
-        ElseIf offsetCB.Items.Item(4).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("4")
-                levelCB_3.Text = offsetCB.Items.Item(4).Text
-                table.StreamPosition = CStr(_baseOffset + 447244 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 0
-                offsetText = DecodeLiteral("")
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("4")
-                levelCB_3.Text = offsetCB.Items.Item(4).Text
-                table.StreamPosition = CStr(_baseOffset + 824204 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 0
-                offsetText = DecodeLiteral("")
-            End If
-
-        ElseIf offsetCB.Items.Item(5).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("7")
-                levelCB_3.Text = offsetCB.Items.Item(5).Text
-                table.StreamPosition = CStr(_baseOffset + 447296 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 0
-                offsetText = DecodeLiteral("")
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("7")
-                levelCB_3.Text = offsetCB.Items.Item(5).Text
-                table.StreamPosition = CStr(_baseOffset + 824256 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 0
-                offsetText = DecodeLiteral("")
-            End If
-
-        ElseIf offsetCB.Items.Item(6).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("6")
-                levelCB_3.Text = offsetCB.Items.Item(6).Text
-                table.StreamPosition = CStr(_baseOffset + 447348 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 0
-                offsetText = DecodeLiteral("")
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("6")
-                levelCB_3.Text = offsetCB.Items.Item(6).Text
-                table.StreamPosition = CStr(_baseOffset + 824308 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 0
-                offsetText = DecodeLiteral("")
-            End If
-
-        ElseIf offsetCB.Items.Item(7).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("9")
-                levelCB_3.Text = offsetCB.Items.Item(7).Text
-                table.StreamPosition = CStr(_baseOffset + 447400 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("9")
-                levelCB_3.Text = offsetCB.Items.Item(7).Text
-                table.StreamPosition = CStr(_baseOffset + 824360 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            End If
-
-        ElseIf offsetCB.Items.Item(8).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("8")
-                levelCB_3.Text = offsetCB.Items.Item(8).Text
-                table.StreamPosition = CStr(_baseOffset + 447452 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("8")
-                levelCB_3.Text = offsetCB.Items.Item(8).Text
-                table.StreamPosition = CStr(_baseOffset + 824412 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            End If
-
-
-        ElseIf offsetCB.Items.Item(9).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("3ı")
-                levelCB_3.Text = offsetCB.Items.Item(9).Text
-                table.StreamPosition = CStr(_baseOffset + 447504 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("3ı")
-                levelCB_3.Text = offsetCB.Items.Item(9).Text
-                table.StreamPosition = CStr(_baseOffset + 824464 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            End If
-
-
-        ElseIf offsetCB.Items.Item(10).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("3İ")
-                levelCB_3.Text = offsetCB.Items.Item(10).Text
-                table.StreamPosition = CStr(_baseOffset + 447556 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("3İ")
-                levelCB_3.Text = offsetCB.Items.Item(10).Text
-                table.StreamPosition = CStr(_baseOffset + 824516 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            End If
-
-        ElseIf offsetCB.Items.Item(11).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("3ĳ")
-                levelCB_3.Text = offsetCB.Items.Item(11).Text
-                table.StreamPosition = CStr(_baseOffset + 447608 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("3ĳ")
-                levelCB_3.Text = offsetCB.Items.Item(11).Text
-                table.StreamPosition = CStr(_baseOffset + 824568 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-            End If
-
-        ElseIf offsetCB.Items.Item(12).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("3Ĳ")
-                levelCB_3.Text = offsetCB.Items.Item(12).Text
-                table.StreamPosition = CStr(_baseOffset + 447660 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("3Ĳ")
-                levelCB_3.Text = offsetCB.Items.Item(12).Text
-                table.StreamPosition = CStr(_baseOffset + 824620 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 1
-                offsetText = DecodeLiteral("")
-                If subIDCB.Text = DecodeLiteral("1") Then subIDCB.Text = DecodeLiteral("2Ļȳ")
-            End If
-
-        ElseIf offsetCB.Items.Item(13).Selected = True Then
-            If IsPrimaryMode = True Then
-                codeText = DecodeLiteral("3ĵ")
-                levelCB_3.Text = offsetCB.Items.Item(13).Text
-                table.StreamPosition = CStr(_baseOffset + 447712 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 0
-                offsetText = DecodeLiteral("")
-            ElseIf IsSecondaryMode = True Then
-                codeText = DecodeLiteral("3ĵ")
-                levelCB_3.Text = offsetCB.Items.Item(13).Text
-                table.StreamPosition = CStr(_baseOffset + 824672 + &H30)
-                selectedCode = CStr(CInt(table.Reader.ReadCode()))
-                subIDCB.Text = CStr(table.Reader.ReadValue())
-                cpuLeftyChkBox.Enabled = 0
-                offsetText = DecodeLiteral("")
-            End If
-
-        End If
-
-        table.CloseStream()
+        Finally
+            table.CloseStream()
+        End Try
         ShowItemForCode()
     End Sub
 
