@@ -16,7 +16,8 @@ Public Class SaveSlotTests
     End Sub
 
     ''' <summary>Apply in the main save's mode, from the two lists' selections: the source entry lands in
-    ''' the picked slot with that slot's ids, and the save keeps a checksum UpdateBaseChecksum accepts.</summary>
+    ''' the picked slot with that slot's ids, and the save keeps a checksum UpdateBaseChecksum accepts.
+    ''' Before a slot is picked, Apply changes nothing.</summary>
     <Fact>
     Public Sub ApplyCopiesTheSourceEntryIntoThePickedSlot()
         Const Base As Integer = &HC000 ' the base offset ReadHeader finds in a header of zeros
@@ -47,6 +48,13 @@ Public Class SaveSlotTests
             sources.Handle.ToString()
             slots.Handle.ToString()
             sources.Items(2).Selected = True
+            ' With no slot picked, Apply writes nothing and leaves both files closed.
+            Run(form, "OnApplyClick", Nothing, EventArgs.Empty)
+            For Each f In {save, source}
+                Using New FileStream(f, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+                End Using
+            Next
+            Assert.Equal(data, File.ReadAllBytes(save))
             slots.Items(3).Selected = True
             Run(form, "OnApplyClick", Nothing, EventArgs.Empty)
             Assert.Equal(0UI, GetMember(form, "_baseChecksum"))
@@ -98,6 +106,19 @@ Public Class SaveSlotTests
             Next
         End Using
         File.Delete(companion)
+    End Sub
+
+    ''' <summary>Re-signing stops at the companion file's name (hidden here): the save it opened is closed again.</summary>
+    <Fact>
+    Public Sub ResignClosesTheSaveWhereItStops()
+        Dim save = Path.GetTempFileName()
+        WithBoxCloser(Of MainForm)(Sub(form)
+                                       SetMember(form, "_filePath", save)
+                                       Run(form, "ExtractSelectedEntry", Nothing, EventArgs.Empty)
+                                   End Sub)
+        Using New FileStream(save, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+        End Using
+        File.Delete(save)
     End Sub
 
     ''' <summary>Re-signing an entry: the total at 53260 loses the old entry's byte sum and gains the new one's.</summary>

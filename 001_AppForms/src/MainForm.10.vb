@@ -5,6 +5,7 @@ Partial Public Class MainForm
 
     Public Sub PopulateListView(ByVal LoadPath As String)
         Dim bin As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
+        Try
         ListView1.Items.Clear()
 
         bin.StreamPosition = CULng(CStr(CDbl(_baseOffset) + CDec(CDbl(ListThreeValue00) + 52)))
@@ -73,7 +74,9 @@ Partial Public Class MainForm
         ListView1.Items(10).SubItems.Add(bin.Reader.ReadString(50))
         ListView1.Items(10).SubItems.Add(DecodeLiteral(""))
 
-        bin.CloseStream()
+        Finally
+            bin.CloseStream()
+        End Try
     End Sub
 
 #End Region

@@ -3,6 +3,7 @@ Partial Public Class MainForm
 
     Sub PopulateItemList(ByVal value As String)
         Dim dataFile As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
+        Try
         GetFavoritesList().Items.Clear()
         dataFile.StreamPosition = CULng(CStr(_baseOffset + CDec(ListFourValue00 + 52)))
         GetFavoritesList().Items.Add(DecodeLiteral(""))
@@ -164,6 +165,8 @@ Partial Public Class MainForm
         GetFavoritesList().Items(31).SubItems.Add(CStr(dataFile.Reader.ReadUInt16()))
         GetFavoritesList().Items(31).SubItems.Add(dataFile.Reader.ReadString(50))
         GetFavoritesList().Items(31).SubItems.Add(DecodeLiteral(""))
-        dataFile.CloseStream()
+        Finally
+            dataFile.CloseStream()
+        End Try
     End Sub
 End Class

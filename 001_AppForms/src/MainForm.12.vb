@@ -3,6 +3,7 @@ Partial Public Class MainForm
 
     Sub LoadRows(ByVal Location As String)
         Dim patch As PatchFile = New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
+        Try
         GetRecentList().Items.Clear()
         patch.StreamPosition = CStr(_baseOffset + CDec(Value01))
         If Not patch.Reader.ReadString(28) = DecodeLiteral("") Then
@@ -554,7 +555,9 @@ Partial Public Class MainForm
             GetRecentList().Items(49).SubItems.Add(DecodeLiteral(","))
             GetRecentList().Items(49).SubItems.Add(DecodeLiteral("@ŉɓ͖ј"))
         End If
-        patch.CloseStream()
+        Finally
+            patch.CloseStream()
+        End Try
         GetListView32().Items.Clear()
         Dim i As Integer
         For i = 0 To GetRecentList().Items.Count - 1

@@ -12,6 +12,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub FillDumpList(ByVal o As String)
         Dim dataFile As New PatchFile(o, PatchFile.EndianType.BigEndian, 0L)
+        Try
         GetListView3().Items.Clear()
         Dim baseAddress As UInteger = 0
         Dim skip As Integer = 0
@@ -46,7 +47,9 @@ Partial Public Class MainForm
             End If
             index += 1
         Loop While index <= 49
-        dataFile.CloseStream()
+        Finally
+            dataFile.CloseStream()
+        End Try
     End Sub
     ''' <summary>
     ''' Gives all ten combo boxes the same items in the same order: primary, secondary, tertiary,

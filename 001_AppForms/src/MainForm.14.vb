@@ -3,6 +3,7 @@ Partial Public Class MainForm
 
     Public Sub LoadItems(ByVal filePath As String)
         Dim file As PatchFile = New PatchFile(filePath, PatchFile.EndianType.BigEndian, 0)
+        Try
         GetListView4().Items.Clear()
         file.StreamPosition = CULng(CStr(_baseOffset + CDec(Value01)))
         If file.Reader.ReadAsciiString(&H1C) <> DecodeLiteral("") Then
@@ -454,6 +455,8 @@ Partial Public Class MainForm
             GetListView4().Items.Add(DecodeLiteral(","))
             GetListView4().Items.Item(49).SubItems.Add(DecodeLiteral("@ŉɓ͖ј"))
         End If
-        file.CloseStream()
+        Finally
+            file.CloseStream()
+        End Try
     End Sub
 End Class

@@ -3,6 +3,7 @@ Partial Public Class MainForm
 
     Public Sub LoadEntries(ByVal filePath As String)
         Dim MyApp As New PatchFile(filePath, PatchFile.EndianType.BigEndian, 0)
+        Try
         GetListView4().Items.Clear()
         MyApp.StreamPosition = 1353684UL
         If MyApp.Reader.ReadString(28) <> DecodeLiteral("") Then
@@ -455,6 +456,8 @@ Partial Public Class MainForm
             GetListView4().Items.Add(DecodeLiteral(","))
             GetListView4().Items(49).SubItems.Add(DecodeLiteral("@ŉɓ͖ј"))
         End If
-        MyApp.CloseStream()
+        Finally
+            MyApp.CloseStream()
+        End Try
     End Sub
 End Class

@@ -44,6 +44,7 @@ Partial Public Class MainForm
             Else
                 _filePath = Nothing
                 MsgBox(("ObbeLio"), MsgBoxStyle.Exclamation, ("ObbeLio"))
+                patch.CloseStream()
             End If
         End If
     End Sub
@@ -104,6 +105,7 @@ Partial Public Class MainForm
                 If Not patch.Reader.ReadMagic() = 961044UL Then
                     _filePath = Nothing
                     MsgBox(("ObbeLio"), MsgBoxStyle.Exclamation, ("ObbeLio"))
+                    patch.CloseStream()
                 Else
                     IsSecondaryMode = True
                     IsPrimaryMode = False
@@ -141,6 +143,7 @@ Partial Public Class MainForm
             Else
                 _filePath = Nothing
                 MsgBox(("ObbeLio"), MsgBoxStyle.Exclamation, ("ObbeLio"))
+                patch.CloseStream()
             End If
         End If
     End Sub

@@ -480,9 +480,11 @@ Partial Public Class MainForm
     End Sub
     Private Sub WriteSaveFile()
         Dim MyPmTmp As String = _slotIndex
+        Dim BR As PatchFile = Nothing
+        Dim BR2 As PatchFile = Nothing
         Try
-            Dim BR As PatchFile = New PatchFile(SecondaryPath, PatchFile.EndianType.BigEndian, 0L)
-            Dim BR2 As PatchFile = New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
+            BR = New PatchFile(SecondaryPath, PatchFile.EndianType.BigEndian, 0L)
+            BR2 = New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
             If _fileSuffix <= 9 Then
                 _fileSuffix = DecodeLiteral("0") & _fileSuffix
             End If
@@ -507,6 +509,8 @@ Partial Public Class MainForm
 
                     BR.CloseStream()
                     BR2.CloseStream()
+                    BR = Nothing
+                    BR2 = Nothing
 
                     ComputeNewChecksums(_filePath)
                     UpdateBaseChecksum(_filePath)
@@ -518,6 +522,9 @@ Partial Public Class MainForm
             End If
         Catch
             MsgBox(DecodeLiteral("Fehler beim Speichern. Um die Textur zu übernehmen, selektiere diese in der Liste zweimal."))
+        Finally
+            If BR IsNot Nothing Then BR.CloseStream()
+            If BR2 IsNot Nothing Then BR2.CloseStream()
         End Try
         Try
             Dim den1 As String = _filePath.Replace(DecodeLiteral("ps3"), DecodeLiteral("")) & MyPmTmp & DecodeLiteral("")

@@ -15,11 +15,12 @@ Partial Public Class MainForm
             Dim tmpbr3 As New PatchFile(_filePath.Replace(DecodeLiteral(""), DecodeLiteral("")) & DecodeLiteral(""), PatchFile.EndianType.Little, 0)
             Dim tmpbr4 As New PatchFile(_filePath.Replace(DecodeLiteral(""), DecodeLiteral("")) & DecodeLiteral(""), PatchFile.EndianType.BigEndian, 0)
             Dim ico As Integer
+            Try
             If Not (_patchCountText = 0) Then
                 tmpbr.StreamPosition = 0 + (CDec(_fileSuffix) * 62179352)
                 Dim tmparry(62179351) As Byte
                 tmparry = tmpbr.Reader.ReadBytes(62179352, PatchFile.EndianType.Little)
-                Dim eoff As Integer = 0
+                Dim eoff As UInteger = 0
                 Dim esize As Integer = 0
                 Dim ecount As Integer = 0
 
@@ -30,7 +31,7 @@ Partial Public Class MainForm
                 Dim cd As New Checksums.ChecksumCalculator
                 esize = cd.ComputeChecksum(tmpbr.Reader.ReadBytes(284))
 
-                eoff = eoff - esize
+                eoff = CUInt((eoff - esize) And UInteger.MaxValue)
 
                 Dim earr5(3955) As Byte
 
@@ -47,6 +48,7 @@ Partial Public Class MainForm
                 earr3.CopyTo(earr5, 3804)
                 earr4.CopyTo(earr5, 3820)
                 tmpbr.CloseStream()
+                tmpbr = Nothing
 
                 If Not (_offsetStep = 0) Then
                     tmpbr2.StreamPosition = _baseOffset + CDec(_offsetStep)
@@ -77,7 +79,7 @@ Partial Public Class MainForm
                     tmpbr4.StreamPosition = 1353684 + (CDec(_slotIndex) * 62179352)
                     ecount = cd.ComputeChecksum(tmpbr4.Reader.ReadBytes(284))
 
-                    eoff = eoff + ecount
+                    eoff = CUInt((eoff + ecount) And UInteger.MaxValue)
                     tmpbr3.StreamPosition = 12 + (CDec(_slotIndex) * 62179352)
                     tmpbr3.Writer.WriteUInt32(eoff)
                     tmpbr3.StreamPosition = 1358560 + (CDec(_slotIndex) * 62179352)
@@ -93,12 +95,21 @@ Partial Public Class MainForm
                     tmpbr2.CloseStream()
                     tmpbr4.CloseStream()
                     tmpbr3.CloseStream()
+                    tmpbr2 = Nothing
+                    tmpbr3 = Nothing
+                    tmpbr4 = Nothing
 
                     WriteEntryHeader(GetTextBox1().Text.TrimEnd())
                     ComputeNewChecksums(_filePath)
                     UpdateBaseChecksum(_filePath)
                 End If
             End If
+            Finally
+                If tmpbr IsNot Nothing Then tmpbr.CloseStream()
+                If tmpbr2 IsNot Nothing Then tmpbr2.CloseStream()
+                If tmpbr3 IsNot Nothing Then tmpbr3.CloseStream()
+                If tmpbr4 IsNot Nothing Then tmpbr4.CloseStream()
+            End Try
 
             For ico = 0 To GetListView32().Items.Count - 1
                 GetListView32().Items(ico).Selected = False
@@ -240,9 +251,10 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub ExtractSelectedEntry(ByVal s As Object, ByVal e As System.EventArgs) Handles button11.Click
+        Dim tmpbr As PatchFile = Nothing
         Try
 
-            Dim tmpbr As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
+            tmpbr = New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
             Dim MyPmTmp As String = _slotIndex
             If _slotIndex <= 9 Then
                 MyPmTmp = DecodeLiteral("1") & _slotIndex
@@ -252,6 +264,7 @@ Partial Public Class MainForm
                 tmpbr.StreamPosition = _baseOffset + CDec(_offsetStep) 'offset
                 Dim zabe() As Byte = tmpbr.Reader.ReadBytes(1808) 'size
                 tmpbr.CloseStream()
+                tmpbr = Nothing
                 ComputeEntryChecksum(_outputPath, zabe)
                 Dim tmpbr1 As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
                 tmpbr1.StreamPosition = _baseOffset + CDec(_offsetStep) + 1808 'write offset
@@ -275,6 +288,8 @@ Partial Public Class MainForm
 
         Catch ex As Exception
             MsgBox(DecodeLiteral(""), vbExclamation)
+        Finally
+            If tmpbr IsNot Nothing Then tmpbr.CloseStream()
         End Try
     End Sub
 

@@ -4,6 +4,7 @@ Partial Public Class MainForm
     Public Sub PopulateList(ByVal o As String)
 
         Dim p As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
+        Try
 
         ListOne.Items.Clear()
 
@@ -277,7 +278,9 @@ Partial Public Class MainForm
         ListOne.Items(44).SubItems.Add(p.Reader.ReadString(50))
         ListOne.Items(44).SubItems.Add(DecodeLiteral(""))
 
-        p.CloseStream()
+        Finally
+            p.CloseStream()
+        End Try
 
     End Sub
 

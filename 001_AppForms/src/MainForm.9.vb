@@ -5,6 +5,7 @@ Partial Class MainForm
     Public Sub PopulateItems(ByVal value As String)
         'Get the address 
         Dim Address As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
+        Try
         'First clear the items
         ItemsListView.Items.Clear()
         '1 Area Value
@@ -195,7 +196,9 @@ Partial Class MainForm
         ItemsListView.Items(30).SubItems.Add(Address.Reader.ReadString(&H32))
         ItemsListView.Items(30).SubItems.Add(DecodeLiteral("Description:"))
         'End address
-        Address.CloseStream()
+        Finally
+            Address.CloseStream()
+        End Try
     End Sub
 
 End Class
