@@ -147,13 +147,19 @@ Public Class LoginForm
                 Exit Sub
             End If
 
-            If CheckCredentials(UsernameTextBox.Text, PasswordTextBox.Text) = True Then
+            '* Nothing when the check could not be made: no wrong login *'
+            Dim signedIn As Object = CheckCredentials(UsernameTextBox.Text, PasswordTextBox.Text)
+            If signedIn Is Nothing Then Exit Sub
 
-                '* Check registration list *'
+            If signedIn = True Then
+
+                '* Check registration list (Nothing when it could not be read) *'
                 Dim S As String = FetchPageText("http://pastebin.com/raw.php?i=LFEkwcGk")
+                If S Is Nothing Then Exit Sub
                 If S.Contains("?" + Me.UserNLabel.Text + "=") = False Then
                     MsgBox("Error: Login Not Accepted, Account do not match. Please Contact Rovan. #5", MsgBoxStyle.Exclamation, Nothing)
                     Me.Close()
+                    Exit Sub
                 Else
 
                     Dim n As String = "?"
@@ -287,6 +293,7 @@ Public Class LoginForm
 
         Catch ex As System.Exception
             MessageBox.Show(ex.Message, "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            CheckCredentials = Nothing
         End Try
     End Function
 
@@ -558,28 +565,34 @@ Public Class LoginForm
         Dim line As String = ""
         Dim data As String = ""
 
-        Dim request As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(url), System.Net.HttpWebRequest)
-        Dim response As System.Net.HttpWebResponse = CType(request.GetResponse(), System.Net.HttpWebResponse)
-        Dim reader As System.IO.StreamReader = New System.IO.StreamReader(response.GetResponseStream(), System.Text.Encoding.UTF8)
+        Try
+            Dim request As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(url), System.Net.HttpWebRequest)
+            Dim response As System.Net.HttpWebResponse = CType(request.GetResponse(), System.Net.HttpWebResponse)
+            Dim reader As System.IO.StreamReader = New System.IO.StreamReader(response.GetResponseStream(), System.Text.Encoding.UTF8)
 
-        line = ""
-        While line.Contains(keyString) = False
-            line = reader.ReadLine()
-            If line.Contains(keyString) Then
-                Exit While
-            End If
-        End While
+            line = ""
+            While line.Contains(keyString) = False
+                line = reader.ReadLine()
+                If line.Contains(keyString) Then
+                    Exit While
+                End If
+            End While
 
-        data = line
+            data = line
 
-        data = data.Replace("vŦɮ̼", "").Replace("8Ĭɣ̿", "").Replace("-", "")
-        data = data.Replace("(ŭɰͮѮԣ", "")
-        data = data.Replace(":", "").TrimStart()
-        data = data.Replace("'Ħȣ̿У", "")
-        data = data.Replace(" Ŀ", "").Replace("#", "").Replace(">Ľ", "=")
+            data = data.Replace("vŦɮ̼", "").Replace("8Ĭɣ̿", "").Replace("-", "")
+            data = data.Replace("(ŭɰͮѮԣ", "")
+            data = data.Replace(":", "").TrimStart()
+            data = data.Replace("'Ħȣ̿У", "")
+            data = data.Replace(" Ŀ", "").Replace("#", "").Replace(">Ľ", "=")
 
-        reader.Close()
-        response.Close()
+            reader.Close()
+            response.Close()
+
+        Catch ex As System.Exception
+            MessageBox.Show(ex.Message, "ERROR", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return Nothing
+        End Try
 
         Return data
 
