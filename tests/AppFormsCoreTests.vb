@@ -50,6 +50,23 @@ Public Class AppFormsCoreTests
         IO.File.Delete(path)
     End Sub
 
+    ''' <summary>Unicode text reads back in the byte order it was written in.</summary>
+    <Fact>
+    Public Sub UnicodeTextReadsBackInEitherByteOrder()
+        For Each order In {PatchFile.EndianType.BigEndian, PatchFile.EndianType.Little}
+            Dim path = TempFile(8)
+            Dim file As New PatchFile(path, order, 0)
+            Try
+                file.Writer.WriteUnicode("Slot")
+                file.StreamPosition = 0
+                Assert.Equal("Slot", file.Reader.ReadUnicodeString(8))
+            Finally
+                file.CloseStream()
+                IO.File.Delete(path)
+            End Try
+        Next
+    End Sub
+
     ''' <summary>Opening a main save takes its base offset from the two little-endian 24-bit numbers ReadHeader follows.</summary>
     <Fact>
     Public Sub ReadHeaderGivesTheMainSavesBaseOffset()
@@ -64,6 +81,8 @@ Public Class AppFormsCoreTests
             Dim baseOffset As String = file.Reader.ReadHeader(path)
             ' &HC000 + 513 * &H1000, plus (513 \ 170 + 1) * &H2000 for the one pass of the loop.
             Assert.Equal(&H215000L, CLng(baseOffset))
+            ' Given the segment's address, ReadIndirectAddress reads the same count (ReadHeader left the reader little-endian).
+            Assert.Equal(&H215000L, CLng(file.Reader.ReadIndirectAddress(AddressHelper.FormatSegmentAddress(2))))
         Finally
             file.CloseStream()
             IO.File.Delete(path)
@@ -93,6 +112,11 @@ Public Class AppFormsCoreTests
             Assert.Equal(200.0, bar.GetValue())
             bar.SetValue(-5)
             Assert.Equal(0.0, bar.GetPercent())
+            ' A maximum of 0 with the value 0 is 0 %.
+            bar.SetValue(0)
+            bar.SetMaximum(0)
+            Assert.Equal(0.0, bar.GetPercent())
+            bar.SetMaximum(200)
 
             bar.Size = New Size(100, 20)
             bar.SetValue(100)

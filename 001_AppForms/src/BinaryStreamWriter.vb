@@ -287,13 +287,13 @@ Public Class BinaryStreamWriter
 
 
     Public Sub WriteUnicode(ByVal text As String)
-        Dim chars As Char() = text.ToCharArray()
+        Dim bytes As Byte() = System.Text.Encoding.Unicode.GetBytes(text)
 
         If currentEndian = PatchFile.EndianType.Little Then
-            Array.Reverse(chars)
+            Array.Reverse(bytes)
         End If
 
-        binaryWriter.Write(System.Text.Encoding.Unicode.GetBytes(chars))
+        binaryWriter.Write(bytes)
     End Sub
 
 

@@ -98,9 +98,9 @@ Public Class EndianReader
 
         _stream.Position = (address + 47)
 
-        Dim result As Integer = &HC000
+        Dim count As Integer = ReadInt24()
 
-        Dim count As Integer
+        Dim result As Integer = &HC000 + (count * &H1000)
 
         While count >= 170
 

@@ -46,9 +46,10 @@ Partial Friend Class CfProgressBar
     ''' <summary>
     ''' Clamps to 0..100 and derives currentValue from the clamped percent. For example, with
     ''' maximum 200, SetValue(250) gives 125, which clamps to 100, so currentValue becomes 200.
+    ''' 0 of a maximum of 0 (NaN) counts as 0.
     ''' </summary>
     Public Sub SetPercentValue(ByVal value As Double)
-        If value < 0 Then
+        If value < 0 OrElse Double.IsNaN(value) Then
             value = 0
         ElseIf value > 100 Then
             value = 100
