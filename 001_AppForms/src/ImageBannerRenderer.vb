@@ -15,15 +15,17 @@ Public Class ImageBannerRenderer
 
             g.DrawImage(source, 0, 0, source.Width, source.Height)
 
-            Dim reflection As Bitmap = source
+            Dim reflection As Bitmap = source.Clone()
             reflection.RotateFlip(System.Drawing.RotateFlipType.RotateNoneFlipY)
 
             g.DrawImage(reflection, 0, source.Height)
+            reflection.Dispose()
 
             Dim fadeArea As Rectangle = New Rectangle(0, source.Height, source.Width, 105)
             g.FillRectangle(gradientBrush, fadeArea)
 
         End Using
+        gradientBrush.Dispose()
 
         Return banner
     End Function
