@@ -19,9 +19,11 @@ Public Class MainForm2
                 ptFile.CloseStream()
                 Try
                     readPT(PT01x)
-                Catch
+                Catch ex As Exception
+                    MsgBox(ex.Message, vbExclamation + vbOKOnly, "Error")
                 End Try
             Else
+                ptFile.CloseStream()
                 PT01x = Nothing
                 MsgBox("Error", vbExclamation + vbOKOnly, "Error")
             End If
@@ -164,9 +166,11 @@ Public Class MainForm2
                 ptFile.CloseStream()
                 Try
                     readPT3(PTinject)
-                Catch
+                Catch ex As Exception
+                    MsgBox(ex.Message, vbExclamation + vbOKOnly, "Error")
                 End Try
             Else
+                ptFile.CloseStream()
                 PTinject = Nothing
                 MsgBox("Error", vbExclamation + vbOKOnly, "Error")
             End If
