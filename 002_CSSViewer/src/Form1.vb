@@ -48,8 +48,10 @@ Public Class Form1
             ' The _b file is assumed present whenever the _a file is.
             If IO.File.Exists(Application.StartupPath & "\Default_a.dds") = True Then
                 a_bmp = DevIL.DevIL.LoadBitmap(Application.StartupPath & "\Default_a.dds")
+                If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
                 PictureBox1.Image = a_bmp
                 b_bmp = DevIL.DevIL.LoadBitmap(Application.StartupPath & "\Default_b.dds")
+                If PictureBox2.Image IsNot Nothing Then PictureBox2.Image.Dispose()
                 PictureBox2.Image = b_bmp
             Else
                 PictureBox1.Image = Nothing
@@ -66,8 +68,10 @@ Public Class Form1
         If RadioButton2.Checked = True Then
             If IO.File.Exists(Application.StartupPath & "\1 Attire_a.dds") = True Then
                 a_bmp = DevIL.DevIL.LoadBitmap(Application.StartupPath & "\1 Attire_a.dds")
+                If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
                 PictureBox1.Image = a_bmp
                 b_bmp = DevIL.DevIL.LoadBitmap(Application.StartupPath & "\1 Attire_b.dds")
+                If PictureBox2.Image IsNot Nothing Then PictureBox2.Image.Dispose()
                 PictureBox2.Image = b_bmp
             Else
                 PictureBox1.Image = Nothing
@@ -81,8 +85,10 @@ Public Class Form1
         If RadioButton3.Checked = True Then
             If IO.File.Exists(Application.StartupPath & "\2 Attire_a.dds") = True Then
                 a_bmp = DevIL.DevIL.LoadBitmap(Application.StartupPath & "\2 Attire_a.dds")
+                If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
                 PictureBox1.Image = a_bmp
                 b_bmp = DevIL.DevIL.LoadBitmap(Application.StartupPath & "\2 Attire_b.dds")
+                If PictureBox2.Image IsNot Nothing Then PictureBox2.Image.Dispose()
                 PictureBox2.Image = b_bmp
             Else
                 PictureBox1.Image = Nothing
@@ -96,8 +102,10 @@ Public Class Form1
         If RadioButton4.Checked = True Then
             If IO.File.Exists(Application.StartupPath & "\3 Attire_a.dds") = True Then
                 a_bmp = DevIL.DevIL.LoadBitmap(Application.StartupPath & "\3 Attire_a.dds")
+                If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
                 PictureBox1.Image = a_bmp
                 b_bmp = DevIL.DevIL.LoadBitmap(Application.StartupPath & "\3 Attire_b.dds")
+                If PictureBox2.Image IsNot Nothing Then PictureBox2.Image.Dispose()
                 PictureBox2.Image = b_bmp
             Else
                 PictureBox1.Image = Nothing
