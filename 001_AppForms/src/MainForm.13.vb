@@ -13,40 +13,40 @@ Partial Public Class MainForm
     Private Sub FillDumpList(ByVal o As String)
         Dim dataFile As New PatchFile(o, PatchFile.EndianType.BigEndian, 0L)
         Try
-        GetListView3().Items.Clear()
-        Dim baseAddress As UInteger = 0
-        Dim skip As Integer = 0
-        ' The base address and name skip depend on the mode. If neither mode is set, both stay 0,
-        ' so records are read from _baseOffset alone.
-        If IsPrimaryMode Then
-            baseAddress = &H480A1
-            skip = &H37
-        ElseIf IsSecondaryMode Then
-            baseAddress = &HA4120
-            skip = &H38
-        End If
-        Dim index As Integer = 0
-        Do
-            ' For example, in primary mode, record 2 starts at _baseOffset + &H480A1 + 2 * 204,
-            ' which is _baseOffset + &H48239.
-            dataFile.StreamPosition = CULng(CStr(_baseOffset + baseAddress + (index * 204UL)))
-            ' A zero value marks an empty slot. Its row gets "," as text and a fixed placeholder
-            ' in place of a name.
-            If dataFile.Reader.ReadValue() = 0 Then
-                GetListView3().Items.Add(",")
-                ' Exactly one row is added per pass after the clear, so Items(index) is always the
-                ' row just added.
-                GetListView3().Items(index).SubItems.Add(DecodeLiteral("@ŉɓ͖ј"))
-            Else
-                ' The skip is added to the position ReadValue leaves, so the name starts that many
-                ' bytes past it.
-                dataFile.StreamPosition += skip
-                GetListView3().Items.Add(CStr(index))
-                ' Names are read as a fixed 30-character field.
-                GetListView3().Items(index).SubItems.Add(dataFile.Reader.ReadString(30))
+            GetListView3().Items.Clear()
+            Dim baseAddress As UInteger = 0
+            Dim skip As Integer = 0
+            ' The base address and name skip depend on the mode. If neither mode is set, both stay 0,
+            ' so records are read from _baseOffset alone.
+            If IsPrimaryMode Then
+                baseAddress = &H480A1
+                skip = &H37
+            ElseIf IsSecondaryMode Then
+                baseAddress = &HA4120
+                skip = &H38
             End If
-            index += 1
-        Loop While index <= 49
+            Dim index As Integer = 0
+            Do
+                ' For example, in primary mode, record 2 starts at _baseOffset + &H480A1 + 2 * 204,
+                ' which is _baseOffset + &H48239.
+                dataFile.StreamPosition = CULng(CStr(_baseOffset + baseAddress + (index * 204UL)))
+                ' A zero value marks an empty slot. Its row gets "," as text and a fixed placeholder
+                ' in place of a name.
+                If dataFile.Reader.ReadValue() = 0 Then
+                    GetListView3().Items.Add(",")
+                    ' Exactly one row is added per pass after the clear, so Items(index) is always the
+                    ' row just added.
+                    GetListView3().Items(index).SubItems.Add(DecodeLiteral("@ŉɓ͖ј"))
+                Else
+                    ' The skip is added to the position ReadValue leaves, so the name starts that many
+                    ' bytes past it.
+                    dataFile.StreamPosition += skip
+                    GetListView3().Items.Add(CStr(index))
+                    ' Names are read as a fixed 30-character field.
+                    GetListView3().Items(index).SubItems.Add(dataFile.Reader.ReadString(30))
+                End If
+                index += 1
+            Loop While index <= 49
         Finally
             dataFile.CloseStream()
         End Try

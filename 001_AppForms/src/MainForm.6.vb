@@ -16,94 +16,94 @@ Partial Public Class MainForm
             Dim tmpbr4 As New PatchFile(_filePath.Replace(DecodeLiteral(""), DecodeLiteral("")) & DecodeLiteral(""), PatchFile.EndianType.BigEndian, 0)
             Dim ico As Integer
             Try
-            If Not (_patchCountText = 0) Then
-                tmpbr.StreamPosition = 0 + (CDec(_fileSuffix) * 62179352)
-                Dim tmparry(62179351) As Byte
-                tmparry = tmpbr.Reader.ReadBytes(62179352, PatchFile.EndianType.Little)
-                Dim eoff As UInteger = 0
-                Dim esize As Integer = 0
-                Dim ecount As Integer = 0
+                If Not (_patchCountText = 0) Then
+                    tmpbr.StreamPosition = 0 + (CDec(_fileSuffix) * 62179352)
+                    Dim tmparry(62179351) As Byte
+                    tmparry = tmpbr.Reader.ReadBytes(62179352, PatchFile.EndianType.Little)
+                    Dim eoff As UInteger = 0
+                    Dim esize As Integer = 0
+                    Dim ecount As Integer = 0
 
-                tmpbr.StreamPosition = 12 + (CDec(_fileSuffix) * 62179352)
-                eoff = tmpbr.Reader.ReadUInt32
+                    tmpbr.StreamPosition = 12 + (CDec(_fileSuffix) * 62179352)
+                    eoff = tmpbr.Reader.ReadUInt32
 
-                tmpbr.StreamPosition = 1353684 + (CDec(_fileSuffix) * 62179352)
-                Dim cd As New Checksums.ChecksumCalculator
-                esize = cd.ComputeChecksum(tmpbr.Reader.ReadBytes(284))
+                    tmpbr.StreamPosition = 1353684 + (CDec(_fileSuffix) * 62179352)
+                    Dim cd As New Checksums.ChecksumCalculator
+                    esize = cd.ComputeChecksum(tmpbr.Reader.ReadBytes(284))
 
-                eoff = CUInt((eoff - esize) And UInteger.MaxValue)
+                    eoff = CUInt((eoff - esize) And UInteger.MaxValue)
 
-                Dim earr5(3955) As Byte
+                    Dim earr5(3955) As Byte
 
-                tmpbr.StreamPosition = 1353684 + (CDec(_fileSuffix) * 62179352)
-                Dim earr1() As Byte = tmpbr.Reader.ReadBytes(3520, PatchFile.EndianType.Little)
-                tmpbr.StreamPosition = 1358288 + (CDec(_fileSuffix) * 62179352)
-                Dim earr2() As Byte = tmpbr.Reader.ReadBytes(276, PatchFile.EndianType.Little)
-                tmpbr.StreamPosition += 4
-                Dim earr3() As Byte = tmpbr.Reader.ReadBytes(16, PatchFile.EndianType.Little)
-                tmpbr.StreamPosition += 976
-                Dim earr4() As Byte = tmpbr.Reader.ReadBytes(136, PatchFile.EndianType.Little)
-                earr1.CopyTo(earr5, 0)
-                earr2.CopyTo(earr5, 3520)
-                earr3.CopyTo(earr5, 3804)
-                earr4.CopyTo(earr5, 3820)
-                tmpbr.CloseStream()
-                tmpbr = Nothing
+                    tmpbr.StreamPosition = 1353684 + (CDec(_fileSuffix) * 62179352)
+                    Dim earr1() As Byte = tmpbr.Reader.ReadBytes(3520, PatchFile.EndianType.Little)
+                    tmpbr.StreamPosition = 1358288 + (CDec(_fileSuffix) * 62179352)
+                    Dim earr2() As Byte = tmpbr.Reader.ReadBytes(276, PatchFile.EndianType.Little)
+                    tmpbr.StreamPosition += 4
+                    Dim earr3() As Byte = tmpbr.Reader.ReadBytes(16, PatchFile.EndianType.Little)
+                    tmpbr.StreamPosition += 976
+                    Dim earr4() As Byte = tmpbr.Reader.ReadBytes(136, PatchFile.EndianType.Little)
+                    earr1.CopyTo(earr5, 0)
+                    earr2.CopyTo(earr5, 3520)
+                    earr3.CopyTo(earr5, 3804)
+                    earr4.CopyTo(earr5, 3820)
+                    tmpbr.CloseStream()
+                    tmpbr = Nothing
 
-                If Not (_offsetStep = 0) Then
-                    tmpbr2.StreamPosition = _baseOffset + CDec(_offsetStep)
-                    tmpbr2.Writer.WriteBytes(earr5)
-                    tmpbr2.SwapEndian()
+                    If Not (_offsetStep = 0) Then
+                        tmpbr2.StreamPosition = _baseOffset + CDec(_offsetStep)
+                        tmpbr2.Writer.WriteBytes(earr5)
+                        tmpbr2.SwapEndian()
 
-                    tmpbr2.StreamPosition = _baseOffset + CDec(_offsetStep) + 52
-                    tmpbr2.Writer.WriteInt16(_slotIndex)
+                        tmpbr2.StreamPosition = _baseOffset + CDec(_offsetStep) + 52
+                        tmpbr2.Writer.WriteInt16(_slotIndex)
 
-                    tmpbr2.StreamPosition = _baseOffset + CDec(_offsetStep) + 266
-                    tmpbr2.Writer.WriteInt16(CShort(1000 + _slotIndex))
-                    tmpbr2.Writer.WriteInt16(CShort(1000 + _slotIndex))
-                    tmpbr2.FlushStream()
+                        tmpbr2.StreamPosition = _baseOffset + CDec(_offsetStep) + 266
+                        tmpbr2.Writer.WriteInt16(CShort(1000 + _slotIndex))
+                        tmpbr2.Writer.WriteInt16(CShort(1000 + _slotIndex))
+                        tmpbr2.FlushStream()
 
-                    tmpbr3.StreamPosition = 0 + (CDec(_slotIndex) * 62179352)
-                    tmpbr3.Writer.WriteBytes(tmparry)
-                    tmpbr3.FlushStream()
-                    tmpbr3.SwapEndian()
+                        tmpbr3.StreamPosition = 0 + (CDec(_slotIndex) * 62179352)
+                        tmpbr3.Writer.WriteBytes(tmparry)
+                        tmpbr3.FlushStream()
+                        tmpbr3.SwapEndian()
 
-                    tmpbr3.StreamPosition = 1353736 + (CDec(_slotIndex) * 62179352)
-                    tmpbr3.Writer.WriteInt16(CShort(_slotIndex))
+                        tmpbr3.StreamPosition = 1353736 + (CDec(_slotIndex) * 62179352)
+                        tmpbr3.Writer.WriteInt16(CShort(_slotIndex))
 
-                    tmpbr3.StreamPosition = 1353950 + (CDec(_slotIndex) * 62179352)
-                    tmpbr3.Writer.WriteInt16(CShort(1000 + _slotIndex))
-                    tmpbr3.Writer.WriteInt16(CShort(1000 + _slotIndex))
-                    tmpbr3.FlushStream()
+                        tmpbr3.StreamPosition = 1353950 + (CDec(_slotIndex) * 62179352)
+                        tmpbr3.Writer.WriteInt16(CShort(1000 + _slotIndex))
+                        tmpbr3.Writer.WriteInt16(CShort(1000 + _slotIndex))
+                        tmpbr3.FlushStream()
 
-                    tmpbr4.StreamPosition = 1353684 + (CDec(_slotIndex) * 62179352)
-                    ecount = cd.ComputeChecksum(tmpbr4.Reader.ReadBytes(284))
+                        tmpbr4.StreamPosition = 1353684 + (CDec(_slotIndex) * 62179352)
+                        ecount = cd.ComputeChecksum(tmpbr4.Reader.ReadBytes(284))
 
-                    eoff = CUInt((eoff + ecount) And UInteger.MaxValue)
-                    tmpbr3.StreamPosition = 12 + (CDec(_slotIndex) * 62179352)
-                    tmpbr3.Writer.WriteUInt32(eoff)
-                    tmpbr3.StreamPosition = 1358560 + (CDec(_slotIndex) * 62179352)
-                    tmpbr3.Writer.WriteUInt32(eoff)
-                    tmpbr3.StreamPosition = 1359700 + (CDec(_slotIndex) * 62179352)
-                    tmpbr3.Writer.WriteUInt32(eoff)
-                    tmpbr2.StreamPosition = _baseOffset + CDec(_offsetStep) + 3792
-                    tmpbr2.Writer.WriteUInt32(eoff)
+                        eoff = CUInt((eoff + ecount) And UInteger.MaxValue)
+                        tmpbr3.StreamPosition = 12 + (CDec(_slotIndex) * 62179352)
+                        tmpbr3.Writer.WriteUInt32(eoff)
+                        tmpbr3.StreamPosition = 1358560 + (CDec(_slotIndex) * 62179352)
+                        tmpbr3.Writer.WriteUInt32(eoff)
+                        tmpbr3.StreamPosition = 1359700 + (CDec(_slotIndex) * 62179352)
+                        tmpbr3.Writer.WriteUInt32(eoff)
+                        tmpbr2.StreamPosition = _baseOffset + CDec(_offsetStep) + 3792
+                        tmpbr2.Writer.WriteUInt32(eoff)
 
-                    tmpbr3.FlushStream()
-                    tmpbr4.StreamPosition = 1353738 + (CDec(_slotIndex) * 62179352)
-                    GetTextBox1().Text = tmpbr4.Reader.ReadString(50)
-                    tmpbr2.CloseStream()
-                    tmpbr4.CloseStream()
-                    tmpbr3.CloseStream()
-                    tmpbr2 = Nothing
-                    tmpbr3 = Nothing
-                    tmpbr4 = Nothing
+                        tmpbr3.FlushStream()
+                        tmpbr4.StreamPosition = 1353738 + (CDec(_slotIndex) * 62179352)
+                        GetTextBox1().Text = tmpbr4.Reader.ReadString(50)
+                        tmpbr2.CloseStream()
+                        tmpbr4.CloseStream()
+                        tmpbr3.CloseStream()
+                        tmpbr2 = Nothing
+                        tmpbr3 = Nothing
+                        tmpbr4 = Nothing
 
-                    WriteEntryHeader(GetTextBox1().Text.TrimEnd())
-                    ComputeNewChecksums(_filePath)
-                    UpdateBaseChecksum(_filePath)
+                        WriteEntryHeader(GetTextBox1().Text.TrimEnd())
+                        ComputeNewChecksums(_filePath)
+                        UpdateBaseChecksum(_filePath)
+                    End If
                 End If
-            End If
             Finally
                 If tmpbr IsNot Nothing Then tmpbr.CloseStream()
                 If tmpbr2 IsNot Nothing Then tmpbr2.CloseStream()
