@@ -201,6 +201,7 @@ Partial Public Class MainForm
         PsVisuW.Writer.WriteUInt32(temp)
 
         PsVisuW.CloseStream()
+        PsVisu.CloseStream()
 
     End Sub
 
@@ -277,6 +278,7 @@ Partial Public Class MainForm
                 ComputeNewChecksums(_filePath)
 
             End If
+            BatteH.CloseStream()
         Else
             MsgBox("Aucune Data dans cette postion (" & MyPmTmp & ")", vbExclamation)
         End If
@@ -337,6 +339,7 @@ Partial Public Class MainForm
                 ComputeNewChecksums(_filePath)
 
             End If
+            BatteH.CloseStream()
         Else
             MsgBox("Aucune Data dans cette postion", vbExclamation)
         End If
@@ -515,6 +518,7 @@ Partial Public Class MainForm
             End If
 
         Next
+        Pm.CloseStream()
 
     End Sub
 
