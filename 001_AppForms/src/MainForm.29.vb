@@ -136,7 +136,6 @@ Partial Public Class MainForm
             Dim tmpbuf3 As Byte() = myASMOD.Reader.ReadBytes(&HB30, PatchFile.EndianType.Little)
 
             myASMOD.CloseStream()
-            myASMOD = Nothing
 
             'Fix buffer
             tmpbuf2.CopyTo(sourcebuf, 0)

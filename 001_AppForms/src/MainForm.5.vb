@@ -509,8 +509,6 @@ Partial Public Class MainForm
 
                     BR.CloseStream()
                     BR2.CloseStream()
-                    BR = Nothing
-                    BR2 = Nothing
 
                     ComputeNewChecksums(_filePath)
                     UpdateBaseChecksum(_filePath)

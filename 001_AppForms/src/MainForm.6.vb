@@ -48,7 +48,6 @@ Partial Public Class MainForm
                     earr3.CopyTo(earr5, 3804)
                     earr4.CopyTo(earr5, 3820)
                     tmpbr.CloseStream()
-                    tmpbr = Nothing
 
                     If Not (_offsetStep = 0) Then
                         tmpbr2.StreamPosition = _baseOffset + CDec(_offsetStep)
@@ -95,9 +94,6 @@ Partial Public Class MainForm
                         tmpbr2.CloseStream()
                         tmpbr4.CloseStream()
                         tmpbr3.CloseStream()
-                        tmpbr2 = Nothing
-                        tmpbr3 = Nothing
-                        tmpbr4 = Nothing
 
                         WriteEntryHeader(GetTextBox1().Text.TrimEnd())
                         ComputeNewChecksums(_filePath)
@@ -105,10 +101,10 @@ Partial Public Class MainForm
                     End If
                 End If
             Finally
-                If tmpbr IsNot Nothing Then tmpbr.CloseStream()
-                If tmpbr2 IsNot Nothing Then tmpbr2.CloseStream()
-                If tmpbr3 IsNot Nothing Then tmpbr3.CloseStream()
-                If tmpbr4 IsNot Nothing Then tmpbr4.CloseStream()
+                tmpbr.CloseStream()
+                tmpbr2.CloseStream()
+                tmpbr3.CloseStream()
+                tmpbr4.CloseStream()
             End Try
 
             For ico = 0 To GetListView32().Items.Count - 1
@@ -264,7 +260,6 @@ Partial Public Class MainForm
                 tmpbr.StreamPosition = _baseOffset + CDec(_offsetStep) 'offset
                 Dim zabe() As Byte = tmpbr.Reader.ReadBytes(1808) 'size
                 tmpbr.CloseStream()
-                tmpbr = Nothing
                 ComputeEntryChecksum(_outputPath, zabe)
                 Dim tmpbr1 As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
                 tmpbr1.StreamPosition = _baseOffset + CDec(_offsetStep) + 1808 'write offset

@@ -135,7 +135,10 @@ Public Class PatchFile
     End Sub
 
 
+    ''' <summary>Closes the file; a stream already closed is left as it is.</summary>
     Public Sub CloseStream()
+
+        If _isOpen = False Then Exit Sub
 
         _stream.Flush()
 
