@@ -2,16 +2,7 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     Private _entryOffset As String
-    Private _modeFlag As Integer
     Private _scaleRaw As Integer
-    Private _secondFlag As Integer
-    Private _extra1 As Integer
-    Private _extra2 As Integer
-    Private _extra3 As Integer
-    Private _extra4 As Integer
-    Private _extra5 As Integer
-    Private _extra6 As Integer
-    Private _extra7 As Integer
     Private _valueB As Integer
     Private _valueA As Integer
 
