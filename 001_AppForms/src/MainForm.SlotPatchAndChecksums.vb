@@ -18,20 +18,19 @@ Partial Public Class MainForm
             Try
                 If Not (_patchCountText = 0) Then
                     tmpbr.StreamPosition = 0 + (CDec(_fileSuffix) * 62179352)
-                    Dim tmparry(62179351) As Byte
-                    tmparry = tmpbr.Reader.ReadBytes(62179352, PatchFile.EndianType.Little)
-                    Dim eoff As UInteger = 0
-                    Dim esize As Integer = 0
-                    Dim ecount As Integer = 0
+                    Dim slotBytes() As Byte = tmpbr.Reader.ReadBytes(62179352, PatchFile.EndianType.Little)
+                    Dim slotChecksum As UInteger = 0
+                    Dim oldBlockSum As Integer = 0
+                    Dim newBlockSum As Integer = 0
 
                     tmpbr.StreamPosition = 12 + (CDec(_fileSuffix) * 62179352)
-                    eoff = tmpbr.Reader.ReadUInt32
+                    slotChecksum = tmpbr.Reader.ReadUInt32
 
                     tmpbr.StreamPosition = 1353684 + (CDec(_fileSuffix) * 62179352)
                     Dim cd As New Checksums.ChecksumCalculator
-                    esize = cd.ComputeChecksum(tmpbr.Reader.ReadBytes(284))
+                    oldBlockSum = cd.ComputeChecksum(tmpbr.Reader.ReadBytes(284))
 
-                    eoff = CUInt((eoff - esize) And UInteger.MaxValue)
+                    slotChecksum = CUInt((slotChecksum - oldBlockSum) And UInteger.MaxValue)
 
                     Dim earr5(3955) As Byte
 
@@ -63,7 +62,7 @@ Partial Public Class MainForm
                         tmpbr2.FlushStream()
 
                         tmpbr3.StreamPosition = 0 + (CDec(_slotIndex) * 62179352)
-                        tmpbr3.Writer.WriteBytes(tmparry)
+                        tmpbr3.Writer.WriteBytes(slotBytes)
                         tmpbr3.FlushStream()
                         tmpbr3.SwapEndian()
 
@@ -76,17 +75,17 @@ Partial Public Class MainForm
                         tmpbr3.FlushStream()
 
                         tmpbr4.StreamPosition = 1353684 + (CDec(_slotIndex) * 62179352)
-                        ecount = cd.ComputeChecksum(tmpbr4.Reader.ReadBytes(284))
+                        newBlockSum = cd.ComputeChecksum(tmpbr4.Reader.ReadBytes(284))
 
-                        eoff = CUInt((eoff + ecount) And UInteger.MaxValue)
+                        slotChecksum = CUInt((slotChecksum + newBlockSum) And UInteger.MaxValue)
                         tmpbr3.StreamPosition = 12 + (CDec(_slotIndex) * 62179352)
-                        tmpbr3.Writer.WriteUInt32(eoff)
+                        tmpbr3.Writer.WriteUInt32(slotChecksum)
                         tmpbr3.StreamPosition = 1358560 + (CDec(_slotIndex) * 62179352)
-                        tmpbr3.Writer.WriteUInt32(eoff)
+                        tmpbr3.Writer.WriteUInt32(slotChecksum)
                         tmpbr3.StreamPosition = 1359700 + (CDec(_slotIndex) * 62179352)
-                        tmpbr3.Writer.WriteUInt32(eoff)
+                        tmpbr3.Writer.WriteUInt32(slotChecksum)
                         tmpbr2.StreamPosition = _baseOffset + CDec(_offsetStep) + 3792
-                        tmpbr2.Writer.WriteUInt32(eoff)
+                        tmpbr2.Writer.WriteUInt32(slotChecksum)
 
                         tmpbr3.FlushStream()
                         tmpbr4.StreamPosition = 1353738 + (CDec(_slotIndex) * 62179352)
@@ -119,7 +118,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub WriteEntryHeader(ByVal ecrap As String)
+    Private Sub WriteEntryHeader(ByVal entryName As String)
         If Not (File.Exists(_filePath.Replace(DecodeLiteral(""), DecodeLiteral("")) & DecodeLiteral(""))) Then
             MsgBox(DecodeLiteral(""))
             Return
@@ -137,7 +136,7 @@ Partial Public Class MainForm
             tmpbr.StreamPosition = 690 + (CDec(_slotIndex) * 64)
             tmpbr.Writer.WritePaddedString(DecodeLiteral(""))
             tmpbr.StreamPosition -= 64
-            tmpbr.Writer.WriteString(ecrap)
+            tmpbr.Writer.WriteString(entryName)
 
             tmpbr.StreamPosition = 15410 + (CDec(_slotIndex) * 14)
             tmpbr.Writer.WriteString(DecodeLiteral(""))
@@ -146,8 +145,8 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub RefreshButtonStates(ByVal ecrap2 As String)
-        Dim tempbr As New PatchFile(ecrap2, PatchFile.EndianType.BigEndian, 0)
+    Private Sub RefreshButtonStates(ByVal slotFilePath As String)
+        Dim tempbr As New PatchFile(slotFilePath, PatchFile.EndianType.BigEndian, 0)
         Dim deca As Integer = 0
         Dim decb As Integer = 0
         Dim decc As Integer = 0
@@ -251,16 +250,16 @@ Partial Public Class MainForm
         Try
 
             tmpbr = New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
-            Dim MyPmTmp As String = _slotIndex
+            Dim slotText As String = _slotIndex
             If _slotIndex <= 9 Then
-                MyPmTmp = DecodeLiteral("1") & _slotIndex
+                slotText = DecodeLiteral("1") & _slotIndex
             End If
-            _outputPath = _filePath.Replace(DecodeLiteral(""), DecodeLiteral("")) & MyPmTmp & DecodeLiteral("")
-            If Not MyPmTmp = DecodeLiteral("") AndAlso File.Exists(_outputPath) Then
+            _outputPath = _filePath.Replace(DecodeLiteral(""), DecodeLiteral("")) & slotText & DecodeLiteral("")
+            If Not slotText = DecodeLiteral("") AndAlso File.Exists(_outputPath) Then
                 tmpbr.StreamPosition = _baseOffset + CDec(_offsetStep) 'offset
-                Dim zabe() As Byte = tmpbr.Reader.ReadBytes(1808) 'size
+                Dim entryBytes() As Byte = tmpbr.Reader.ReadBytes(1808) 'size
                 tmpbr.CloseStream()
-                ComputeEntryChecksum(_outputPath, zabe)
+                ComputeEntryChecksum(_outputPath, entryBytes)
                 Dim tmpbr1 As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
                 tmpbr1.StreamPosition = _baseOffset + CDec(_offsetStep) + 1808 'write offset
                 tmpbr1.Writer.WriteUInt32(_patchChecksum)
@@ -275,7 +274,7 @@ Partial Public Class MainForm
                 tmpbr2.StreamPosition = &H15C794
                 tmpbr2.Writer.WriteUInt32(_patchChecksum)
                 tmpbr2.CloseStream()
-                Array.Clear(zabe, 0, zabe.Length)
+                Array.Clear(entryBytes, 0, entryBytes.Length)
 
                 MsgBox(DecodeLiteral(""), vbInformation)
 
@@ -308,7 +307,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub UpdateBaseChecksum(ByVal ecrap As String)
+    Private Sub UpdateBaseChecksum(ByVal filePath As String)
         Dim tempbr As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
         If IsPrimaryMode Then
             tempbr.StreamPosition = _baseOffset + 24
@@ -328,7 +327,7 @@ Partial Public Class MainForm
         tempbr.CloseStream()
     End Sub
 
-    Private Sub ComputeNewChecksums(ByVal ecrap As String)
+    Private Sub ComputeNewChecksums(ByVal filePath As String)
         Dim tempbr As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
         Dim tempbr1 As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
         If IsPrimaryMode Then
@@ -351,21 +350,21 @@ Partial Public Class MainForm
         tempbr1.CloseStream()
     End Sub
 
-    Private Sub ComputeEntryChecksum(ByVal ecrap As String, ByVal zabe() As Byte)
-        Dim tmpbr As New PatchFile(ecrap, PatchFile.EndianType.BigEndian, 0)
-        Dim tempbr As New PatchFile(ecrap, PatchFile.EndianType.BigEndian, 0)
-        Dim ting As New Checksums.ChecksumCalculator
+    Private Sub ComputeEntryChecksum(ByVal slotFilePath As String, ByVal entryBytes() As Byte)
+        Dim tmpbr As New PatchFile(slotFilePath, PatchFile.EndianType.BigEndian, 0)
+        Dim tempbr As New PatchFile(slotFilePath, PatchFile.EndianType.BigEndian, 0)
+        Dim calculator As New Checksums.ChecksumCalculator
         tmpbr.StreamPosition = 53260
-        Dim asd As UInt32 = tmpbr.Reader.ReadUInt32
+        Dim storedSum As UInt32 = tmpbr.Reader.ReadUInt32
         tmpbr.StreamPosition = 1423316
-        Dim asd2 As UInt32 = ting.ComputeChecksum(tmpbr.Reader.ReadBytes(1808))
-        asd = asd - asd2
+        Dim oldEntrySum As UInt32 = calculator.ComputeChecksum(tmpbr.Reader.ReadBytes(1808))
+        storedSum = storedSum - oldEntrySum
         tempbr.StreamPosition = 1423316
-        tempbr.Writer.WriteBytes(zabe)
+        tempbr.Writer.WriteBytes(entryBytes)
         tmpbr.StreamPosition = 1423316
-        Dim asd3 As UInt32 = ting.ComputeChecksum(zabe)
+        Dim newEntrySum As UInt32 = calculator.ComputeChecksum(entryBytes)
         tmpbr.Reader.ReadUInt32()
-        _patchChecksum = asd + asd3
+        _patchChecksum = storedSum + newEntrySum
         tmpbr.CloseStream()
         tempbr.CloseStream()
     End Sub
