@@ -479,7 +479,7 @@ Partial Public Class MainForm
         End If
     End Sub
     Private Sub WriteSaveFile()
-        Dim MyPmTmp As String = _slotIndex
+        Dim slotText As String = _slotIndex
         Dim BR As PatchFile = Nothing
         Dim BR2 As PatchFile = Nothing
         Try
@@ -489,7 +489,7 @@ Partial Public Class MainForm
                 _fileSuffix = DecodeLiteral("0") & _fileSuffix
             End If
             If _slotIndex <= 9 Then
-                MyPmTmp = DecodeLiteral("0") & _slotIndex
+                slotText = DecodeLiteral("0") & _slotIndex
             End If
 
             If Not _patchCountText = 0 Then
@@ -525,16 +525,16 @@ Partial Public Class MainForm
             If BR2 IsNot Nothing Then BR2.CloseStream()
         End Try
         Try
-            Dim den1 As String = _filePath.Replace(DecodeLiteral("ps3"), DecodeLiteral("")) & MyPmTmp & DecodeLiteral("")
-            Dim den2 As String = SecondaryPath.Replace(DecodeLiteral("\"), DecodeLiteral("/")) & _fileSuffix & DecodeLiteral("")
-            If IO.File.Exists(den2) Then
-                If Not IO.File.Exists(den1) Then
-                    IO.File.Copy(den2, den1)
-                    WriteOffsets(den1)
+            Dim targetSlotFile As String = _filePath.Replace(DecodeLiteral("ps3"), DecodeLiteral("")) & slotText & DecodeLiteral("")
+            Dim sourceSlotFile As String = SecondaryPath.Replace(DecodeLiteral("\"), DecodeLiteral("/")) & _fileSuffix & DecodeLiteral("")
+            If IO.File.Exists(sourceSlotFile) Then
+                If Not IO.File.Exists(targetSlotFile) Then
+                    IO.File.Copy(sourceSlotFile, targetSlotFile)
+                    WriteOffsets(targetSlotFile)
                 Else
-                    IO.File.Delete(den1)
-                    IO.File.Copy(den2, den1)
-                    WriteOffsets(den1)
+                    IO.File.Delete(targetSlotFile)
+                    IO.File.Copy(sourceSlotFile, targetSlotFile)
+                    WriteOffsets(targetSlotFile)
                 End If
             End If
         Catch
