@@ -1,7 +1,7 @@
 Partial Public Class MainForm
     Inherits Form
 
-    Sub PopulateItemList(ByVal value As String)
+    Sub PopulateItemList(ByVal filePath As String)
         Dim dataFile As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
         Try
             GetFavoritesList().Items.Clear()

@@ -1,7 +1,7 @@
 Partial Public Class MainForm
     Inherits Form
 
-    Public Sub PopulateList(ByVal o As String)
+    Public Sub PopulateList(ByVal filePath As String)
 
         Dim p As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
         Try

@@ -189,14 +189,14 @@ Partial Public Class MainForm
         End Try
         Return Nothing
     End Function
-    Private Sub ReadOffsets(o As String)
-        Dim patch As New PatchFile(o, PatchFile.EndianType.BigEndian, 0)
-        _offsetA = patch.Reader.ReadOffsetA(o)
-        _offsetB = patch.Reader.ReadOffsetB(o)
+    Private Sub ReadOffsets(path As String)
+        Dim patch As New PatchFile(path, PatchFile.EndianType.BigEndian, 0)
+        _offsetA = patch.Reader.ReadOffsetA(path)
+        _offsetB = patch.Reader.ReadOffsetB(path)
         patch.CloseStream()
     End Sub
-    Private Sub WriteOffsets(o As String)
-        Dim patch As New PatchFile(o, PatchFile.EndianType.BigEndian, 0)
+    Private Sub WriteOffsets(path As String)
+        Dim patch As New PatchFile(path, PatchFile.EndianType.BigEndian, 0)
         patch.StreamPosition = 881UI
         patch.Writer.WriteText(_offsetA)
         patch.StreamPosition = 1021UI

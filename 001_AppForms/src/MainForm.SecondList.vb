@@ -2,7 +2,7 @@ Partial Class MainForm
     Inherits System.Windows.Forms.Form
 
 
-    Public Sub PopulateItems(ByVal value As String)
+    Public Sub PopulateItems(ByVal filePath As String)
         'Get the address 
         Dim Address As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
         Try
