@@ -1,7 +1,7 @@
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    ' The controls that the pieces name but that no designer piece declares.
+    ' The controls that the code names but that no designer file declares.
     Friend WithEvents ItemsListView As System.Windows.Forms.ListView
     Friend WithEvents StatusLabel As System.Windows.Forms.Label
     Friend WithEvents EnableCheck As System.Windows.Forms.CheckBox
@@ -11,7 +11,7 @@ Partial Public Class MainForm
     Friend WithEvents DataFolderBrowseButton As System.Windows.Forms.Button
     Friend WithEvents ImageImportButton As System.Windows.Forms.Button
 
-    ' The names under which the pieces reach the form's controls (several names, one control).
+    ' The names under which the code reaches the form's controls (several names, one control).
     Friend Function GetPaddingUpDown() As NumericUpDown
         Return Numv1
     End Function
