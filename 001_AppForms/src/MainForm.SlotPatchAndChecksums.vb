@@ -147,18 +147,18 @@ Partial Public Class MainForm
 
     Private Sub RefreshButtonStates(ByVal slotFilePath As String)
         Dim tempbr As New PatchFile(slotFilePath, PatchFile.EndianType.BigEndian, 0)
-        Dim deca As Integer = 0
-        Dim decb As Integer = 0
-        Dim decc As Integer = 0
+        Dim firstImageFlag As Integer = 0
+        Dim secondImageFlag As Integer = 0
+        Dim thirdImageFlag As Integer = 0
 
         If IsPrimaryMode Then
             tempbr.StreamPosition = 1425937
 
-            deca = tempbr.Reader.ReadByte
-            decb = tempbr.Reader.ReadByte
-            decc = tempbr.Reader.ReadByte
+            firstImageFlag = tempbr.Reader.ReadByte
+            secondImageFlag = tempbr.Reader.ReadByte
+            thirdImageFlag = tempbr.Reader.ReadByte
 
-            If deca = 0 Then
+            If firstImageFlag = 0 Then
                 GetGroupBox72().Enabled = False
                 GetGroupBox42().Enabled = False
                 GetGroupBox72().Text = DecodeLiteral("JŬɬͤ")
@@ -170,7 +170,7 @@ Partial Public Class MainForm
                 GetGroupBox72().Text = tempbr.Reader.ReadString(21)
                 GetGroupBox42().Text = GetGroupBox72().Text
             End If
-            If decb = 0 Then
+            If secondImageFlag = 0 Then
                 GetGroupBox62().Enabled = False
                 GetGroupBox32().Enabled = False
                 GetGroupBox62().Text = DecodeLiteral("JŬɬͤ")
@@ -183,7 +183,7 @@ Partial Public Class MainForm
                 GetGroupBox62().Text = tempbr.Reader.ReadString(21)
                 GetGroupBox32().Text = GetGroupBox62().Text
             End If
-            If decc = 0 Then
+            If thirdImageFlag = 0 Then
                 GetGroupBox52().Enabled = False
                 GetGroupBox22().Enabled = False
                 GetGroupBox52().Text = DecodeLiteral("JŬɬͤ")
@@ -197,11 +197,11 @@ Partial Public Class MainForm
             End If
         ElseIf IsSecondaryMode Then
             tempbr.StreamPosition = 1358289 + (CDec(_slotIndex) * 62179352)
-            deca = tempbr.Reader.ReadByte
-            decb = tempbr.Reader.ReadByte
-            decc = tempbr.Reader.ReadByte
+            firstImageFlag = tempbr.Reader.ReadByte
+            secondImageFlag = tempbr.Reader.ReadByte
+            thirdImageFlag = tempbr.Reader.ReadByte
 
-            If deca = 0 Then
+            If firstImageFlag = 0 Then
                 GetGroupBox72().Enabled = False
                 GetGroupBox42().Enabled = False
                 GetGroupBox72().Text = DecodeLiteral("JŬɬͤ")
@@ -213,7 +213,7 @@ Partial Public Class MainForm
                 GetGroupBox72().Text = tempbr.Reader.ReadString(21)
                 GetGroupBox42().Text = GetGroupBox72().Text
             End If
-            If decb = 0 Then
+            If secondImageFlag = 0 Then
                 GetGroupBox62().Enabled = False
                 GetGroupBox32().Enabled = False
                 GetGroupBox62().Text = DecodeLiteral("JŬɬͤ")
@@ -227,7 +227,7 @@ Partial Public Class MainForm
                 GetGroupBox62().Text = tempbr.Reader.ReadString(21)
                 GetGroupBox32().Text = GetGroupBox62().Text
             End If
-            If decc = 0 Then
+            If thirdImageFlag = 0 Then
                 GetGroupBox52().Enabled = False
                 GetGroupBox22().Enabled = False
                 GetGroupBox52().Text = DecodeLiteral("JŬɬͤ")
