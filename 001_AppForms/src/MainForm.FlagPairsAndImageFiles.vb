@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub ApplyOffsetPatches(ByVal arsa As String)
+    Private Sub ApplyOffsetPatches(ByVal fileName As String)
         Try
             Dim myReader As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
             Dim myWriter As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
@@ -186,8 +186,8 @@ Partial Public Class MainForm
         End If
     End Function
     Private Sub ListFolderFiles()
-        Dim appdata As New IO.DirectoryInfo(selectedFolder)
-        Dim myfiles As IO.FileInfo() = appdata.GetFiles()
+        Dim folder As New IO.DirectoryInfo(selectedFolder)
+        Dim myfiles As IO.FileInfo() = folder.GetFiles()
         Dim i As Integer = 0
         GetResultList().Items.Clear()
         For Each file As IO.FileInfo In myfiles
@@ -201,18 +201,18 @@ Partial Public Class MainForm
     Private Sub ApplySelectedPatches(ByVal sender As Object, ByVal e As System.EventArgs) Handles button9.Click
         If IsPrimaryMode = True Then
             Dim ListViewIDs As Integer
-            Dim Arsa As String
+            Dim fileName As String
             If GetCheckBox1().Checked = True Then
                 For ListViewIDs = 0 To GetResultList().Items.Count - 1
                     GetResultList().Items(ListViewIDs).Checked = True
                 Next
             End If
-            Arsa = DecodeLiteral("")
+            fileName = DecodeLiteral("")
             For ListViewIDs = 0 To GetResultList().Items.Count - 1
                 If GetResultList().Items(ListViewIDs).Checked = True Then
                     GetResultList().Items(ListViewIDs).Selected = True
-                    Arsa = GetResultList().Items(ListViewIDs).SubItems(1).Text
-                    ExtractBlockToFile(Arsa)
+                    fileName = GetResultList().Items(ListViewIDs).SubItems(1).Text
+                    ExtractBlockToFile(fileName)
                 End If
             Next
             MsgBox(DecodeLiteral(""), MsgBoxStyle.Information)
@@ -223,18 +223,18 @@ Partial Public Class MainForm
         End If
         If IsSecondaryMode = True Then
             Dim ListViewIDs As Integer
-            Dim Arsa As String
+            Dim fileName As String
             If GetCheckBox1().Checked = True Then
                 For ListViewIDs = 0 To GetResultList().Items.Count - 1
                     GetResultList().Items(ListViewIDs).Checked = True
                 Next
             End If
-            Arsa = DecodeLiteral("")
+            fileName = DecodeLiteral("")
             For ListViewIDs = 0 To GetResultList().Items.Count - 1
                 If GetResultList().Items(ListViewIDs).Checked = True Then
                     GetResultList().Items(ListViewIDs).Selected = True
-                    Arsa = GetResultList().Items(ListViewIDs).SubItems(1).Text
-                    ExtractBlockByName(Arsa)
+                    fileName = GetResultList().Items(ListViewIDs).SubItems(1).Text
+                    ExtractBlockByName(fileName)
                 End If
             Next
             MsgBox(DecodeLiteral(""), MsgBoxStyle.Information)
@@ -244,12 +244,12 @@ Partial Public Class MainForm
             GetCheckBox1().Enabled = False
         End If
     End Sub
-    Private Sub ExtractBlockToFile(ByVal rank As String)
+    Private Sub ExtractBlockToFile(ByVal sourceName As String)
         Try
-            Dim foin As String = GetOptionsGroup2().Text + DecodeLiteral("]") + rank
+            Dim sourcePath As String = GetOptionsGroup2().Text + DecodeLiteral("]") + sourceName
             Dim pal_location As String = GetOptionsGroup2().Text + DecodeLiteral("]")
             Dim palfilename As String = DecodeLiteral("")
-            Dim myreader = New PatchFile(foin, PatchFile.EndianType.BigEndian, 0L)
+            Dim myreader = New PatchFile(sourcePath, PatchFile.EndianType.BigEndian, 0L)
             myreader.Reader.Position = 53268
             Dim lenso As Integer = myreader.Reader.ReadInt32
             myreader.Reader.Position = 53284
@@ -271,12 +271,12 @@ Partial Public Class MainForm
             MsgBox(DecodeLiteral("@Ŷɱͭѳ"), MsgBoxStyle.Critical)
         End Try
     End Sub
-    Private Sub ExtractBlockByName(ByVal rank As String)
+    Private Sub ExtractBlockByName(ByVal sourceName As String)
         Try
-            Dim foin As String = GetOptionsGroup2().Text + DecodeLiteral("]") + rank
+            Dim sourcePath As String = GetOptionsGroup2().Text + DecodeLiteral("]") + sourceName
             Dim pal_location As String = GetOptionsGroup2().Text + DecodeLiteral("]")
             Dim palfilename As String = DecodeLiteral("")
-            Dim myreader = New PatchFile(foin, PatchFile.EndianType.BigEndian, 0L)
+            Dim myreader = New PatchFile(sourcePath, PatchFile.EndianType.BigEndian, 0L)
             myreader.Reader.Position = 20
             Dim lenso As Integer = myreader.Reader.ReadInt32
             myreader.Reader.Position = 36
@@ -284,7 +284,7 @@ Partial Public Class MainForm
             lenso = Convert.ToInt32(lenso - 8360D)
             myreader.Reader.Position = 8360
             Dim img_array() As Byte = myreader.Reader.ReadBytes(lenso, PatchFile.EndianType.Little)
-            palfilename = rank.Replace(DecodeLiteral("/"), DecodeLiteral("")) + DecodeLiteral("*ŧɦͲ")
+            palfilename = sourceName.Replace(DecodeLiteral("/"), DecodeLiteral("")) + DecodeLiteral("*ŧɦͲ")
             'save file
             File.WriteAllBytes((pal_location + palfilename), img_array)
             'cleanup
@@ -297,30 +297,30 @@ Partial Public Class MainForm
     Private Sub LaunchTargetProcess(ByVal sender As Object, ByVal e As System.EventArgs) Handles button10.Click
         If File.Exists(Application.StartupPath + DecodeLiteral("")) = True Then
             Dim ListViewIDs As Integer
-            Dim Arsa As String
-            Arsa = DecodeLiteral("")
+            Dim fileName As String
+            fileName = DecodeLiteral("")
             For ListViewIDs = 0 To GetResultList().Items.Count - 1
                 GetResultList().Items(ListViewIDs).Selected = True
-                Arsa = GetResultList().Items(ListViewIDs).SubItems(1).Text
-                ExtractSelectedBlock(Arsa)
+                fileName = GetResultList().Items(ListViewIDs).SubItems(1).Text
+                ExtractSelectedBlock(fileName)
             Next
             Process.Start((Application.StartupPath + "\" + "ArrowList.exe"), CStr(4))
         End If
     End Sub
-    Private Sub ExtractSelectedBlock(ByVal Casting As String)
+    Private Sub ExtractSelectedBlock(ByVal sourceName As String)
         Try
             If IsPrimaryMode = True Then
-                Dim Formly = GetOptionsGroup2().Text + DecodeLiteral("]") + Casting
+                Dim sourcePath = GetOptionsGroup2().Text + DecodeLiteral("]") + sourceName
                 Dim folder_location = Application.StartupPath + "\"
                 Dim filename As String = DecodeLiteral("")
                 'file select
-                Dim myReader = New PatchFile(Formly, PatchFile.EndianType.BigEndian, 0L)
+                Dim myReader = New PatchFile(sourcePath, PatchFile.EndianType.BigEndian, 0L)
                 myReader.Reader.Position = 53268
                 Dim len As Integer = myReader.Reader.ReadInt32
                 len = Convert.ToInt32(len - 8360D)
                 myReader.Reader.Position = 61608
                 Dim img_array() As Byte = myReader.Reader.ReadBytes(len, PatchFile.EndianType.Little)
-                filename = Casting.Replace(DecodeLiteral("-űɲ"), DecodeLiteral("*ŧɦͲ"))
+                filename = sourceName.Replace(DecodeLiteral("-űɲ"), DecodeLiteral("*ŧɦͲ"))
                 'save file
                 File.WriteAllBytes((folder_location + filename), img_array)
                 'cleanup
@@ -328,17 +328,17 @@ Partial Public Class MainForm
                 Array.Clear(img_array, 0, img_array.Length)
             End If
             If IsSecondaryMode = True Then
-                Dim Formly = GetOptionsGroup2().Text + DecodeLiteral("]") + Casting
+                Dim sourcePath = GetOptionsGroup2().Text + DecodeLiteral("]") + sourceName
                 Dim folder_location = Application.StartupPath + "\"
                 Dim filename As String = DecodeLiteral("")
                 'file select
-                Dim myReader = New PatchFile(Formly, PatchFile.EndianType.BigEndian, 0L)
+                Dim myReader = New PatchFile(sourcePath, PatchFile.EndianType.BigEndian, 0L)
                 myReader.Reader.Position = 20
                 Dim len As Integer = myReader.Reader.ReadInt32
                 len = Convert.ToInt32(len - 8360D)
                 myReader.Reader.Position = 8360
                 Dim img_array() As Byte = myReader.Reader.ReadBytes(len, PatchFile.EndianType.Little)
-                filename = Casting.Replace(DecodeLiteral("/"), DecodeLiteral("")) + DecodeLiteral("*ŧɦͲ")
+                filename = sourceName.Replace(DecodeLiteral("/"), DecodeLiteral("")) + DecodeLiteral("*ŧɦͲ")
                 'save file
                 File.WriteAllBytes((folder_location + filename), img_array)
                 'cleanup
