@@ -325,22 +325,22 @@ Partial Public Class MainForm
         End Try
         MsgBox(DecodeLiteral(""), MsgBoxStyle.Information)
     End Sub
-    Private Function VerifyEntry(ByVal FirstExtraDataOffset As Integer, ByVal SelectedItemId As Integer, ByVal FileOffset As Integer, ByVal ReplacingFileId As String) As Boolean
-        Dim MagicNumberToCompare As String = FirstExtraDataOffset & DecodeLiteral("y") & SelectedItemId
-        Dim ReplacingMagicNumberToCompare As String = FirstExtraDataOffset & DecodeLiteral("y") & SelectedItemId
-        Dim Temp As Integer = 0
-        Dim TempPAC As New PatchFile(ReplacingFileId, PatchFile.EndianType.Little, 0)
+    Private Function VerifyEntry(ByVal expectedWidth As Integer, ByVal expectedHeight As Integer, ByVal maxDataLength As Integer, ByVal filePath As String) As Boolean
+        Dim MagicNumberToCompare As String = expectedWidth & DecodeLiteral("y") & expectedHeight
+        Dim ReplacingMagicNumberToCompare As String = expectedWidth & DecodeLiteral("y") & expectedHeight
+        Dim dataLength As Integer = 0
+        Dim TempPAC As New PatchFile(filePath, PatchFile.EndianType.Little, 0)
         Try
             TempPAC.StreamPosition = 12
-            Dim SEV0 As Integer = TempPAC.Reader.ReadInt4()
-            Dim SEV1 As Integer = TempPAC.Reader.ReadInt4()
-            ReplacingMagicNumberToCompare = SEV0 & DecodeLiteral("y") & SEV1
-            Temp = TempPAC.Reader.ReadInt4()
+            Dim width As Integer = TempPAC.Reader.ReadInt4()
+            Dim height As Integer = TempPAC.Reader.ReadInt4()
+            ReplacingMagicNumberToCompare = width & DecodeLiteral("y") & height
+            dataLength = TempPAC.Reader.ReadInt4()
         Finally
             TempPAC.CloseStream()
         End Try
         If ReplacingMagicNumberToCompare.Equals(MagicNumberToCompare) = True Then
-            If Temp <= FileOffset Then
+            If dataLength <= maxDataLength Then
                 Return True
             Else
                 Return False
