@@ -118,7 +118,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub WriteSlotData(ByVal File As String, ByVal TestBackup() As Byte, ByVal Taille As UInteger)
+    Private Sub WriteSlotData(ByVal File As String, ByVal slotData() As Byte, ByVal Taille As UInteger)
         Dim PsVisu As New PatchFile(File, PatchFile.EndianType.BigEndian, 0L)
         Dim PsVisuW As New PatchFile(File, PatchFile.EndianType.Little, 0L)
 
@@ -127,11 +127,11 @@ Partial Public Class MainForm
         PsVisuW.StreamPosition = CStr(0 + (CDec(selectedIndex) * &H3B4C818))
 
 
-        PsVisuW.Writer.WriteBlock(TestBackup, 1354856)
+        PsVisuW.Writer.WriteBlock(slotData, 1354856)
 
         PsVisuW.Writer.WriteBlock(ReadBuffer, 1984)
 
-        PsVisuW.Writer.WriteBlock(TestBackup, 1354856, 2864)
+        PsVisuW.Writer.WriteBlock(slotData, 1354856, 2864)
 
         PsVisuW.FlushStream()
 
@@ -458,23 +458,23 @@ Partial Public Class MainForm
         GetTextBox2().Text = GetListView2().Items.Item(I).SubItems(1).Text
     End Sub
 
-    Public Sub WriteHeader(ByVal Datbytes() As Byte, ByVal data1 As Integer, ByVal data As Integer, ByVal data2 As Integer, ByVal data3 As Integer, ByVal data4 As Integer)
+    Public Sub WriteHeader(ByVal nameBytes() As Byte, ByVal value1 As Integer, ByVal value2 As Integer, ByVal value5 As Integer, ByVal value3 As Integer, ByVal value4 As Integer)
 
         Dim Bqw5 = New PatchFile(_filePath, PatchFile.EndianType.Little, 0L)
 
         Bqw5.StreamPosition = CStr(CDbl(_baseOffset) + 295072 + (CDec(number003) * &HCC))
-        Bqw5.Writer.WriteBytes(Datbytes)
+        Bqw5.Writer.WriteBytes(nameBytes)
 
         Bqw5.StreamPosition += &H40
 
         Bqw5.SwapEndian()
         Bqw5.FlushStream()
 
-        Bqw5.Writer.WriteUInt16(data1)
-        Bqw5.Writer.WriteUInt16(data)
-        Bqw5.Writer.WriteUInt16(data3)
-        Bqw5.Writer.WriteUInt16(data4)
-        Bqw5.Writer.WriteUInt16(data2)
+        Bqw5.Writer.WriteUInt16(value1)
+        Bqw5.Writer.WriteUInt16(value2)
+        Bqw5.Writer.WriteUInt16(value3)
+        Bqw5.Writer.WriteUInt16(value4)
+        Bqw5.Writer.WriteUInt16(value5)
 
         Bqw5.CloseStream()
 
@@ -555,11 +555,11 @@ Partial Public Class MainForm
 
                 Pm.StreamPosition += &H2
 
-                Dim von = CInt(Pm.Reader.ReadUInt16)
-                Dim arf = CInt(Pm.Reader.ReadUInt16)
-                Dim saq = CInt(Pm.Reader.ReadUInt16)
-                Dim clif = CInt(Pm.Reader.ReadUInt16)
-                Dim papa = CInt(Pm.Reader.ReadUInt16)
+                Dim word1 = CInt(Pm.Reader.ReadUInt16)
+                Dim word2 = CInt(Pm.Reader.ReadUInt16)
+                Dim word3 = CInt(Pm.Reader.ReadUInt16)
+                Dim word4 = CInt(Pm.Reader.ReadUInt16)
+                Dim word5 = CInt(Pm.Reader.ReadUInt16)
 
                 temp.CopyTo(Databytes, 0)
                 temp2.CopyTo(Databytes, 56)
@@ -573,7 +573,7 @@ Partial Public Class MainForm
 
                 Pm.CloseStream()
 
-                WritePatch(Databytes, Datab, von, arf, saq, clif, papa)
+                WritePatch(Databytes, Datab, word1, word2, word3, word4, word5)
             End If
         End If
     End Sub
