@@ -31,11 +31,11 @@ Partial Public Class MainForm
         Dim newsize As Integer = &H20000
         Dim newsize_2 As Integer = &H4000
         Dim moj As String = DecodeLiteral("pur")
-        Dim invoker As String = GetGroupBox4().Text
+        Dim sourcePath As String = GetGroupBox4().Text
 
         Dim r As New AddressHelper
 
-        Dim fpci_handler As New PatchFile(invoker, PatchFile.EndianType.BigEndian, 0L)
+        Dim fpci_handler As New PatchFile(sourcePath, PatchFile.EndianType.BigEndian, 0L)
         Dim f1 As Byte()
         f1 = Templates.SaveHeader
         Dim f2 As Byte()
@@ -337,7 +337,7 @@ Partial Public Class MainForm
         fpci_handler.CloseStream()
     End Sub
 
-    Private Function BrowseForFile2() As String
+    Private Function BrowseForSaveFile() As String
 
         Dim dq As New OpenFileDialog
         dq.Filter = DecodeLiteral("RENFQ0ZpZXMgKCouZGF0fCouc2F2KXwqLmRhdDsqLnNhdg__")
@@ -357,7 +357,7 @@ Partial Public Class MainForm
 
         Try
 
-            selectedFilePath = BrowseForFile2()
+            selectedFilePath = BrowseForSaveFile()
 
             If MsgBox(DecodeLiteral("UmVwbGFjZSBvcmlnaW5hbCBzYXZlIGRhdGEgV0gyOC4xLk1BVC9Pb3ps") & GetListView32().SelectedItems(0).Index,
                       MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo,
@@ -482,9 +482,9 @@ Partial Public Class MainForm
 
     Private Sub BrowseForFolder(o As Object, e As EventArgs) Handles button46.Click
 
-        Dim oe As New FolderBrowserDialog
+        Dim dialog As New FolderBrowserDialog
 
-        With oe
+        With dialog
             .SelectedPath = ""
             .Description = DecodeLiteral("U2V0IHJldm9sdXRpb24gc2F2ZSBpbWFnZSBkaXJlY3Rvcnk")
 
@@ -506,8 +506,8 @@ Partial Public Class MainForm
     Friend Function DownloadImage(url As String) As Image
 
         Dim request = New WebClient()
-        Dim pdj = request.DownloadData(url)
-        Dim ms = New MemoryStream(pdj)
+        Dim data = request.DownloadData(url)
+        Dim ms = New MemoryStream(data)
 
         Return New Bitmap(ms)
 

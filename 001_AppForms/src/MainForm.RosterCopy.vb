@@ -36,12 +36,12 @@ Partial Public Class MainForm
     Private Sub OnSelectSecondFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
         secondFilePath = ShowSecondFileDialog()
         If Not (secondFilePath = Nothing) Then
-            Dim sourcealign As String
-            sourcealign = System.IO.Path.GetFileName(secondFilePath)
+            Dim fileName As String
+            fileName = System.IO.Path.GetFileName(secondFilePath)
             If GetRadioButton1().Checked Then
-                GetLabel4().Text = sourcealign
+                GetLabel4().Text = fileName
             ElseIf GetRadioButton2().Checked Then
-                GetLabel5().Text = sourcealign
+                GetLabel5().Text = fileName
             End If
             GetButton3().BackColor = Color.Green
         Else
