@@ -251,12 +251,12 @@ Partial Public Class MainForm
             Dim palfilename As String = DecodeLiteral("")
             Dim myreader = New PatchFile(sourcePath, PatchFile.EndianType.BigEndian, 0L)
             myreader.Reader.Position = 53268
-            Dim lenso As Integer = myreader.Reader.ReadInt32
+            Dim len As Integer = myreader.Reader.ReadInt32
             myreader.Reader.Position = 53284
             GetTextBox12().Text = myreader.Reader.ReadString(24)
-            lenso = Convert.ToInt32(lenso - 8360D)
+            len = Convert.ToInt32(len - 8360D)
             myreader.Reader.Position = 61608
-            Dim img_array() As Byte = myreader.Reader.ReadBytes(lenso, PatchFile.EndianType.Little)
+            Dim img_array() As Byte = myreader.Reader.ReadBytes(len, PatchFile.EndianType.Little)
             palfilename = GetTextBox12().Text + DecodeLiteral("*ŧɦͲ")
             'save file
             If IsInsideFolder(GetOptionsGroup2().Text, pal_location + palfilename) Then
@@ -278,12 +278,12 @@ Partial Public Class MainForm
             Dim palfilename As String = DecodeLiteral("")
             Dim myreader = New PatchFile(sourcePath, PatchFile.EndianType.BigEndian, 0L)
             myreader.Reader.Position = 20
-            Dim lenso As Integer = myreader.Reader.ReadInt32
+            Dim len As Integer = myreader.Reader.ReadInt32
             myreader.Reader.Position = 36
             GetTextBox12().Text = myreader.Reader.ReadString(24)
-            lenso = Convert.ToInt32(lenso - 8360D)
+            len = Convert.ToInt32(len - 8360D)
             myreader.Reader.Position = 8360
-            Dim img_array() As Byte = myreader.Reader.ReadBytes(lenso, PatchFile.EndianType.Little)
+            Dim img_array() As Byte = myreader.Reader.ReadBytes(len, PatchFile.EndianType.Little)
             palfilename = sourceName.Replace(DecodeLiteral("/"), DecodeLiteral("")) + DecodeLiteral("*ŧɦͲ")
             'save file
             File.WriteAllBytes((pal_location + palfilename), img_array)
