@@ -149,7 +149,7 @@ Public Class BinaryStreamWriter
     End Sub
 
     Public Sub WriteUInt24(ByVal value As UInteger)
-        Dim bytes As Byte() = BitConverter.GetBytes(CUInt(value))
+        Dim bytes As Byte() = BitConverter.GetBytes(value)
         Dim lowBytes() As Byte = {bytes(0), bytes(1), bytes(2)}
         bytes = lowBytes
 

@@ -56,7 +56,7 @@ Partial Friend Class CfProgressBar
         End If
         ' Convert.ToInt32 rounds halves to even, so 50.5 becomes 50.
         percentValue = Convert.ToInt32(value)
-        currentValue = CDbl(value) * 0.01 * maximumValue
+        currentValue = value * 0.01 * maximumValue
         ' Skips layout before the control has a width.
         If Me.Width > 0 Then
             UpdateProgressRectangle()
