@@ -12,8 +12,7 @@ Public Class AddressHelper
         Return DecodeString("$ŉ") & Hex(address)
     End Function
 
-    Public Function ReverseWordPairs(ByVal data As Byte()) As Byte()
-        Dim bytes As Byte() = data
+    Public Function ReverseWordPairs(ByVal bytes As Byte()) As Byte()
 
         For index As Integer = 0 To bytes.Length - 2 Step 2
             Array.Reverse(bytes, index, 2)
