@@ -148,7 +148,7 @@ Public Class EndianReader
     End Function
 
 
-    Public Function checkmagicstring(ByVal fileName As String, ByVal signature As String) As Boolean
+    Public Function CheckMagicString(ByVal fileName As String, ByVal signature As String) As Boolean
 
         _stream.Position = 0
 
@@ -157,7 +157,7 @@ Public Class EndianReader
     End Function
 
 
-    Public Function getstring(ByVal fileName As String) As String
+    Public Function ReadNullTerminatedString(ByVal fileName As String) As String
 
         Dim value As String = ""
 

@@ -13,9 +13,9 @@ Public Class MainForm2
         If PT01x = vbNullString Then
         Else
             Dim ptFile As New PatchFile(PT01x, PatchFile.EndianType.BigEndian, 0)
-            If ptFile.Reader.checkmagicstring(PT01x, "V.01") = True Then
+            If ptFile.Reader.CheckMagicString(PT01x, "V.01") = True Then
                 ptFile.StreamPosition = 0
-                PTFName = ptFile.Reader.getstring(PT01x)
+                PTFName = ptFile.Reader.ReadNullTerminatedString(PT01x)
                 ptFile.CloseStream()
                 Try
                     readPT(PT01x)
@@ -160,9 +160,9 @@ Public Class MainForm2
         If PTinject = vbNullString Then
         Else
             Dim ptFile As New PatchFile(PTinject, PatchFile.EndianType.BigEndian, 0)
-            If ptFile.Reader.checkmagicstring(PTinject, "V.01") = True Then
+            If ptFile.Reader.CheckMagicString(PTinject, "V.01") = True Then
                 ptFile.StreamPosition = 0
-                PTinjectFName = ptFile.Reader.getstring(PTinject)
+                PTinjectFName = ptFile.Reader.ReadNullTerminatedString(PTinject)
                 ptFile.CloseStream()
                 Try
                     readPT3(PTinject)
