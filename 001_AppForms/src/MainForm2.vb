@@ -86,48 +86,48 @@ Public Class MainForm2
         End While
         ptFile.CloseStream()
     End Sub
-    Private Function GetTime(ByVal vektor As Int32, ByVal diktor As Int32, ByVal Dia As Int32, ByVal Mi As Int32, ByVal rounds As Int32, ByVal time As Int32, ByVal re As Int32) As String
+    Private Function GetTime(ByVal year As Int32, ByVal month As Int32, ByVal day As Int32, ByVal hour As Int32, ByVal minute As Int32, ByVal second As Int32, ByVal kind As Int32) As String
         Dim result As String = ""
-        If Dia < 9 Then
-            result = result & "0" & Dia & "/"
+        If day < 9 Then
+            result = result & "0" & day & "/"
         Else
-            result = result & Dia & "/"
+            result = result & day & "/"
         End If
 
-        If diktor < 9 Then
-            result = result & "0" & diktor & "/"
+        If month < 9 Then
+            result = result & "0" & month & "/"
         Else
-            result = result & diktor & "/"
+            result = result & month & "/"
         End If
-        result = result & vektor & ""
-        If Mi < 10 Then
-            result = result & Mi
+        result = result & year & ""
+        If hour < 10 Then
+            result = result & hour
         Else
-            result = result & Mi - 10 + 12 & ";"
+            result = result & hour - 10 + 12 & ";"
         End If
-        If rounds < 9 Then
-            result = result & "0" & rounds & ";"
+        If minute < 9 Then
+            result = result & "0" & minute & ";"
         Else
-            result = result & rounds & ";"
+            result = result & minute & ";"
         End If
-        If time < 9 Then
-            result = result & "0" & time & Chr(34) & "␀ ( "
+        If second < 9 Then
+            result = result & "0" & second & Chr(34) & "␀ ( "
         Else
-            result = result & time & Chr(34) & "␀ ( "
+            result = result & second & Chr(34) & "␀ ( "
         End If
-        If re = 1 Then
+        If kind = 1 Then
             result = result & "MENS, HW"
-        ElseIf re = 2 Then
+        ElseIf kind = 2 Then
             result = result & "MENS, LW"
-        ElseIf re = 3 Then
+        ElseIf kind = 3 Then
             result = result & "MA, HW"
-        ElseIf re = 4 Then
+        ElseIf kind = 4 Then
             result = result & "MA, LW"
-        ElseIf re = 5 Then
+        ElseIf kind = 5 Then
             result = result & "FEMALE, HW"
-        ElseIf re = 6 Then
+        ElseIf kind = 6 Then
             result = result & "FEMALE, LW"
-        ElseIf re = 7 Then
+        ElseIf kind = 7 Then
             result = result & "FEMALE, MA"
         Else
             result = result & "UNKNOWN"
