@@ -63,22 +63,22 @@ Public Class MainForm2
 
                 ListView1.Items(count).SubItems.Add(ptFile.Reader.readInt32() & "y" & ptFile.Reader.readInt32())
                 ptFile.StreamPosition += 328724
-                Dim dia As Integer = 0
-                Dim mi As Integer = 0
-                Dim rounds As Integer = 0
-                Dim time As Integer = 0
-                Dim c As Integer = 0
-                Dim b As Integer = 0
-                Dim re As Integer = 0
-                dia = ptFile.Reader.readUInt16
-                mi = ptFile.Reader.readUInt8
-                rounds = ptFile.Reader.readUInt8
-                time = ptFile.Reader.readUInt8
-                c = ptFile.Reader.readUInt8
-                b = ptFile.Reader.readUInt8
-                re = ptFile.Reader.readUInt8
+                Dim year As Integer = 0
+                Dim month As Integer = 0
+                Dim day As Integer = 0
+                Dim hour As Integer = 0
+                Dim minute As Integer = 0
+                Dim second As Integer = 0
+                Dim kind As Integer = 0
+                year = ptFile.Reader.readUInt16
+                month = ptFile.Reader.readUInt8
+                day = ptFile.Reader.readUInt8
+                hour = ptFile.Reader.readUInt8
+                minute = ptFile.Reader.readUInt8
+                second = ptFile.Reader.readUInt8
+                kind = ptFile.Reader.readUInt8
 
-                Dim es As String = GetTime(dia, mi, rounds, time, c, b, re)
+                Dim es As String = GetTime(year, month, day, hour, minute, second, kind)
                 ListView1.Items(count).SubItems.Add(es)
             End If
             count += 1
@@ -198,22 +198,22 @@ Public Class MainForm2
 
                 ListView2.Items(count).SubItems.Add(ptFile.Reader.readInt32() & "y" & ptFile.Reader.readInt32())
                 ptFile.StreamPosition += 328724
-                Dim dia As Integer = 0
-                Dim mi As Integer = 0
-                Dim rounds As Integer = 0
-                Dim time As Integer = 0
-                Dim c As Integer = 0
-                Dim b As Integer = 0
-                Dim re As Integer = 0
-                dia = ptFile.Reader.readUInt16
-                mi = ptFile.Reader.readUInt8
-                rounds = ptFile.Reader.readUInt8
-                time = ptFile.Reader.readUInt8
-                c = ptFile.Reader.readUInt8
-                b = ptFile.Reader.readUInt8
-                re = ptFile.Reader.readUInt8
+                Dim year As Integer = 0
+                Dim month As Integer = 0
+                Dim day As Integer = 0
+                Dim hour As Integer = 0
+                Dim minute As Integer = 0
+                Dim second As Integer = 0
+                Dim kind As Integer = 0
+                year = ptFile.Reader.readUInt16
+                month = ptFile.Reader.readUInt8
+                day = ptFile.Reader.readUInt8
+                hour = ptFile.Reader.readUInt8
+                minute = ptFile.Reader.readUInt8
+                second = ptFile.Reader.readUInt8
+                kind = ptFile.Reader.readUInt8
 
-                Dim es As String = GetTime(dia, mi, rounds, time, c, b, re)
+                Dim es As String = GetTime(year, month, day, hour, minute, second, kind)
                 ListView2.Items(count).SubItems.Add(es)
             End If
             count += 1
