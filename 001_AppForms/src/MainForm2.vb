@@ -78,8 +78,8 @@ Public Class MainForm2
                 second = ptFile.Reader.readUInt8
                 kind = ptFile.Reader.readUInt8
 
-                Dim es As String = GetTime(year, month, day, hour, minute, second, kind)
-                ListView1.Items(count).SubItems.Add(es)
+                Dim dateText As String = GetTime(year, month, day, hour, minute, second, kind)
+                ListView1.Items(count).SubItems.Add(dateText)
             End If
             count += 1
             ptFile.StreamPosition += 4
@@ -213,8 +213,8 @@ Public Class MainForm2
                 second = ptFile.Reader.readUInt8
                 kind = ptFile.Reader.readUInt8
 
-                Dim es As String = GetTime(year, month, day, hour, minute, second, kind)
-                ListView2.Items(count).SubItems.Add(es)
+                Dim dateText As String = GetTime(year, month, day, hour, minute, second, kind)
+                ListView2.Items(count).SubItems.Add(dateText)
             End If
             count += 1
             ptFile.StreamPosition += 4
