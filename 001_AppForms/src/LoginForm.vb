@@ -501,9 +501,9 @@ Public Class LoginForm
 
     '* Register Button Code *'
     Private Sub RegisterMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RegisterMenuItem.Click
-        Dim StartOptimization = New Process
-        StartOptimization.StartInfo.FileName = "http://www.modforum.example/forums/showthread.php?t=1000"
-        StartOptimization.Start()
+        Dim RegisterPage = New Process
+        RegisterPage.StartInfo.FileName = "http://www.modforum.example/forums/showthread.php?t=1000"
+        RegisterPage.Start()
     End Sub
 
     '* Go to Home-site *'
