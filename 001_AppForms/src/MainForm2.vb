@@ -9,7 +9,7 @@ Public Class MainForm2
     Dim count As Integer = 0
 
     Private Sub Xbox360PTToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Xbox360PTToolStripMenuItem.Click
-        PT01x = dialogbox()
+        PT01x = ChooseFile()
         If PT01x = vbNullString Then
         Else
             Dim ptFile As New PatchFile(PT01x, PatchFile.EndianType.BigEndian, 0)
@@ -31,7 +31,7 @@ Public Class MainForm2
 
 
     End Sub
-    Private Function dialogbox() As String
+    Private Function ChooseFile() As String
         Dim dlg = New OpenFileDialog()
         dlg.Filter = ""
         dlg.Title = ""
@@ -156,7 +156,7 @@ Public Class MainForm2
 
 #Region "PT Inject"
     Private Sub Xbox360PTToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles Xbox360PTToolStripMenuItem1.Click
-        PTinject = dialogbox()
+        PTinject = ChooseFile()
         If PTinject = vbNullString Then
         Else
             Dim ptFile As New PatchFile(PTinject, PatchFile.EndianType.BigEndian, 0)
