@@ -150,8 +150,7 @@ Public Class BinaryStreamWriter
 
     Public Sub WriteUInt24(ByVal value As UInteger)
         Dim bytes As Byte() = BitConverter.GetBytes(value)
-        Dim lowBytes() As Byte = {bytes(0), bytes(1), bytes(2)}
-        bytes = lowBytes
+        bytes = {bytes(0), bytes(1), bytes(2)}
 
         If currentEndian = PatchFile.EndianType.BigEndian Then
             Array.Reverse(bytes)
