@@ -149,9 +149,8 @@ Public Class BinaryStreamWriter
     End Sub
 
     Public Sub WriteUInt24(ByVal value As UInteger)
-        Dim bytes As Byte() = BitConverter.GetBytes(CUInt(value))
-        Dim lowBytes() As Byte = {bytes(0), bytes(1), bytes(2)}
-        bytes = lowBytes
+        Dim bytes As Byte() = BitConverter.GetBytes(value)
+        bytes = {bytes(0), bytes(1), bytes(2)}
 
         If currentEndian = PatchFile.EndianType.BigEndian Then
             Array.Reverse(bytes)

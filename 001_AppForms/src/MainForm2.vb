@@ -9,13 +9,13 @@ Public Class MainForm2
     Dim count As Integer = 0
 
     Private Sub Xbox360PTToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Xbox360PTToolStripMenuItem.Click
-        PT01x = dialogbox()
+        PT01x = ChooseFile()
         If PT01x = vbNullString Then
         Else
             Dim ptFile As New PatchFile(PT01x, PatchFile.EndianType.BigEndian, 0)
-            If ptFile.Reader.checkmagicstring(PT01x, "V.01") = True Then
+            If ptFile.Reader.CheckMagicString(PT01x, "V.01") = True Then
                 ptFile.StreamPosition = 0
-                PTFName = ptFile.Reader.getstring(PT01x)
+                PTFName = ptFile.Reader.ReadNullTerminatedString(PT01x)
                 ptFile.CloseStream()
                 Try
                     readPT(PT01x)
@@ -31,7 +31,7 @@ Public Class MainForm2
 
 
     End Sub
-    Private Function dialogbox() As String
+    Private Function ChooseFile() As String
         Dim dlg = New OpenFileDialog()
         dlg.Filter = ""
         dlg.Title = ""
@@ -63,71 +63,71 @@ Public Class MainForm2
 
                 ListView1.Items(count).SubItems.Add(ptFile.Reader.readInt32() & "y" & ptFile.Reader.readInt32())
                 ptFile.StreamPosition += 328724
-                Dim dia As Integer = 0
-                Dim mi As Integer = 0
-                Dim rounds As Integer = 0
-                Dim time As Integer = 0
-                Dim c As Integer = 0
-                Dim b As Integer = 0
-                Dim re As Integer = 0
-                dia = ptFile.Reader.readUInt16
-                mi = ptFile.Reader.readUInt8
-                rounds = ptFile.Reader.readUInt8
-                time = ptFile.Reader.readUInt8
-                c = ptFile.Reader.readUInt8
-                b = ptFile.Reader.readUInt8
-                re = ptFile.Reader.readUInt8
+                Dim year As Integer = 0
+                Dim month As Integer = 0
+                Dim day As Integer = 0
+                Dim hour As Integer = 0
+                Dim minute As Integer = 0
+                Dim second As Integer = 0
+                Dim kind As Integer = 0
+                year = ptFile.Reader.readUInt16
+                month = ptFile.Reader.readUInt8
+                day = ptFile.Reader.readUInt8
+                hour = ptFile.Reader.readUInt8
+                minute = ptFile.Reader.readUInt8
+                second = ptFile.Reader.readUInt8
+                kind = ptFile.Reader.readUInt8
 
-                Dim es As String = GetTime(dia, mi, rounds, time, c, b, re)
-                ListView1.Items(count).SubItems.Add(es)
+                Dim dateText As String = GetTime(year, month, day, hour, minute, second, kind)
+                ListView1.Items(count).SubItems.Add(dateText)
             End If
             count += 1
             ptFile.StreamPosition += 4
         End While
         ptFile.CloseStream()
     End Sub
-    Private Function GetTime(ByVal vektor As Int32, ByVal diktor As Int32, ByVal Dia As Int32, ByVal Mi As Int32, ByVal rounds As Int32, ByVal time As Int32, ByVal re As Int32) As String
+    Private Function GetTime(ByVal year As Int32, ByVal month As Int32, ByVal day As Int32, ByVal hour As Int32, ByVal minute As Int32, ByVal second As Int32, ByVal kind As Int32) As String
         Dim result As String = ""
-        If Dia < 9 Then
-            result = result & "0" & Dia & "/"
+        If day < 9 Then
+            result = result & "0" & day & "/"
         Else
-            result = result & Dia & "/"
+            result = result & day & "/"
         End If
 
-        If diktor < 9 Then
-            result = result & "0" & diktor & "/"
+        If month < 9 Then
+            result = result & "0" & month & "/"
         Else
-            result = result & diktor & "/"
+            result = result & month & "/"
         End If
-        result = result & vektor & ""
-        If Mi < 10 Then
-            result = result & Mi
+        result = result & year & ""
+        If hour < 10 Then
+            result = result & hour
         Else
-            result = result & Mi - 10 + 12 & ";"
+            result = result & hour - 10 + 12 & ";"
         End If
-        If rounds < 9 Then
-            result = result & "0" & rounds & ";"
+        If minute < 9 Then
+            result = result & "0" & minute & ";"
         Else
-            result = result & rounds & ";"
+            result = result & minute & ";"
         End If
-        If time < 9 Then
-            result = result & "0" & time & Chr(34) & "␀ ( "
+        If second < 9 Then
+            result = result & "0" & second & Chr(34) & "␀ ( "
         Else
-            result = result & time & Chr(34) & "␀ ( "
+            result = result & second & Chr(34) & "␀ ( "
         End If
-        If re = 1 Then
+        If kind = 1 Then
             result = result & "MENS, HW"
-        ElseIf re = 2 Then
+        ElseIf kind = 2 Then
             result = result & "MENS, LW"
-        ElseIf re = 3 Then
+        ElseIf kind = 3 Then
             result = result & "MA, HW"
-        ElseIf re = 4 Then
+        ElseIf kind = 4 Then
             result = result & "MA, LW"
-        ElseIf re = 5 Then
+        ElseIf kind = 5 Then
             result = result & "FEMALE, HW"
-        ElseIf re = 6 Then
+        ElseIf kind = 6 Then
             result = result & "FEMALE, LW"
-        ElseIf re = 7 Then
+        ElseIf kind = 7 Then
             result = result & "FEMALE, MA"
         Else
             result = result & "UNKNOWN"
@@ -156,13 +156,13 @@ Public Class MainForm2
 
 #Region "PT Inject"
     Private Sub Xbox360PTToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles Xbox360PTToolStripMenuItem1.Click
-        PTinject = dialogbox()
+        PTinject = ChooseFile()
         If PTinject = vbNullString Then
         Else
             Dim ptFile As New PatchFile(PTinject, PatchFile.EndianType.BigEndian, 0)
-            If ptFile.Reader.checkmagicstring(PTinject, "V.01") = True Then
+            If ptFile.Reader.CheckMagicString(PTinject, "V.01") = True Then
                 ptFile.StreamPosition = 0
-                PTinjectFName = ptFile.Reader.getstring(PTinject)
+                PTinjectFName = ptFile.Reader.ReadNullTerminatedString(PTinject)
                 ptFile.CloseStream()
                 Try
                     readPT3(PTinject)
@@ -198,23 +198,23 @@ Public Class MainForm2
 
                 ListView2.Items(count).SubItems.Add(ptFile.Reader.readInt32() & "y" & ptFile.Reader.readInt32())
                 ptFile.StreamPosition += 328724
-                Dim dia As Integer = 0
-                Dim mi As Integer = 0
-                Dim rounds As Integer = 0
-                Dim time As Integer = 0
-                Dim c As Integer = 0
-                Dim b As Integer = 0
-                Dim re As Integer = 0
-                dia = ptFile.Reader.readUInt16
-                mi = ptFile.Reader.readUInt8
-                rounds = ptFile.Reader.readUInt8
-                time = ptFile.Reader.readUInt8
-                c = ptFile.Reader.readUInt8
-                b = ptFile.Reader.readUInt8
-                re = ptFile.Reader.readUInt8
+                Dim year As Integer = 0
+                Dim month As Integer = 0
+                Dim day As Integer = 0
+                Dim hour As Integer = 0
+                Dim minute As Integer = 0
+                Dim second As Integer = 0
+                Dim kind As Integer = 0
+                year = ptFile.Reader.readUInt16
+                month = ptFile.Reader.readUInt8
+                day = ptFile.Reader.readUInt8
+                hour = ptFile.Reader.readUInt8
+                minute = ptFile.Reader.readUInt8
+                second = ptFile.Reader.readUInt8
+                kind = ptFile.Reader.readUInt8
 
-                Dim es As String = GetTime(dia, mi, rounds, time, c, b, re)
-                ListView2.Items(count).SubItems.Add(es)
+                Dim dateText As String = GetTime(year, month, day, hour, minute, second, kind)
+                ListView2.Items(count).SubItems.Add(dateText)
             End If
             count += 1
             ptFile.StreamPosition += 4
