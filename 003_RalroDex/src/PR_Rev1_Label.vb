@@ -257,8 +257,7 @@ Imports System.Drawing.Drawing2D
 
         Try
 
-            Dim imgg As Bitmap = CType(Picture, Bitmap)
-            gfx.DrawImage(imgg, 0, 0, Picture.Width, Picture.Height)
+            gfx.DrawImage(Picture, 0, 0, Picture.Width, Picture.Height)
             Dim imgg2 As Bitmap = CType(Picture.Clone(), Bitmap)
             imgg2.RotateFlip(RotateFlipType.RotateNoneFlipY)
             gfx.DrawImage(imgg2, 0, Picture.Height + 2)
@@ -266,7 +265,7 @@ Imports System.Drawing.Drawing2D
             Dim rc As New Rectangle(0, Picture.Height + 2, Picture.Width, reflHeight)
             gfx.FillRectangle(fadeBrush, rc)
         Finally
-            If Not gfx Is Nothing Then CType(gfx, IDisposable).Dispose()
+            If Not gfx Is Nothing Then gfx.Dispose()
             fadeBrush.Dispose()
 
         End Try

@@ -244,11 +244,9 @@ Imports System.Drawing.Drawing2D
 
         Try
 
-            ' The cast throws unless Picture is a Bitmap, so other Image types are not accepted
-            ' here.
-            Dim imgg As Bitmap = CType(Picture, Bitmap)
-            g.DrawImage(imgg, 0, 0, Picture.Width, Picture.Height)
-            ' The flip is done on a copy so the caller's image is never mirrored.
+            g.DrawImage(Picture, 0, 0, Picture.Width, Picture.Height)
+            ' The flip is done on a copy so the caller's image is never mirrored. The cast of the
+            ' copy throws unless Picture is a Bitmap, so other Image types are not accepted here.
             Dim imgg2 As Bitmap = CType(Picture.Clone(), Bitmap)
             imgg2.RotateFlip(RotateFlipType.RotateNoneFlipY)
             g.DrawImage(imgg2, 0, Picture.Height + 2)
@@ -258,7 +256,7 @@ Imports System.Drawing.Drawing2D
         Finally
             ' The Graphics is released even when drawing throws; img goes back to the caller, who
             ' owns it.
-            If Not g Is Nothing Then CType(g, IDisposable).Dispose()
+            If Not g Is Nothing Then g.Dispose()
             fadeBrush.Dispose()
 
         End Try

@@ -299,7 +299,7 @@ Public Class PR_Rev1_Picturebox
     ''' <summary>
     ''' Returns a bitmap twice as tall as the picture plus gap: picture on top, mirrored copy below,
     ''' faded towards tobg. A 100 px tall picture gives H1 = 102 and a 204 px tall result. Picture
-    ''' must be a Bitmap, because it is assigned to a Bitmap variable below.
+    ''' must be a Bitmap, because its copy below is cast to Bitmap.
     ''' </summary>
     Private Shared Function Reflectionimg(Picture As Image, tobg As Color) As Bitmap
 
@@ -324,9 +324,7 @@ Public Class PR_Rev1_Picturebox
         g = System.Drawing.Graphics.FromImage(bitmap)
         Try
 
-            Dim B3 As Bitmap = Picture
-
-            g.DrawImage(B3, 0, 0, Picture.Width, Picture.Height)
+            g.DrawImage(Picture, 0, 0, Picture.Width, Picture.Height)
             Dim B4 As Bitmap = CType(Picture.Clone(), Bitmap)
             ' The copy is flipped, so the original Picture is left unchanged.
             B4.RotateFlip(RotateFlipType.RotateNoneFlipY)

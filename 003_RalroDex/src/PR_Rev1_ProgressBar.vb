@@ -441,7 +441,7 @@ System.ComponentModel.Description("Set Image Style")>
     Public Property PictureRF As RotateImageRF
         Get
             ' Each RotateImageRF member stands for the RotateFlipType of the same name.
-            Return CType(Array.IndexOf(PictureRFTypes, _TextureImageRF), RotateImageRF)
+            Return Array.IndexOf(PictureRFTypes, _TextureImageRF)
         End Get
         Set(ByVal value As RotateImageRF)
             _TextureImageRF = PictureRFTypes(value)
