@@ -258,10 +258,10 @@ Imports System.Drawing.Drawing2D
         Try
 
             gfx.DrawImage(Picture, 0, 0, Picture.Width, Picture.Height)
-            Dim imgg2 As Bitmap = CType(Picture.Clone(), Bitmap)
-            imgg2.RotateFlip(RotateFlipType.RotateNoneFlipY)
-            gfx.DrawImage(imgg2, 0, Picture.Height + 2)
-            imgg2.Dispose()
+            Dim mirror As Bitmap = CType(Picture.Clone(), Bitmap)
+            mirror.RotateFlip(RotateFlipType.RotateNoneFlipY)
+            gfx.DrawImage(mirror, 0, Picture.Height + 2)
+            mirror.Dispose()
             Dim rc As New Rectangle(0, Picture.Height + 2, Picture.Width, reflHeight)
             gfx.FillRectangle(fadeBrush, rc)
         Finally

@@ -247,10 +247,10 @@ Imports System.Drawing.Drawing2D
             g.DrawImage(Picture, 0, 0, Picture.Width, Picture.Height)
             ' The flip is done on a copy so the caller's image is never mirrored. The cast of the
             ' copy throws unless Picture is a Bitmap, so other Image types are not accepted here.
-            Dim imgg2 As Bitmap = CType(Picture.Clone(), Bitmap)
-            imgg2.RotateFlip(RotateFlipType.RotateNoneFlipY)
-            g.DrawImage(imgg2, 0, Picture.Height + 2)
-            imgg2.Dispose()
+            Dim mirror As Bitmap = CType(Picture.Clone(), Bitmap)
+            mirror.RotateFlip(RotateFlipType.RotateNoneFlipY)
+            g.DrawImage(mirror, 0, Picture.Height + 2)
+            mirror.Dispose()
             Dim rc As New Rectangle(0, Picture.Height + 2, Picture.Width, reflHeight)
             g.FillRectangle(fadeBrush, rc)
         Finally

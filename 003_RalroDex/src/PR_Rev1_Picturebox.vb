@@ -314,8 +314,8 @@ Public Class PR_Rev1_Picturebox
         Dim g As Graphics
         ' The gradient spans the whole result height, not just the mirror. At the mirror's first
         ' row the blend is therefore already about halfway to tobg.
-        Dim RF As Rectangle = New Rectangle(0, 0, Picture.Width + 10, H1 * 2)
-        Dim Gra As New LinearGradientBrush(RF, Color.Transparent, tobg, 90.0F)
+        Dim fadeBounds As Rectangle = New Rectangle(0, 0, Picture.Width + 10, H1 * 2)
+        Dim fadeBrush As New LinearGradientBrush(fadeBounds, Color.Transparent, tobg, 90.0F)
         ' Matching the source DPI keeps DrawImage without a size (the mirror below) at the
         ' picture's pixel size instead of rescaling it.
         bitmap.SetResolution(Picture.HorizontalResolution,
@@ -325,18 +325,18 @@ Public Class PR_Rev1_Picturebox
         Try
 
             g.DrawImage(Picture, 0, 0, Picture.Width, Picture.Height)
-            Dim B4 As Bitmap = CType(Picture.Clone(), Bitmap)
+            Dim mirror As Bitmap = CType(Picture.Clone(), Bitmap)
             ' The copy is flipped, so the original Picture is left unchanged.
-            B4.RotateFlip(RotateFlipType.RotateNoneFlipY)
-            g.DrawImage(B4, 0, Picture.Height + 2)
-            B4.Dispose()
+            mirror.RotateFlip(RotateFlipType.RotateNoneFlipY)
+            g.DrawImage(mirror, 0, Picture.Height + 2)
+            mirror.Dispose()
             Dim rec As New Rectangle(0, Picture.Height + 2, Picture.Width, H1)
-            g.FillRectangle(Gra, rec)
+            g.FillRectangle(fadeBrush, rec)
         Finally
             If (g IsNot Nothing) Then
                 g.Dispose()
             End If
-            Gra.Dispose()
+            fadeBrush.Dispose()
         End Try
         Return bitmap
     End Function
