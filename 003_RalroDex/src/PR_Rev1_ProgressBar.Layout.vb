@@ -15,13 +15,13 @@ Partial Public Class PR_Rev1_ProgressBar
         _AlphaEffect = 255
         WBlocksspace = 12
         HBlocksspace = 12
-        P1 = New Pen(Color.FromArgb(80, Color.White))
-        P2 = New Pen(C6)
-        P3 = New Pen(Color.DimGray)
+        EffectPen = New Pen(Color.FromArgb(80, Color.White))
+        HighlightPen = New Pen(C6)
+        OutlinePen = New Pen(Color.DimGray)
         ' Four stops for the four colours UpdateColors sets.
         X = New Drawing2D.ColorBlend(4)
         X.Positions = {0.0F, 0.4F, 0.6F, 1.0F}
-        B2 = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, 1, 1), C2, C3, 90.0F)
+        ProgressBrush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, 1, 1), C2, C3, 90.0F)
         UpdateColors()
         _ProgressBarText = eProgresstext.Disable
         ProgressAlign = eProgressPosition.Left
@@ -59,17 +59,17 @@ Partial Public Class PR_Rev1_ProgressBar
         R6 = New Rectangle(R2.X + 1, R2.Y + 1, R2.Width - 3, R2.Height - 3)
 
         ' The brushes of the last layout are released before they are replaced.
-        If Not B1 Is Nothing Then B1.Dispose() : B4.Dispose()
-        B2.Dispose()
-        B1 = New Drawing2D.LinearGradientBrush(R1, Color.FromArgb(_AlphaEffect, C7), Color.FromArgb(_AlphaEffect, C8), LGR1)
-        B2 = New Drawing2D.LinearGradientBrush(R1, C2, C3, LGR1)
-        B2.InterpolationColors = X
+        If Not EffectBrush Is Nothing Then EffectBrush.Dispose() : BlocksBrush.Dispose()
+        ProgressBrush.Dispose()
+        EffectBrush = New Drawing2D.LinearGradientBrush(R1, Color.FromArgb(_AlphaEffect, C7), Color.FromArgb(_AlphaEffect, C8), LGR1)
+        ProgressBrush = New Drawing2D.LinearGradientBrush(R1, C2, C3, LGR1)
+        ProgressBrush.InterpolationColors = X
         ' A gradient over one block width with a hard step at its middle, tiled: blocks of
         ' Color1blocks and Color2blocks across the bar.
         Dim Horizontal As Boolean = _ProgressPosition = eProgressPosition.Left OrElse _ProgressPosition = eProgressPosition.Right
-        B4 = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, WBlocksspace, HBlocksspace), Color.FromArgb(BlocksAlpha, C4), Color.FromArgb(BlocksAlpha, C5), If(Horizontal, 0.0F, 90.0F))
-        B4.Blend = New Drawing2D.Blend(4) With {.Factors = {0.0F, 0.0F, 1.0F, 1.0F}, .Positions = {0.0F, 0.5F, 0.5F, 1.0F}}
-        P3.Color = If(_BorderStyle = BorderMode.Full, Color.DimGray, Color.Transparent)
+        BlocksBrush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, WBlocksspace, HBlocksspace), Color.FromArgb(BlocksAlpha, C4), Color.FromArgb(BlocksAlpha, C5), If(Horizontal, 0.0F, 90.0F))
+        BlocksBrush.Blend = New Drawing2D.Blend(4) With {.Factors = {0.0F, 0.0F, 1.0F, 1.0F}, .Positions = {0.0F, 0.5F, 0.5F, 1.0F}}
+        OutlinePen.Color = If(_BorderStyle = BorderMode.Full, Color.DimGray, Color.Transparent)
         Pstatus = _Progress & " %"
     End Sub
 

@@ -114,10 +114,9 @@ Inherits Control
     End Property
 #Region "BrushColors"
 
-    Private B1 As Drawing2D.LinearGradientBrush
-    Private B2 As Drawing2D.LinearGradientBrush
-    Private B4 As Drawing2D.LinearGradientBrush
-    Private B3 As SolidBrush
+    Private EffectBrush As Drawing2D.LinearGradientBrush
+    Private ProgressBrush As Drawing2D.LinearGradientBrush
+    Private BlocksBrush As Drawing2D.LinearGradientBrush
     Private C1 As Color
     Private C2 As Color
     Private C3 As Color
@@ -127,15 +126,15 @@ Inherits Control
     Private C7 As Color
     Private C8 As Color
     ''' <summary>
-    ''' P2, X and B2 must exist before any colour setter runs. Color3Effect and Color4Effect skip
-    ''' this and rely on UpdateProgress alone.
+    ''' HighlightPen, X and ProgressBrush must exist before any colour setter runs. Color3Effect and
+    ''' Color4Effect skip this and rely on UpdateProgress alone.
     ''' </summary>
     Private Sub UpdateColors()
-        P2.Color = C6
+        HighlightPen.Color = C6
         ' The colours run C2, C3, C3, C2, so the gradient is C2 at both edges and C3 in the
         ' middle. The positions of X have to count four entries as well.
         X.Colors = {C2, C3, C3, C2}
-        B2.InterpolationColors = X
+        ProgressBrush.InterpolationColors = X
     End Sub
     <System.ComponentModel.Description("Set color1 for blocks Style"),
      System.ComponentModel.Category("Advanced Style Colors")>
@@ -565,9 +564,9 @@ System.ComponentModel.Localizable(True)>
     Dim R5 As Rectangle
     Dim R6 As Rectangle
     Dim X As Drawing2D.ColorBlend
-    Dim P1 As Pen
-    Dim P2 As Pen
-    Dim P3 As Pen
+    Dim EffectPen As Pen
+    Dim HighlightPen As Pen
+    Dim OutlinePen As Pen
     Protected Header As Rectangle
     ''' <summary>
     ''' Draws on G, so it only works while OnPaint holds G open. H_ alignments draw flat; V_
@@ -674,23 +673,23 @@ System.ComponentModel.Localizable(True)>
 
         G.Clear(C1)
 
-        G.FillRectangle(B1, R1) 'Backcolor
+        G.FillRectangle(EffectBrush, R1) 'Backcolor
 
 
-        ' At zero percent only the cleared back colour and the B1 fill are drawn, not even the
-        ' outline.
+        ' At zero percent only the cleared back colour and the EffectBrush fill are drawn, not even
+        ' the outline.
         If _Progress > 0 Then
-            G.FillRectangle(B2, R2) 'Progress
+            G.FillRectangle(ProgressBrush, R2) 'Progress
             ' The effect line follows R2's width and keeps four pixels clear of the top and
             ' bottom.
-            G.DrawRectangle(P1, 4, 4, R2.Width - 4, Height - 8) 'Ligne effet
+            G.DrawRectangle(EffectPen, 4, 4, R2.Width - 4, Height - 8) 'Ligne effet
             If _ProgressBarStyle = ProgressBarStyle.Blocks_Progress Then
-                G.FillRectangle(B4, R5) 'drawcolor4blocs
+                G.FillRectangle(BlocksBrush, R5) 'drawcolor4blocs
             ElseIf _ProgressBarStyle = ProgressBarStyle.Blocks_Full Then
-                G.FillRectangle(B4, R4) 'drawcolor4blocs
+                G.FillRectangle(BlocksBrush, R4) 'drawcolor4blocs
             End If
-            G.DrawRectangle(P2, R6) 'highlight
-            G.DrawRectangle(P3, 0, 0, Width - 1, Height - 1) 'outline
+            G.DrawRectangle(HighlightPen, R6) 'highlight
+            G.DrawRectangle(OutlinePen, 0, 0, Width - 1, Height - 1) 'outline
         End If
 
         ' In the V_ cases DrawText leaves G rotated, so it has to stay the last drawing on G
