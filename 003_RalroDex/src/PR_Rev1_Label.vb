@@ -7,9 +7,6 @@ Imports System.Drawing.Drawing2D
 ''' </summary>
 <ToolboxBitmap(GetType(System.Windows.Forms.Label)), AttributeUsage(AttributeTargets.Class)> Public Class PR_Rev1_Label
     Inherits System.Windows.Forms.Label
-    'Background and Image
-
-    Dim _BackgroundImageLayout As ImageLayout
 
     <Category("Advanced Style"), Browsable(True), Localizable(True), Description("Set Brush Color 1")> Property BrushColor1 As Color
         Get
@@ -284,8 +281,6 @@ Imports System.Drawing.Drawing2D
     Private C2 As Color
 
     Private LGR1 As Integer
-    Private G As Graphics
-    Private BI As Bitmap
     Private I As Image
 
     ''' <summary>

@@ -195,7 +195,6 @@ Public Class PR_Rev1_Picturebox
             MyBase.Image = value
         End Set
     End Property
-    Private _BackgroundImageLayout As ImageLayout
     <Description("Set Image Style"), Browsable(True), Localizable(True), Category("Darstellung")>
     Public Overrides Property BackgroundImage() As Image
         Get
@@ -290,8 +289,6 @@ Public Class PR_Rev1_Picturebox
     Private C1, C2, C3, C4 As Color
     Private LGR1 As Integer
 
-    Private G As Graphics
-    Private BI As Bitmap
     Private I As Image
     Private R1 As Rectangle
 

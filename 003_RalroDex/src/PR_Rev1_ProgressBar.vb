@@ -455,10 +455,7 @@ System.ComponentModel.Description("Set Image Style")>
 
     Public _MoveRotationText As Integer
     Private LGR1 As Integer
-    Private IBH As Integer
-    Private IBW As Integer
 
-    Private Pinfo As String
     Private Pstatus As String
 
     <System.ComponentModel.Description("Set LinearGradient value°"),
@@ -559,7 +556,6 @@ System.ComponentModel.Localizable(True)>
     Dim TI1 As Bitmap
     Dim R1 As Rectangle
     Dim R2 As Rectangle
-    Dim R3 As Rectangle
     Dim R4 As Rectangle
     Dim R5 As Rectangle
     Dim R6 As Rectangle

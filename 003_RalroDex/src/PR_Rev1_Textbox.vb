@@ -51,21 +51,15 @@ Public Class PR_Rev1_Textbox
     Private _Backgroundstyle As Backgroundstyleoption
     Private TexttoPos As String
     Private Multiline As Boolean
-    Private TexttoDrawformat As StringFormat
     Private LGR1 As Integer
-    Private DrawTextSize As SizeF
     ''' <summary>
     ''' Text, MaxLength and the password character live on this inner box. The matching properties
     ''' of this control read and write it directly.
     ''' </summary>
     Private Tbox As New TextBox
     Private BR As LinearGradientBrush
-    Private BIDown As Bitmap
-    Private BIEnter As Bitmap
-    Private BILeave As Bitmap
-    Private BIUp As Bitmap
-    Private R1, R2 As Rectangle
-    Private C1, C2, C3, C4, C5 As Color
+    Private R1 As Rectangle
+    Private C1, C2, C4, C5 As Color
     Private X As ColorBlend
     Private SB, BC, BC1 As SolidBrush
     Private Borderpaint As Borderoptionen
