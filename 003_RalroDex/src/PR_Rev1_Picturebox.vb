@@ -92,11 +92,11 @@ Public Class PR_Rev1_Picturebox
         End Get
         Set(value As LinearGradientMode)
             _LinearGradient = value
-            ' Only modes 0 and 1 reset the angle. This overwrites any Gradient_Rotation set
-            ' earlier.
-            If _LinearGradient = 0 Then
+            ' Only Horizontal and Vertical reset the angle. This overwrites any Gradient_Rotation
+            ' set earlier.
+            If _LinearGradient = LinearGradientMode.Horizontal Then
                 LGR1 = 90
-            ElseIf _LinearGradient = 1 Then
+            ElseIf _LinearGradient = LinearGradientMode.Vertical Then
                 LGR1 = 180
             End If
             UpdateColors()
