@@ -182,10 +182,10 @@ Imports System.Drawing.Drawing2D
     'ImageProperty
     <Category("Darstellung"), Browsable(True), Localizable(True), Description("Set Image Style")> Property Image As System.Drawing.Image
         Get
-            Return IM
+            Return _Image
         End Get
         Set(value As System.Drawing.Image)
-            IM = value
+            _Image = value
             Invalidate()
         End Set
     End Property
@@ -280,7 +280,7 @@ Imports System.Drawing.Drawing2D
     Private BC1 As SolidBrush
 
     Private I As Image
-    Private IM As Image
+    Private _Image As Image
 
     ''' <summary>
     ''' The blend runs C1, C2, C2, C1, so both edges show colour 1 and the middle band colour 2. C3
@@ -329,8 +329,8 @@ Imports System.Drawing.Drawing2D
             e.Graphics.FillRectangle(BR, R1)
         End If
         If BorderSet Then DrawBorder(e.Graphics, New Rectangle(Point.Empty, Size), margins, Borderpaint = Borderoptionen.Yes, BC1, BC, Bordervalue)
-        If Not IM Is Nothing Then
-            I = CType(IM.Clone(), Image)
+        If Not _Image Is Nothing Then
+            I = CType(_Image.Clone(), Image)
             I.RotateFlip(_BackgroundImageRF)
             If _ImageReflection Then I = Reflectionimg(I, BackColor)
             e.Graphics.DrawImage(I, (Width - I.Width) \ 2, (Height - I.Height) \ 2)
