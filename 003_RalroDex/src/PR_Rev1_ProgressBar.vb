@@ -549,7 +549,7 @@ System.ComponentModel.Localizable(True)>
 #Region "OnPaint UpdateMethod"
 
     Dim G As Graphics
-    Dim B As Bitmap
+    Dim Buffer As Bitmap
     Dim BI As Bitmap
     Dim DBI As Bitmap
     Dim TI As Bitmap
@@ -664,8 +664,8 @@ System.ComponentModel.Localizable(True)>
         Dim Ix As Integer = 0
         Dim Iy As Integer = 0
 
-        B = New Bitmap(Width, Height)
-        G = Graphics.FromImage(B)
+        Buffer = New Bitmap(Width, Height)
+        G = Graphics.FromImage(Buffer)
 
         G.Clear(C1)
 
@@ -692,10 +692,10 @@ System.ComponentModel.Localizable(True)>
         ' before the bitmap is copied.
         DrawText(TextAlignment, ForeColor, 0)
 
-        ' The bar is composed off screen in B and copied once. The background image and the
+        ' The bar is composed off screen in Buffer and copied once. The background image and the
         ' progress picture are then drawn over it on e.Graphics, so the bar shows only through the
         ' transparent parts of the background image.
-        e.Graphics.DrawImage(B, 0, 0) 'Image into PaintEvent
+        e.Graphics.DrawImage(Buffer, 0, 0) 'Image into PaintEvent
 
         If Not BI Is Nothing Then
             If Me.BackgroundImageLayout = ImageLayout.Stretch Then
@@ -777,7 +777,7 @@ System.ComponentModel.Localizable(True)>
             TI1.Dispose()
         End If
         G.Dispose()
-        B.Dispose()
+        Buffer.Dispose()
     End Sub
 
 #End Region
