@@ -128,19 +128,19 @@ Imports System.Drawing.Drawing2D
             ' so set LabelRotation before sizing the control. Values outside the enum get the None
             ' layout.
             If value = RotationLabel.None Then
-                Me.Size = New Point(100, 24)
+                Me.Size = New Size(100, 24)
                 _LinearGradient = LinearGradientMode.Horizontal
                 LGR1 = 90
             ElseIf value = RotationLabel.Left Then
-                Me.Size = New Point(24, 100)
+                Me.Size = New Size(24, 100)
                 _LinearGradient = LinearGradientMode.Vertical
                 LGR1 = 180
             ElseIf value = RotationLabel.Right Then
-                Me.Size = New Point(24, 100)
+                Me.Size = New Size(24, 100)
                 _LinearGradient = LinearGradientMode.Vertical
                 LGR1 = 180
             Else
-                Me.Size = New Point(100, 24)
+                Me.Size = New Size(100, 24)
                 _LinearGradient = LinearGradientMode.Horizontal
                 LGR1 = 90
             End If

@@ -296,19 +296,19 @@ System.ComponentModel.Description("Progress Maximum"),
             ' text offsets through TextAlignment. It sets the gradient angle to 180 for vertical
             ' bars and 90 for horizontal ones.
             If value = eProgressPosition.Up Then
-                Me.Size = New Point(24, 120)
+                Me.Size = New Size(24, 120)
                 Me.TextAlignment = AlignmentHV.V_Center
                 LGR1 = 180
             ElseIf value = eProgressPosition.Down Then
-                Me.Size = New Point(24, 120)
+                Me.Size = New Size(24, 120)
                 Me.TextAlignment = AlignmentHV.V_Center
                 LGR1 = 180
             ElseIf value = eProgressPosition.Left Then
-                Me.Size = New Point(120, 24)
+                Me.Size = New Size(120, 24)
                 Me.TextAlignment = PR_Rev1_ProgressBar.AlignmentHV.H_Center
                 LGR1 = 90
             ElseIf value = eProgressPosition.Right Then
-                Me.Size = New Point(120, 24)
+                Me.Size = New Size(120, 24)
                 Me.TextAlignment = PR_Rev1_ProgressBar.AlignmentHV.H_Center
                 LGR1 = 90
             End If
