@@ -295,23 +295,23 @@ Public Class PR_Rev1_Picturebox
 
     ''' <summary>
     ''' Returns a bitmap twice as tall as the picture plus gap: picture on top, mirrored copy below,
-    ''' faded towards tobg. A 100 px tall picture gives H1 = 102 and a 204 px tall result. Picture
-    ''' must be a Bitmap, because its copy below is cast to Bitmap.
+    ''' faded towards tobg. A 100 px tall picture gives reflHeight = 102 and a 204 px tall result.
+    ''' Picture must be a Bitmap, because its copy below is cast to Bitmap.
     ''' </summary>
     Private Shared Function Reflectionimg(Picture As Image, tobg As Color) As Bitmap
 
         Dim bitmap As Bitmap
         ' The extra 2 rows leave a gap between the picture and its mirror.
-        Dim H1 As Integer = Picture.Height + 2
+        Dim reflHeight As Integer = Picture.Height + 2
 
         ' Premultiplied alpha keeps the transparent-to-colour fade from darkening edges when the
         ' result is drawn.
-        bitmap = New Bitmap(Picture.Width, H1 * 2, PixelFormat.Format32bppPArgb)
+        bitmap = New Bitmap(Picture.Width, reflHeight * 2, PixelFormat.Format32bppPArgb)
 
         Dim g As Graphics
         ' The gradient spans the whole result height, not just the mirror. At the mirror's first
         ' row the blend is therefore already about halfway to tobg.
-        Dim fadeBounds As Rectangle = New Rectangle(0, 0, Picture.Width + 10, H1 * 2)
+        Dim fadeBounds As Rectangle = New Rectangle(0, 0, Picture.Width + 10, reflHeight * 2)
         Dim fadeBrush As New LinearGradientBrush(fadeBounds, Color.Transparent, tobg, 90.0F)
         ' Matching the source DPI keeps DrawImage without a size (the mirror below) at the
         ' picture's pixel size instead of rescaling it.
@@ -327,7 +327,7 @@ Public Class PR_Rev1_Picturebox
             mirror.RotateFlip(RotateFlipType.RotateNoneFlipY)
             g.DrawImage(mirror, 0, Picture.Height + 2)
             mirror.Dispose()
-            Dim rec As New Rectangle(0, Picture.Height + 2, Picture.Width, H1)
+            Dim rec As New Rectangle(0, Picture.Height + 2, Picture.Width, reflHeight)
             g.FillRectangle(fadeBrush, rec)
         Finally
             If (g IsNot Nothing) Then
