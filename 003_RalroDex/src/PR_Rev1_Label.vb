@@ -7,9 +7,6 @@ Imports System.Drawing.Drawing2D
 ''' </summary>
 <ToolboxBitmap(GetType(System.Windows.Forms.Label)), AttributeUsage(AttributeTargets.Class)> Public Class PR_Rev1_Label
     Inherits System.Windows.Forms.Label
-    'Background and Image
-
-    Dim _BackgroundImageLayout As ImageLayout
 
     <Category("Advanced Style"), Browsable(True), Localizable(True), Description("Set Brush Color 1")> Property BrushColor1 As Color
         Get
@@ -131,19 +128,19 @@ Imports System.Drawing.Drawing2D
             ' so set LabelRotation before sizing the control. Values outside the enum get the None
             ' layout.
             If value = RotationLabel.None Then
-                Me.Size = New Point(100, 24)
+                Me.Size = New Size(100, 24)
                 _LinearGradient = LinearGradientMode.Horizontal
                 LGR1 = 90
             ElseIf value = RotationLabel.Left Then
-                Me.Size = New Point(24, 100)
+                Me.Size = New Size(24, 100)
                 _LinearGradient = LinearGradientMode.Vertical
                 LGR1 = 180
             ElseIf value = RotationLabel.Right Then
-                Me.Size = New Point(24, 100)
+                Me.Size = New Size(24, 100)
                 _LinearGradient = LinearGradientMode.Vertical
                 LGR1 = 180
             Else
-                Me.Size = New Point(100, 24)
+                Me.Size = New Size(100, 24)
                 _LinearGradient = LinearGradientMode.Horizontal
                 LGR1 = 90
             End If
@@ -257,16 +254,15 @@ Imports System.Drawing.Drawing2D
 
         Try
 
-            Dim imgg As Bitmap = CType(Picture, Bitmap)
-            gfx.DrawImage(imgg, 0, 0, Picture.Width, Picture.Height)
-            Dim imgg2 As Bitmap = CType(Picture.Clone(), Bitmap)
-            imgg2.RotateFlip(RotateFlipType.RotateNoneFlipY)
-            gfx.DrawImage(imgg2, 0, Picture.Height + 2)
-            imgg2.Dispose()
+            gfx.DrawImage(Picture, 0, 0, Picture.Width, Picture.Height)
+            Dim mirror As Bitmap = CType(Picture.Clone(), Bitmap)
+            mirror.RotateFlip(RotateFlipType.RotateNoneFlipY)
+            gfx.DrawImage(mirror, 0, Picture.Height + 2)
+            mirror.Dispose()
             Dim rc As New Rectangle(0, Picture.Height + 2, Picture.Width, reflHeight)
             gfx.FillRectangle(fadeBrush, rc)
         Finally
-            If Not gfx Is Nothing Then CType(gfx, IDisposable).Dispose()
+            If Not gfx Is Nothing Then gfx.Dispose()
             fadeBrush.Dispose()
 
         End Try
@@ -285,8 +281,6 @@ Imports System.Drawing.Drawing2D
     Private C2 As Color
 
     Private LGR1 As Integer
-    Private G As Graphics
-    Private BI As Bitmap
     Private I As Image
 
     ''' <summary>

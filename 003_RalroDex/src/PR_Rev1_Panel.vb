@@ -182,10 +182,10 @@ Imports System.Drawing.Drawing2D
     'ImageProperty
     <Category("Darstellung"), Browsable(True), Localizable(True), Description("Set Image Style")> Property Image As System.Drawing.Image
         Get
-            Return IM
+            Return _Image
         End Get
         Set(value As System.Drawing.Image)
-            IM = value
+            _Image = value
             Invalidate()
         End Set
     End Property
@@ -244,21 +244,19 @@ Imports System.Drawing.Drawing2D
 
         Try
 
-            ' The cast throws unless Picture is a Bitmap, so other Image types are not accepted
-            ' here.
-            Dim imgg As Bitmap = CType(Picture, Bitmap)
-            g.DrawImage(imgg, 0, 0, Picture.Width, Picture.Height)
-            ' The flip is done on a copy so the caller's image is never mirrored.
-            Dim imgg2 As Bitmap = CType(Picture.Clone(), Bitmap)
-            imgg2.RotateFlip(RotateFlipType.RotateNoneFlipY)
-            g.DrawImage(imgg2, 0, Picture.Height + 2)
-            imgg2.Dispose()
+            g.DrawImage(Picture, 0, 0, Picture.Width, Picture.Height)
+            ' The flip is done on a copy so the caller's image is never mirrored. The cast of the
+            ' copy throws unless Picture is a Bitmap, so other Image types are not accepted here.
+            Dim mirror As Bitmap = CType(Picture.Clone(), Bitmap)
+            mirror.RotateFlip(RotateFlipType.RotateNoneFlipY)
+            g.DrawImage(mirror, 0, Picture.Height + 2)
+            mirror.Dispose()
             Dim rc As New Rectangle(0, Picture.Height + 2, Picture.Width, reflHeight)
             g.FillRectangle(fadeBrush, rc)
         Finally
             ' The Graphics is released even when drawing throws; img goes back to the caller, who
             ' owns it.
-            If Not g Is Nothing Then CType(g, IDisposable).Dispose()
+            If Not g Is Nothing Then g.Dispose()
             fadeBrush.Dispose()
 
         End Try
@@ -282,7 +280,7 @@ Imports System.Drawing.Drawing2D
     Private BC1 As SolidBrush
 
     Private I As Image
-    Private IM As Image
+    Private _Image As Image
 
     ''' <summary>
     ''' The blend runs C1, C2, C2, C1, so both edges show colour 1 and the middle band colour 2. C3
@@ -331,8 +329,8 @@ Imports System.Drawing.Drawing2D
             e.Graphics.FillRectangle(BR, R1)
         End If
         If BorderSet Then DrawBorder(e.Graphics, New Rectangle(Point.Empty, Size), margins, Borderpaint = Borderoptionen.Yes, BC1, BC, Bordervalue)
-        If Not IM Is Nothing Then
-            I = CType(IM.Clone(), Image)
+        If Not _Image Is Nothing Then
+            I = CType(_Image.Clone(), Image)
             I.RotateFlip(_BackgroundImageRF)
             If _ImageReflection Then I = Reflectionimg(I, BackColor)
             e.Graphics.DrawImage(I, (Width - I.Width) \ 2, (Height - I.Height) \ 2)

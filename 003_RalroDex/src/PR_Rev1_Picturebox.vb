@@ -92,11 +92,11 @@ Public Class PR_Rev1_Picturebox
         End Get
         Set(value As LinearGradientMode)
             _LinearGradient = value
-            ' Only modes 0 and 1 reset the angle. This overwrites any Gradient_Rotation set
-            ' earlier.
-            If _LinearGradient = 0 Then
+            ' Only Horizontal and Vertical reset the angle. This overwrites any Gradient_Rotation
+            ' set earlier.
+            If _LinearGradient = LinearGradientMode.Horizontal Then
                 LGR1 = 90
-            ElseIf _LinearGradient = 1 Then
+            ElseIf _LinearGradient = LinearGradientMode.Vertical Then
                 LGR1 = 180
             End If
             UpdateColors()
@@ -195,7 +195,6 @@ Public Class PR_Rev1_Picturebox
             MyBase.Image = value
         End Set
     End Property
-    Private _BackgroundImageLayout As ImageLayout
     <Description("Set Image Style"), Browsable(True), Localizable(True), Category("Darstellung")>
     Public Overrides Property BackgroundImage() As Image
         Get
@@ -290,32 +289,30 @@ Public Class PR_Rev1_Picturebox
     Private C1, C2, C3, C4 As Color
     Private LGR1 As Integer
 
-    Private G As Graphics
-    Private BI As Bitmap
     Private I As Image
     Private R1 As Rectangle
 
 
     ''' <summary>
     ''' Returns a bitmap twice as tall as the picture plus gap: picture on top, mirrored copy below,
-    ''' faded towards tobg. A 100 px tall picture gives H1 = 102 and a 204 px tall result. Picture
-    ''' must be a Bitmap, because it is assigned to a Bitmap variable below.
+    ''' faded towards tobg. A 100 px tall picture gives reflHeight = 102 and a 204 px tall result.
+    ''' Picture must be a Bitmap, because its copy below is cast to Bitmap.
     ''' </summary>
     Private Shared Function Reflectionimg(Picture As Image, tobg As Color) As Bitmap
 
         Dim bitmap As Bitmap
         ' The extra 2 rows leave a gap between the picture and its mirror.
-        Dim H1 As Integer = Picture.Height + 2
+        Dim reflHeight As Integer = Picture.Height + 2
 
         ' Premultiplied alpha keeps the transparent-to-colour fade from darkening edges when the
         ' result is drawn.
-        bitmap = New Bitmap(Picture.Width, H1 * 2, PixelFormat.Format32bppPArgb)
+        bitmap = New Bitmap(Picture.Width, reflHeight * 2, PixelFormat.Format32bppPArgb)
 
         Dim g As Graphics
         ' The gradient spans the whole result height, not just the mirror. At the mirror's first
         ' row the blend is therefore already about halfway to tobg.
-        Dim RF As Rectangle = New Rectangle(0, 0, Picture.Width + 10, H1 * 2)
-        Dim Gra As New LinearGradientBrush(RF, Color.Transparent, tobg, 90.0F)
+        Dim fadeBounds As Rectangle = New Rectangle(0, 0, Picture.Width + 10, reflHeight * 2)
+        Dim fadeBrush As New LinearGradientBrush(fadeBounds, Color.Transparent, tobg, 90.0F)
         ' Matching the source DPI keeps DrawImage without a size (the mirror below) at the
         ' picture's pixel size instead of rescaling it.
         bitmap.SetResolution(Picture.HorizontalResolution,
@@ -324,21 +321,19 @@ Public Class PR_Rev1_Picturebox
         g = System.Drawing.Graphics.FromImage(bitmap)
         Try
 
-            Dim B3 As Bitmap = Picture
-
-            g.DrawImage(B3, 0, 0, Picture.Width, Picture.Height)
-            Dim B4 As Bitmap = CType(Picture.Clone(), Bitmap)
+            g.DrawImage(Picture, 0, 0, Picture.Width, Picture.Height)
+            Dim mirror As Bitmap = CType(Picture.Clone(), Bitmap)
             ' The copy is flipped, so the original Picture is left unchanged.
-            B4.RotateFlip(RotateFlipType.RotateNoneFlipY)
-            g.DrawImage(B4, 0, Picture.Height + 2)
-            B4.Dispose()
-            Dim rec As New Rectangle(0, Picture.Height + 2, Picture.Width, H1)
-            g.FillRectangle(Gra, rec)
+            mirror.RotateFlip(RotateFlipType.RotateNoneFlipY)
+            g.DrawImage(mirror, 0, Picture.Height + 2)
+            mirror.Dispose()
+            Dim rec As New Rectangle(0, Picture.Height + 2, Picture.Width, reflHeight)
+            g.FillRectangle(fadeBrush, rec)
         Finally
             If (g IsNot Nothing) Then
                 g.Dispose()
             End If
-            Gra.Dispose()
+            fadeBrush.Dispose()
         End Try
         Return bitmap
     End Function

@@ -114,10 +114,9 @@ Inherits Control
     End Property
 #Region "BrushColors"
 
-    Private B1 As Drawing2D.LinearGradientBrush
-    Private B2 As Drawing2D.LinearGradientBrush
-    Private B4 As Drawing2D.LinearGradientBrush
-    Private B3 As SolidBrush
+    Private EffectBrush As Drawing2D.LinearGradientBrush
+    Private ProgressBrush As Drawing2D.LinearGradientBrush
+    Private BlocksBrush As Drawing2D.LinearGradientBrush
     Private C1 As Color
     Private C2 As Color
     Private C3 As Color
@@ -127,15 +126,15 @@ Inherits Control
     Private C7 As Color
     Private C8 As Color
     ''' <summary>
-    ''' P2, X and B2 must exist before any colour setter runs. Color3Effect and Color4Effect skip
-    ''' this and rely on UpdateProgress alone.
+    ''' HighlightPen, X and ProgressBrush must exist before any colour setter runs. Color3Effect and
+    ''' Color4Effect skip this and rely on UpdateProgress alone.
     ''' </summary>
     Private Sub UpdateColors()
-        P2.Color = C6
+        HighlightPen.Color = C6
         ' The colours run C2, C3, C3, C2, so the gradient is C2 at both edges and C3 in the
         ' middle. The positions of X have to count four entries as well.
         X.Colors = {C2, C3, C3, C2}
-        B2.InterpolationColors = X
+        ProgressBrush.InterpolationColors = X
     End Sub
     <System.ComponentModel.Description("Set color1 for blocks Style"),
      System.ComponentModel.Category("Advanced Style Colors")>
@@ -297,19 +296,19 @@ System.ComponentModel.Description("Progress Maximum"),
             ' text offsets through TextAlignment. It sets the gradient angle to 180 for vertical
             ' bars and 90 for horizontal ones.
             If value = eProgressPosition.Up Then
-                Me.Size = New Point(24, 120)
+                Me.Size = New Size(24, 120)
                 Me.TextAlignment = AlignmentHV.V_Center
                 LGR1 = 180
             ElseIf value = eProgressPosition.Down Then
-                Me.Size = New Point(24, 120)
+                Me.Size = New Size(24, 120)
                 Me.TextAlignment = AlignmentHV.V_Center
                 LGR1 = 180
             ElseIf value = eProgressPosition.Left Then
-                Me.Size = New Point(120, 24)
+                Me.Size = New Size(120, 24)
                 Me.TextAlignment = PR_Rev1_ProgressBar.AlignmentHV.H_Center
                 LGR1 = 90
             ElseIf value = eProgressPosition.Right Then
-                Me.Size = New Point(120, 24)
+                Me.Size = New Size(120, 24)
                 Me.TextAlignment = PR_Rev1_ProgressBar.AlignmentHV.H_Center
                 LGR1 = 90
             End If
@@ -441,7 +440,7 @@ System.ComponentModel.Description("Set Image Style")>
     Public Property PictureRF As RotateImageRF
         Get
             ' Each RotateImageRF member stands for the RotateFlipType of the same name.
-            Return CType(Array.IndexOf(PictureRFTypes, _TextureImageRF), RotateImageRF)
+            Return Array.IndexOf(PictureRFTypes, _TextureImageRF)
         End Get
         Set(ByVal value As RotateImageRF)
             _TextureImageRF = PictureRFTypes(value)
@@ -456,10 +455,7 @@ System.ComponentModel.Description("Set Image Style")>
 
     Public _MoveRotationText As Integer
     Private LGR1 As Integer
-    Private IBH As Integer
-    Private IBW As Integer
 
-    Private Pinfo As String
     Private Pstatus As String
 
     <System.ComponentModel.Description("Set LinearGradient value°"),
@@ -553,21 +549,20 @@ System.ComponentModel.Localizable(True)>
 #Region "OnPaint UpdateMethod"
 
     Dim G As Graphics
-    Dim B As Bitmap
+    Dim Buffer As Bitmap
     Dim BI As Bitmap
     Dim DBI As Bitmap
     Dim TI As Bitmap
     Dim TI1 As Bitmap
     Dim R1 As Rectangle
     Dim R2 As Rectangle
-    Dim R3 As Rectangle
     Dim R4 As Rectangle
     Dim R5 As Rectangle
     Dim R6 As Rectangle
     Dim X As Drawing2D.ColorBlend
-    Dim P1 As Pen
-    Dim P2 As Pen
-    Dim P3 As Pen
+    Dim EffectPen As Pen
+    Dim HighlightPen As Pen
+    Dim OutlinePen As Pen
     Protected Header As Rectangle
     ''' <summary>
     ''' Draws on G, so it only works while OnPaint holds G open. H_ alignments draw flat; V_
@@ -669,38 +664,38 @@ System.ComponentModel.Localizable(True)>
         Dim Ix As Integer = 0
         Dim Iy As Integer = 0
 
-        B = New Bitmap(Width, Height)
-        G = Graphics.FromImage(B)
+        Buffer = New Bitmap(Width, Height)
+        G = Graphics.FromImage(Buffer)
 
         G.Clear(C1)
 
-        G.FillRectangle(B1, R1) 'Backcolor
+        G.FillRectangle(EffectBrush, R1) 'Backcolor
 
 
-        ' At zero percent only the cleared back colour and the B1 fill are drawn, not even the
-        ' outline.
+        ' At zero percent only the cleared back colour and the EffectBrush fill are drawn, not even
+        ' the outline.
         If _Progress > 0 Then
-            G.FillRectangle(B2, R2) 'Progress
+            G.FillRectangle(ProgressBrush, R2) 'Progress
             ' The effect line follows R2's width and keeps four pixels clear of the top and
             ' bottom.
-            G.DrawRectangle(P1, 4, 4, R2.Width - 4, Height - 8) 'Ligne effet
+            G.DrawRectangle(EffectPen, 4, 4, R2.Width - 4, Height - 8) 'Ligne effet
             If _ProgressBarStyle = ProgressBarStyle.Blocks_Progress Then
-                G.FillRectangle(B4, R5) 'drawcolor4blocs
+                G.FillRectangle(BlocksBrush, R5) 'drawcolor4blocs
             ElseIf _ProgressBarStyle = ProgressBarStyle.Blocks_Full Then
-                G.FillRectangle(B4, R4) 'drawcolor4blocs
+                G.FillRectangle(BlocksBrush, R4) 'drawcolor4blocs
             End If
-            G.DrawRectangle(P2, R6) 'highlight
-            G.DrawRectangle(P3, 0, 0, Width - 1, Height - 1) 'outline
+            G.DrawRectangle(HighlightPen, R6) 'highlight
+            G.DrawRectangle(OutlinePen, 0, 0, Width - 1, Height - 1) 'outline
         End If
 
         ' In the V_ cases DrawText leaves G rotated, so it has to stay the last drawing on G
         ' before the bitmap is copied.
         DrawText(TextAlignment, ForeColor, 0)
 
-        ' The bar is composed off screen in B and copied once. The background image and the
+        ' The bar is composed off screen in Buffer and copied once. The background image and the
         ' progress picture are then drawn over it on e.Graphics, so the bar shows only through the
         ' transparent parts of the background image.
-        e.Graphics.DrawImage(B, 0, 0) 'Image into PaintEvent
+        e.Graphics.DrawImage(Buffer, 0, 0) 'Image into PaintEvent
 
         If Not BI Is Nothing Then
             If Me.BackgroundImageLayout = ImageLayout.Stretch Then
@@ -782,7 +777,7 @@ System.ComponentModel.Localizable(True)>
             TI1.Dispose()
         End If
         G.Dispose()
-        B.Dispose()
+        Buffer.Dispose()
     End Sub
 
 #End Region
