@@ -455,20 +455,20 @@ Partial Public Class MainForm
 
         Try
             If Not GetPictureBox2().BackgroundImage Is Nothing Then
-                If Not File.Exists(selectedFolder2 & GetLabel110().Text & DecodeLiteral("LlBORw__")) Then
-                    GetPictureBox2().BackgroundImage.Save(selectedFolder2 & GetLabel110().Text & DecodeLiteral("LlBORw__"))
+                If Not File.Exists(backgroundFolder & GetLabel110().Text & DecodeLiteral("LlBORw__")) Then
+                    GetPictureBox2().BackgroundImage.Save(backgroundFolder & GetLabel110().Text & DecodeLiteral("LlBORw__"))
                 End If
             End If
 
             If Not GetPictureBox1().BackgroundImage Is Nothing Then
-                If Not File.Exists(selectedFolder2 & GetLabel110().Text & DecodeLiteral("LkpQRw__")) Then
-                    GetPictureBox1().BackgroundImage.Save(selectedFolder2 & GetLabel110().Text & DecodeLiteral("LkpQRw__"))
+                If Not File.Exists(backgroundFolder & GetLabel110().Text & DecodeLiteral("LkpQRw__")) Then
+                    GetPictureBox1().BackgroundImage.Save(backgroundFolder & GetLabel110().Text & DecodeLiteral("LkpQRw__"))
                 End If
             End If
 
             If Not GetPictureBox3().BackgroundImage Is Nothing Then
-                If Not File.Exists(selectedFolder2 & GetLabel110().Text & DecodeLiteral("LkdJRg__")) Then
-                    GetPictureBox3().BackgroundImage.Save(selectedFolder2 & GetLabel110().Text & DecodeLiteral("LkdJRg__"))
+                If Not File.Exists(backgroundFolder & GetLabel110().Text & DecodeLiteral("LkdJRg__")) Then
+                    GetPictureBox3().BackgroundImage.Save(backgroundFolder & GetLabel110().Text & DecodeLiteral("LkdJRg__"))
                 End If
             End If
 
@@ -490,11 +490,11 @@ Partial Public Class MainForm
 
             If .ShowDialog = DialogResult.OK Then
                 ' Full path: Image.Save (GDI+) takes a name as given, File.Exists as Mono maps it.
-                selectedFolder2 = Path.GetFullPath(.SelectedPath & DecodeLiteral("XA__"))
+                backgroundFolder = Path.GetFullPath(.SelectedPath & DecodeLiteral("XA__"))
             End If
         End With
 
-        If Directory.Exists(selectedFolder2) Then
+        If Directory.Exists(backgroundFolder) Then
 
             GetButton32().Enabled = True
             GetButton32().BackColor = Color.Green

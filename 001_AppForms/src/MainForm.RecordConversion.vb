@@ -26,7 +26,7 @@ Partial Public Class MainForm
         Dim mainFile As PatchFile
         mainFile = New PatchFile(_filePath, PatchFile.EndianType.Little)
 
-        mainFile.StreamPosition = _baseOffset + 672032 + (number003 * 204UL)
+        mainFile.StreamPosition = _baseOffset + 672032 + (saveRecordIndex * 204UL)
 
         mainFile.Writer.Write(nameBytes)
 
@@ -46,7 +46,7 @@ Partial Public Class MainForm
 
         msgfile = New PatchFile(msg, PatchFile.EndianType.Little)
 
-        msgfile.StreamPosition = 0 + (number003 * 626760UL)
+        msgfile.StreamPosition = 0 + (saveRecordIndex * 626760UL)
 
         msgfile.Writer.Write(imageData)
         msgfile.CloseStream()
@@ -57,28 +57,28 @@ Partial Public Class MainForm
         werslistfile = New PatchFile(werslist, PatchFile.EndianType.Little)
 
 
-        werslistfile.StreamPosition = number003
+        werslistfile.StreamPosition = saveRecordIndex
         werslistfile.Writer.WriteSByte(1)
 
-        werslistfile.StreamPosition = number003
+        werslistfile.StreamPosition = saveRecordIndex
 
         werslistfile.StreamPosition += 229
 
         werslistfile.Writer.WriteSByte(1)
 
-        werslistfile.StreamPosition = number003 + 458
+        werslistfile.StreamPosition = saveRecordIndex + 458
 
         werslistfile.Writer.WriteSByte(1)
 
-        werslistfile.StreamPosition = 690 + (number003 * 64UL)
+        werslistfile.StreamPosition = 690 + (saveRecordIndex * 64UL)
 
         werslistfile.Writer.WriteHexBytes(DecodeLiteral(""))
 
-        werslistfile.StreamPosition = 690 + (number003 * 64UL)
+        werslistfile.StreamPosition = 690 + (saveRecordIndex * 64UL)
 
         werslistfile.Writer.WriteAscii(GetTextBox2.Text)
 
-        werslistfile.StreamPosition = 18400 + (number003 * 204UL)
+        werslistfile.StreamPosition = 18400 + (saveRecordIndex * 204UL)
 
         werslistfile.Writer.Write(nameBytes)
 
@@ -112,7 +112,7 @@ Partial Public Class MainForm
             index += 1
             If index > 49 OrElse index >= ListView12.Items.Count Then Return
         End While
-        number005 = ListView12.Items(index).Index
+        convertRecordIndex = ListView12.Items(index).Index
         If GetRadioButton5.Checked Then
             Label69.Text = ListView12.Items(index).Text + DecodeLiteral("") + ListView12.Items(index).SubItems(1).Text
         ElseIf RadioButton12.Checked Then
@@ -121,9 +121,9 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnSelectSource(ByVal sender As Object, ByVal e As EventArgs) Handles Button22.Click
-        selectedFile2 = PickLoadFile()
-        If selectedFile2 <> Nothing Then
-            FillSlotList(selectedFile2, ListView12)
+        recordFilePath = PickLoadFile()
+        If recordFilePath <> Nothing Then
+            FillSlotList(recordFilePath, ListView12)
             Button22.BackColor = Color.Green
         Else
             Button22.BackColor = Color.Transparent
@@ -131,9 +131,9 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnSelectTarget(ByVal sender As Object, ByVal e As EventArgs) Handles Button21.Click
-        settingText199 = PickFile() : Dim fileName As String
-        If settingText199 <> Nothing Then
-            fileName = IO.Path.GetFileName(settingText199)
+        singleFilePath = PickFile() : Dim fileName As String
+        If singleFilePath <> Nothing Then
+            fileName = IO.Path.GetFileName(singleFilePath)
             If GetRadioButton5.Checked Then
                 Label68.Text = fileName
             ElseIf RadioButton12.Checked Then
@@ -145,14 +145,14 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnApplyClick2(ByVal sender As Object, ByVal e As EventArgs) Handles Button20.Click
-        If selectedFile2 = Nothing Then MsgBox(DecodeLiteral("")) : Return
-        If settingText199 = Nothing Then MsgBox(DecodeLiteral("")) : Return
+    Private Sub OnConvertClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button20.Click
+        If recordFilePath = Nothing Then MsgBox(DecodeLiteral("")) : Return
+        If singleFilePath = Nothing Then MsgBox(DecodeLiteral("")) : Return
         If GetRadioButton5.Checked Then
             WriteModeOne()
         ElseIf RadioButton12.Checked Then
             WriteModeTwo()
-            FillSlotList(selectedFile2, ListView12)
+            FillSlotList(recordFilePath, ListView12)
         End If
     End Sub
 
@@ -165,11 +165,11 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub WriteModeOne()
-        Dim source As New PatchFile(selectedFile2, PatchFile.EndianType.BigEndian)
-        Dim target As New PatchFile(settingText199, PatchFile.EndianType.Little)
+        Dim source As New PatchFile(recordFilePath, PatchFile.EndianType.BigEndian)
+        Dim target As New PatchFile(singleFilePath, PatchFile.EndianType.Little)
         Dim data() As Byte
 
-        source.StreamPosition = 0 + (number005 * 626760UL)
+        source.StreamPosition = 0 + (convertRecordIndex * 626760UL)
 
         data = source.Reader.ReadBytes(626760, PatchFile.EndianType.Little)
         SwapWordBytes(data)
@@ -181,14 +181,14 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub WriteModeTwo()
-        Dim source As New PatchFile(settingText199, PatchFile.EndianType.BigEndian)
-        Dim target As New PatchFile(selectedFile2, PatchFile.EndianType.Little)
+        Dim source As New PatchFile(singleFilePath, PatchFile.EndianType.BigEndian)
+        Dim target As New PatchFile(recordFilePath, PatchFile.EndianType.Little)
         Dim data() As Byte
         source.StreamPosition = 53248
         data = source.Reader.ReadBytes(626760, PatchFile.EndianType.Little)
         SwapWordBytes(data)
         source.CloseStream()
-        target.StreamPosition = 0 + (number005 * 626760UL)
+        target.StreamPosition = 0 + (convertRecordIndex * 626760UL)
         target.Writer.Write(data)
         target.CloseStream()
         MsgBox(DecodeLiteral(""))
@@ -227,7 +227,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnBrowseFolder(ByVal sender As Object, ByVal e As EventArgs) Handles DataFolderBrowseButton.Click
-        selectedFolder3 = ShowFolderDialog() : If selectedFolder3 <> Nothing Then GetOptionsGroup2.Text = selectedFolder3 : LoadFolderFiles() : GetButton12.Enabled = True : GetCheckBox1.Enabled = True : GetButton22.Enabled = True
+        dataFolder = ShowFolderDialog() : If dataFolder <> Nothing Then GetOptionsGroup2.Text = dataFolder : LoadFolderFiles() : GetButton12.Enabled = True : GetCheckBox1.Enabled = True : GetButton22.Enabled = True
     End Sub
 
     Private Function ShowFolderDialog() As String
@@ -236,7 +236,7 @@ Partial Public Class MainForm
     End Function
 
     Private Sub LoadFolderFiles()
-        Dim folder As New DirectoryInfo(selectedFolder3)
+        Dim folder As New DirectoryInfo(dataFolder)
         Dim files() As FileInfo = folder.GetFiles()
         Dim row As Integer = 0
         GetResultList.Items.Clear()

@@ -205,9 +205,9 @@ Partial Public Class MainForm
     Private autoApply As Boolean = False
     Private number001 As Integer = 0
     Private number002 As Integer = 0
-    Private number003 As Integer = 0
-    Private number004 As Integer = 0
-    Private number005 As Integer = 0
+    Private saveRecordIndex As Integer = 0
+    Private exportRecordIndex As Integer = 0
+    Private convertRecordIndex As Integer = 0
 #End Region
 
 End Class

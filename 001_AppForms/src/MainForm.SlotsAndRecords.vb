@@ -406,10 +406,10 @@ Partial Public Class MainForm
                 ComputeNewChecksums(_filePath)
                 Dim SuffixeOutput As String = ""
 
-                If number003 <= 9 Then
-                    SuffixeOutput = DecodeLiteral("1") & number003
+                If saveRecordIndex <= 9 Then
+                    SuffixeOutput = DecodeLiteral("1") & saveRecordIndex
                 Else
-                    SuffixeOutput = number003
+                    SuffixeOutput = saveRecordIndex
                 End If
 
                 Dim dir2Out As String = _filePath.Replace(Path.DirectorySeparatorChar & "Export", "") & SuffixeOutput
@@ -443,7 +443,7 @@ Partial Public Class MainForm
             I += 1
             If I > 49 Then Exit Sub
         End While
-        number003 = I
+        saveRecordIndex = I
     End Sub
 
     Private Sub UpdateSelectedSlot(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listView6.SelectedIndexChanged
@@ -453,7 +453,7 @@ Partial Public Class MainForm
             I += 1
             If I > 49 Then Exit Sub
         End While
-        number004 = I
+        exportRecordIndex = I
 
         GetTextBox2().Text = GetListView2().Items.Item(I).SubItems(1).Text
     End Sub
@@ -462,7 +462,7 @@ Partial Public Class MainForm
 
         Dim Bqw5 = New PatchFile(_filePath, PatchFile.EndianType.Little, 0L)
 
-        Bqw5.StreamPosition = CStr(CDbl(_baseOffset) + 295072 + (CDec(number003) * &HCC))
+        Bqw5.StreamPosition = CStr(CDbl(_baseOffset) + 295072 + (CDec(saveRecordIndex) * &HCC))
         Bqw5.Writer.WriteBytes(nameBytes)
 
         Bqw5.StreamPosition += &H40
@@ -545,7 +545,7 @@ Partial Public Class MainForm
                 Dim Pm = New PatchFile(selectedFile, PatchFile.EndianType.BigEndian, 0L)
 
                 Dim Databytes(0 To 127) As Byte
-                Pm.StreamPosition = CStr(&H4 + (CDec(number004) * &H99048))
+                Pm.StreamPosition = CStr(&H4 + (CDec(exportRecordIndex) * &H99048))
 
                 Dim temp = Pm.Reader.ReadBytes(56, PatchFile.EndianType.Little)
 
@@ -567,7 +567,7 @@ Partial Public Class MainForm
                 Dim Datab(0 To 626759) As Byte
 
                 'Read
-                Pm.StreamPosition = CStr(&H0 + (CDec(number004) * &H99048))
+                Pm.StreamPosition = CStr(&H0 + (CDec(exportRecordIndex) * &H99048))
 
                 Datab = Pm.Reader.ReadBytes(626760, PatchFile.EndianType.Little)
 

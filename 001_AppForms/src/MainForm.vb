@@ -362,7 +362,7 @@ Partial Public Class MainForm
     ''' rule applies whenever one is passed to the System.IO file or directory methods.
     ''' </summary>
     Private selectedFilePath As String
-    Private selectedFolder2 As String
+    Private backgroundFolder As String
     Private firstFilePath As String
     Private secondFilePath As String
     ''' <summary>
@@ -372,9 +372,9 @@ Partial Public Class MainForm
     ''' </summary>
     Private selectedIndex As Object
     Private selectedFile As String
-    Private selectedFile2 As String
-    Private settingText199 As String
-    Private selectedFolder3 As String
+    Private recordFilePath As String
+    Private singleFilePath As String
+    Private dataFolder As String
 
     Private Sub PTWindowToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PTWindowToolStripMenuItem.Click
         MainForm2.Show()
