@@ -67,7 +67,7 @@ Public Class AppFormsCoreTests
         Next
     End Sub
 
-    ''' <summary>Opening a main save takes its base offset from the two little-endian 24-bit numbers ReadHeader follows.</summary>
+    ''' <summary>Opening a main save takes its base offset from the two little-endian 24-bit numbers ReadEntryAddress follows.</summary>
     <Fact>
     Public Sub ReadHeaderGivesTheMainSavesBaseOffset()
         Dim path = TempFile(&HE000 + 60)
@@ -78,10 +78,10 @@ Public Class AppFormsCoreTests
         IO.File.WriteAllBytes(path, bytes)
         Dim file As New PatchFile(path, PatchFile.EndianType.BigEndian, 0)
         Try
-            Dim baseOffset As String = file.Reader.ReadHeader(path)
+            Dim baseOffset As String = file.Reader.ReadEntryAddress(path)
             ' &HC000 + 513 * &H1000, plus (513 \ 170 + 1) * &H2000 for the one pass of the loop.
             Assert.Equal(&H215000L, CLng(baseOffset))
-            ' Given the segment's address, ReadIndirectAddress reads the same count (ReadHeader left the reader little-endian).
+            ' Given the segment's address, ReadIndirectAddress reads the same count (ReadEntryAddress left the reader little-endian).
             Assert.Equal(&H215000L, CLng(file.Reader.ReadIndirectAddress(AddressHelper.FormatSegmentAddress(2))))
         Finally
             file.CloseStream()

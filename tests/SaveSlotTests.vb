@@ -20,7 +20,7 @@ Public Class SaveSlotTests
     ''' Before a slot is picked, Apply changes nothing.</summary>
     <Fact>
     Public Sub ApplyCopiesTheSourceEntryIntoThePickedSlot()
-        Const Base As Integer = &HC000 ' the base offset ReadHeader finds in a header of zeros
+        Const Base As Integer = &HC000 ' the base offset ReadEntryAddress finds in a header of zeros
         Dim save = Path.GetTempFileName(), source = Path.GetTempFileName()
         Dim data(745527) As Byte
         For i = Base + 28 To data.Length - 1 Step 997

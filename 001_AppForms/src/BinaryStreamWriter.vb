@@ -77,9 +77,6 @@ Public Class BinaryStreamWriter
     Public Sub WriteRawString(ByVal hexText As String)
         WriteHexString(hexText)
     End Sub
-    Public Sub WriteText(ByVal hexText As String)
-        WriteHexString(hexText)
-    End Sub
     Public Sub WriteArray(ByVal value As Byte())
         Write(value)
     End Sub

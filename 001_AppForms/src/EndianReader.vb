@@ -607,9 +607,6 @@ Public Class EndianReader
     Public Function ReadValue() As Byte
         Return ReadByte()
     End Function
-    Public Function PeekReadByte() As Byte
-        Return ReadByte()
-    End Function
     Public Function ReadS8() As SByte
         Return ReadSByte()
     End Function
@@ -619,9 +616,6 @@ Public Class EndianReader
     Public Function ReadInt4() As Integer
         Return ReadInt32()
     End Function
-    Public Function ReadInt() As UInteger
-        Return ReadUInt32()
-    End Function
     Public Function ReadUInt() As UInteger
         Return ReadUInt32()
     End Function
@@ -630,15 +624,6 @@ Public Class EndianReader
     End Function
     Public Function CheckSignature(ByVal fileName As String, ByVal signature As String) As Boolean
         Return ContainsSignature(fileName, signature)
-    End Function
-    Public Function ReadHeader(ByVal fileName As String) As String
-        Return ReadEntryAddress(fileName)
-    End Function
-    Public Function ReadOffsetA(ByVal fileName As String) As String
-        Return ReadVersionString(fileName)
-    End Function
-    Public Function ReadOffsetB(ByVal fileName As String) As String
-        Return ReadFooterString(fileName)
     End Function
 
     Private Shared Function DecodeLiteral(ByVal encoded As String) As String

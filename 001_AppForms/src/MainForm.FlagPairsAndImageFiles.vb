@@ -11,7 +11,7 @@ Partial Public Class MainForm
                 Dim seek_add As String = _baseOffset + 1148044
                 For x = 0 To 127
                     myReader.StreamPosition = seek_add
-                    If myReader.Reader.PeekReadByte = 1 Then
+                    If myReader.Reader.ReadByte = 1 Then
                         myWriter.StreamPosition = seek_add
                         myWriter.Writer.WriteByte(0)
                         _baseChecksum -= 1
@@ -22,7 +22,7 @@ Partial Public Class MainForm
                 Dim seek_add As String = _baseOffset + 2401420
                 For x = 0 To 127
                     myReader.StreamPosition = seek_add
-                    If myReader.Reader.PeekReadByte = 1 Then
+                    If myReader.Reader.ReadByte = 1 Then
                         myWriter.StreamPosition = seek_add
                         myWriter.Writer.WriteByte(0)
                     End If

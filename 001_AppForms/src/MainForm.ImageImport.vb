@@ -18,7 +18,7 @@ Partial Public Class MainForm
             Dim HasChanges As Boolean = False
 
             PwavFile.StreamPosition = 53260
-            wavFilesBlockFileOffset = PwavFile.Reader.ReadInt()
+            wavFilesBlockFileOffset = PwavFile.Reader.ReadUInt32()
             wavFilesBlockDataSize = wavFilesBlockFileOffset
             Dim NewPwavPack As New Checksums.ChecksumCalculator
             Dim TempPwavArray As Byte()
@@ -182,7 +182,7 @@ Partial Public Class MainForm
             Dim HasChanges As Boolean = False
 
             PwavFile.StreamPosition = CStr(12 + CDec(_slotIndex) * 62179352)
-            wavFilesBlockFileOffset = PwavFile.Reader.ReadInt()
+            wavFilesBlockFileOffset = PwavFile.Reader.ReadUInt32()
             blockDataSizeTemp = wavFilesBlockFileOffset
             Dim NewPwavPack As New Checksums.ChecksumCalculator
             Dim TempPwavArray As Byte()

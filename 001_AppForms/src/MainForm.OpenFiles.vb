@@ -13,7 +13,7 @@ Partial Public Class MainForm
                 IsPrimaryMode = True
                 IsSecondaryMode = False
                 patch.StreamPosition = 0
-                _baseOffset = patch.Reader.ReadHeader(_filePath)
+                _baseOffset = patch.Reader.ReadEntryAddress(_filePath)
                 patch.CloseStream()
                 Try
                     CreateBackup()
@@ -191,16 +191,16 @@ Partial Public Class MainForm
     End Function
     Private Sub ReadOffsets(path As String)
         Dim patch As New PatchFile(path, PatchFile.EndianType.BigEndian, 0)
-        _offsetA = patch.Reader.ReadOffsetA(path)
-        _offsetB = patch.Reader.ReadOffsetB(path)
+        _offsetA = patch.Reader.ReadVersionString(path)
+        _offsetB = patch.Reader.ReadFooterString(path)
         patch.CloseStream()
     End Sub
     Private Sub WriteOffsets(path As String)
         Dim patch As New PatchFile(path, PatchFile.EndianType.BigEndian, 0)
         patch.StreamPosition = 881UI
-        patch.Writer.WriteText(_offsetA)
+        patch.Writer.WriteHexString(_offsetA)
         patch.StreamPosition = 1021UI
-        patch.Writer.WriteText(_offsetB)
+        patch.Writer.WriteHexString(_offsetB)
         patch.CloseStream()
     End Sub
     Private Sub OnOpenSecondaryClick(sender As Object, e As EventArgs) Handles button12.Click
@@ -210,7 +210,7 @@ Partial Public Class MainForm
                 Dim patch As New PatchFile(SecondaryPath, PatchFile.EndianType.BigEndian, 0)
                 If patch.Reader.CheckSignature(SecondaryPath, ("ObbeLio")) Then
                     patch.StreamPosition = 0
-                    _secondaryKey = patch.Reader.ReadHeader(SecondaryPath)
+                    _secondaryKey = patch.Reader.ReadEntryAddress(SecondaryPath)
                     patch.CloseStream()
                     Try
                         LoadItems(SecondaryPath)
