@@ -200,7 +200,7 @@ Partial Public Class MainForm
     Private Value49 As String = DecodeLiteral("Encrypting files Please Wait....")
     Private Value50 As String = DecodeLiteral("Making Archive")
     Private Value51 As String = CStr(0)
-    Private config As ConfigStore = New ConfigStore()
+    Private config As OverallRating = New OverallRating()
     Private codeText As String = DecodeLiteral("")
     Private autoApply As Boolean = False
     Private number001 As Integer = 0

@@ -3,7 +3,7 @@
 ''' sum.
 ''' </summary>
 Module ProgressReport
-    Public Class ConfigStore
+    Public Class OverallRating
         Public Sub UpdateStatusText()
             Dim Double0, Double1, Double2, Double3, Double4, Double5, Double6, Double7 As String
             Dim Double8, Double9, Double10, Double11, DoubleOverall As String
