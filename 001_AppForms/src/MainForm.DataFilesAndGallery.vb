@@ -405,12 +405,12 @@ Partial Public Class MainForm
                         UpdateBaseChecksum(_filePath)
                     End If
 
-                    Dim MyPmTmp As String = _slotIndex
+                    Dim slotText As String = _slotIndex
                     If _slotIndex <= 9 Then
-                        MyPmTmp = "0" & _slotIndex
+                        slotText = "0" & _slotIndex
                     End If
 
-                    Dim x As String = _filePath.Replace("save_num", "_00_0") & MyPmTmp & ".dat"
+                    Dim x As String = _filePath.Replace("save_num", "_00_0") & slotText & ".dat"
 
                     If Not File.Exists(x) Then
 

@@ -218,13 +218,13 @@ Partial Public Class MainForm
     Private Sub RestoreSlot()
 
 
-        Dim MyPmTmp As String = _slotIndex
+        Dim slotText As String = _slotIndex
 
         If _slotIndex <= 9 Then
-            MyPmTmp = DecodeLiteral("1") & _slotIndex
+            slotText = DecodeLiteral("1") & _slotIndex
         End If
 
-        Dim PathPmInput As String = _filePath.Replace(Path.DirectorySeparatorChar & "Export", "") & MyPmTmp
+        Dim PathPmInput As String = _filePath.Replace(Path.DirectorySeparatorChar & "Export", "") & slotText
 
         If File.Exists(PathPmInput) Then
 
@@ -280,7 +280,7 @@ Partial Public Class MainForm
             End If
             BatteH.CloseStream()
         Else
-            MsgBox("Aucune Data dans cette postion (" & MyPmTmp & ")", vbExclamation)
+            MsgBox("Aucune Data dans cette postion (" & slotText & ")", vbExclamation)
         End If
     End Sub
 
