@@ -11,7 +11,7 @@ Public Class BrandStatFlagsTests
             Dim bars = {form.tBarHEAD, form.tBarBODY, form.tBarARM, form.tBarLEG}
             Dim meters = {form.cfProgressBarHEAD, form.cfProgressBarBODY, form.cfProgressBarARM, form.cfProgressBarLEG}
             Dim labels = {form.label34, form.label35, form.label36, form.label37}
-            Dim handlers = {"OnFirstValueClick", "OnSecondValueClick", "OnThirdValueClick", "OnFourthValueClick"}
+            Dim handlers = {"OnFirstTrackBarScroll", "OnSecondTrackBarScroll", "OnThirdTrackBarScroll", "OnFourthTrackBarScroll"}
             For k = 0 To 3
                 bars(k).Value = 20 + k
                 Run(form, handlers(k), bars(k), EventArgs.Empty)
@@ -88,7 +88,7 @@ Public Class BrandStatFlagsTests
                           Assert.Equal(names, form.ComboBoxBrand.Items.Cast(Of Object).Select(Function(o) CStr(o)).ToArray())
                           Assert.Equal(names, form.brandListView.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
                           form.brandListView.Items(3).Selected = True
-                          Run(form, "OnSubmitClicked", form.brandListView, EventArgs.Empty)
+                          Run(form, "OnBrandRowSelected", form.brandListView, EventArgs.Empty)
                           Assert.Equal("Brand3", form.brandnameTextBox1.Text)
                           Assert.Equal("5", GetMember(form, "selectedCode"))
                           Assert.Equal("63", form.logosize.Text)
@@ -98,7 +98,7 @@ Public Class BrandStatFlagsTests
     End Sub
 
     ''' <summary>WriteFullRecord (the brand write) with a value over 255 shows its message, leaves the record as it was and
-    ''' releases the file. The test sets offsetText, which OnSubmitClicked takes from a hidden value.</summary>
+    ''' releases the file. The test sets offsetText, which OnBrandRowSelected takes from a hidden value.</summary>
     <Fact>
     Public Sub BrandWriteWithABadValueLeavesTheRecordAndTheFile()
         Dim path = IO.Path.GetTempFileName()

@@ -70,7 +70,7 @@ Partial Public Class MainForm
             itemComboBox.Text = itemComboBox.Items(32)
         End If
     End Sub
-    Private Sub OnItemSelectionChanged2(ByVal sender As Object, ByVal e As EventArgs) Handles brandLogoComboBox1.SelectedIndexChanged
+    Private Sub CaptureItemCode(ByVal sender As Object, ByVal e As EventArgs) Handles brandLogoComboBox1.SelectedIndexChanged
 
         If itemComboBox.SelectedItem = itemComboBox.Items(0) Then
             selectedCode = DecodeLiteral("1")
@@ -203,25 +203,25 @@ Partial Public Class MainForm
             descriptionRichTextBox.SelectionStart = descriptionRichTextBox.TextLength
         End If
     End Sub
-    Private Sub OnTrimLinesClick(ByVal sender As Object, ByVal e As EventArgs) Handles TBoxName2.TextChanged
+    Private Sub OnDescriptionTextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TBoxName2.TextChanged
         TrimLastCharacterIfOver(descriptionRichTextBox, 2)
     End Sub
-    Private Sub OnFirstValueClick(ByVal sender As Object, ByVal e As EventArgs) Handles tBarHEAD.Scroll
+    Private Sub OnFirstTrackBarScroll(ByVal sender As Object, ByVal e As EventArgs) Handles tBarHEAD.Scroll
         firstMeter.SetValue(firstTrackBar.Value)
         firstValueLabel.Text = firstMeter.GetValue() & DecodeLiteral("$")
     End Sub
 
-    Private Sub OnSecondValueClick(ByVal sender As Object, ByVal e As EventArgs) Handles tBarBODY.Scroll
+    Private Sub OnSecondTrackBarScroll(ByVal sender As Object, ByVal e As EventArgs) Handles tBarBODY.Scroll
         secondMeter.SetValue(secondTrackBar.Value)
         secondValueLabel.Text = secondMeter.GetValue() & DecodeLiteral("$")
     End Sub
 
-    Private Sub OnThirdValueClick(ByVal sender As Object, ByVal e As EventArgs) Handles tBarARM.Scroll
+    Private Sub OnThirdTrackBarScroll(ByVal sender As Object, ByVal e As EventArgs) Handles tBarARM.Scroll
         GetSecondaryEditor().SetValue(thirdTrackBar.Value)
         thirdValueLabel.Text = GetSecondaryEditor().GetValue() & DecodeLiteral("$")
     End Sub
 
-    Private Sub OnFourthValueClick(ByVal sender As Object, ByVal e As EventArgs) Handles tBarLEG.Scroll
+    Private Sub OnFourthTrackBarScroll(ByVal sender As Object, ByVal e As EventArgs) Handles tBarLEG.Scroll
         fourthMeter.SetValue(fourthTrackBar.Value)
         fourthValueLabel.Text = fourthMeter.GetValue() & DecodeLiteral("$")
     End Sub

@@ -3,7 +3,7 @@ Partial Public Class MainForm
 
     Dim selectedTeam, selectedMode As Integer
 
-    Private Sub OnFirstComboChanged(ByVal o As Object, ByVal [as] As EventArgs) Handles ComboBoxBrand.SelectedIndexChanged
+    Private Sub OnBrandComboChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxBrand.SelectedIndexChanged
         If levelCB.SelectedItem = levelCB.Items.Item(0) Then
             selectedTeam = 0
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(1) Then
@@ -37,7 +37,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnSecondComboChanged(ByVal o As Object, ByVal [as] As EventArgs) Handles ComboBoxUbrand.SelectedIndexChanged
+    Private Sub OnUbrandComboChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxUbrand.SelectedIndexChanged
         If levelCB_2.SelectedItem = levelCB_2.Items.Item(0) Then
             selectedMode = 0
         ElseIf levelCB_2.SelectedItem = levelCB_2.Items.Item(1) Then
@@ -53,7 +53,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnSubmitClicked(ByVal o As Object, ByVal [as] As EventArgs) Handles brandListView.SelectedIndexChanged
+    Private Sub OnBrandRowSelected(ByVal sender As Object, ByVal e As EventArgs) Handles brandListView.SelectedIndexChanged
         subIDCB.Text = DecodeLiteral("")
         cpuLeftyChkBox.Checked = 0
         Dim table As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)
