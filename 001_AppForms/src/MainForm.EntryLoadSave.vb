@@ -6,7 +6,7 @@ Partial Public Class MainForm
     Private _valueB As Integer
     Private _valueA As Integer
 
-    Private Sub LoadSettings(ByVal offset As String)
+    Private Sub LoadSettings(ByVal filePath As String)
         Try
             Dim br As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
             Try
@@ -82,7 +82,7 @@ Partial Public Class MainForm
                 GetModeOneRadio().Checked = True
             End If
 
-            UpdateStatusText()
+            UpdateUnitLabel()
             RestoreSelections()
             SelectFirstItem()
             SelectSecondItem()
@@ -103,7 +103,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub PopulateControls(ByVal offset As String)
+    Private Sub PopulateControls(ByVal filePath As String)
 
         Dim br As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
         br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset)))
@@ -176,7 +176,7 @@ Partial Public Class MainForm
             GetModeOneRadio().Checked = True
         End If
 
-        UpdateStatusText()
+        UpdateUnitLabel()
         RestoreSelections()
         SelectFirstItem()
         SelectSecondItem()
@@ -211,7 +211,7 @@ Partial Public Class MainForm
         UpdateBaseChecksum(_filePath)
     End Sub
 
-    Private Sub SaveSettings(ByVal offset As String)
+    Private Sub SaveSettings(ByVal filePath As String)
         Try
 
             Dim bw As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)

@@ -14,7 +14,7 @@ Partial Public Class MainForm
     Dim secondaryFlag As Integer
     Dim primaryFlag As Integer
 
-    Private Sub WriteBinaryFile(ByVal silent As String)
+    Private Sub WriteBinaryFile(ByVal filePath As String)
 
 
         Try
@@ -132,7 +132,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub UpdateStatusText()
+    Private Sub UpdateUnitLabel()
         If unitIndex = CDbl(DecodeLiteral("2İ")) Then
             GetUnitLabel().Text = "cm"
         ElseIf unitIndex = CDbl(DecodeLiteral("2ĳ")) Then
@@ -148,7 +148,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub SyncStateFromStatus(ByVal sender As Object, ByVal e As System.EventArgs) Handles WeighterComboBox.SelectedIndexChanged
+    Private Sub SyncUnitIndexFromLabel(ByVal sender As Object, ByVal e As System.EventArgs) Handles WeighterComboBox.SelectedIndexChanged
         If GetUnitLabel().Text = "cm" Then
             unitIndex = CInt(DecodeLiteral("2İ"))
         ElseIf GetUnitLabel().Text = "ft" Then
