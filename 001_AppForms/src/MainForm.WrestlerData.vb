@@ -10,8 +10,8 @@ Partial Public Class MainForm
     ''' Reads 50 fixed-size records (indexes 0 to 49) spaced 204 bytes apart in big-endian order,
     ''' and lists one row per record, including empty ones.
     ''' </summary>
-    Private Sub FillDumpList(ByVal o As String)
-        Dim dataFile As New PatchFile(o, PatchFile.EndianType.BigEndian, 0L)
+    Private Sub FillDumpList(ByVal filePath As String)
+        Dim dataFile As New PatchFile(filePath, PatchFile.EndianType.BigEndian, 0L)
         Try
             GetListView3().Items.Clear()
             Dim baseAddress As UInteger = 0
