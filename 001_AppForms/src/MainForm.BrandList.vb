@@ -1,8 +1,6 @@
 Partial Public Class MainForm
     Inherits Form
 
-    Dim _firstIndex As Integer
-    Dim _secondIndex As Integer
 #Region "WWE13 Methods"
 
     Private Sub LoadRecords(ByVal source As String)

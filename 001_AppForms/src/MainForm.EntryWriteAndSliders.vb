@@ -2,17 +2,7 @@ Partial Public Class MainForm
     Inherits Form
 
     Dim unitChoice As Integer
-    Dim scaledHeight As Integer
     Dim unitIndex As Integer
-    Dim attribute1 As Integer
-    Dim attribute2 As Integer
-    Dim attribute3 As Integer
-    Dim attribute4 As Integer
-    Dim attribute5 As Integer
-    Dim attribute6 As Integer
-    Dim attribute7 As Integer
-    Dim secondaryFlag As Integer
-    Dim primaryFlag As Integer
 
     Private Sub WriteBinaryFile(ByVal filePath As String)
 
