@@ -66,7 +66,7 @@ Public Class EntryEditorTests
         Form.NumericUpDown1.Value = 182
         Assert.Equal("6", Form.Label18.Text.Substring(0, 1))
         Assert.Equal("0", Form.Label18.Text.Substring(2, 1))
-        Assert.Equal(3931, GetMember(Form, "_scaleRaw"))
+        Assert.Equal(3931, GetMember(Form, "_rawHeight"))
         Form.NumericUpDown1.Value = Form.NumericUpDown1.Maximum
         Assert.Equal(218D, Form.NumericUpDown1.Value)
         Assert.Equal("7", Form.Label18.Text.Substring(0, 1))

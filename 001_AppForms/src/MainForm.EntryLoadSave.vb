@@ -2,7 +2,7 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     Private _entryOffset As String
-    Private _scaleRaw As Integer
+    Private _rawHeight As Integer
     Private _valueB As Integer
     Private _valueA As Integer
 
@@ -37,8 +37,8 @@ Partial Public Class MainForm
                 GetTrackBar3().Value = br.Reader.ReadS8()
                 GetTrackBar4().Value = br.Reader.ReadS8()
                 br.StreamPosition += 6
-                _scaleRaw = br.Reader.ReadInt16()
-                GetScaleUpDown().Value = _scaleRaw / 21.6
+                _rawHeight = br.Reader.ReadInt16()
+                GetScaleUpDown().Value = _rawHeight / 21.6
 
                 br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 54))
                 GetNameTextBox().Text = br.Reader.ReadString(30)
@@ -132,8 +132,8 @@ Partial Public Class MainForm
         GetTrackBar3().Value = br.Reader.ReadS8()
         GetTrackBar4().Value = br.Reader.ReadS8()
         br.StreamPosition += 6
-        _scaleRaw = br.Reader.ReadInt16()
-        GetScaleUpDown().Value = _scaleRaw / 21.6
+        _rawHeight = br.Reader.ReadInt16()
+        GetScaleUpDown().Value = _rawHeight / 21.6
 
         br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 54))
         GetNameTextBox().Text = br.Reader.ReadString(30)
@@ -254,8 +254,8 @@ Partial Public Class MainForm
             bw.Writer.WriteS8(GetTrackBar3().Value)
             bw.Writer.WriteS8(GetTrackBar4().Value)
             bw.StreamPosition += 4
-            bw.Writer.WriteInt16(_scaleRaw)
-            bw.Writer.WriteInt16(_scaleRaw)
+            bw.Writer.WriteInt16(_rawHeight)
+            bw.Writer.WriteInt16(_rawHeight)
             bw.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 54))
             For i As Integer = 0 To 29
                 bw.Writer.WriteChars(DecodeLiteral("2ı"))

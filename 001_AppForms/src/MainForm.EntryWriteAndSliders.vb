@@ -176,7 +176,7 @@ Partial Public Class MainForm
             GetStatureUpDown().Value = 218
         End If
         UpdateFeetAndInches()
-        _scaleRaw = CInt(Convert.ToDouble(GetStatureUpDown().Value) * 21.6)
+        _rawHeight = CInt(Convert.ToDouble(GetStatureUpDown().Value) * 21.6)
     End Sub
 
     Private Sub UpdateFeetAndInches()
