@@ -1,37 +1,37 @@
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Dim selectedTeam, selectedMode As Integer
+    Dim selectedBrand, selectedMode As Integer
 
     Private Sub OnBrandComboChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxBrand.SelectedIndexChanged
         If levelCB.SelectedItem = levelCB.Items.Item(0) Then
-            selectedTeam = 0
+            selectedBrand = 0
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(1) Then
-            selectedTeam = 1
+            selectedBrand = 1
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(2) Then
-            selectedTeam = 2
+            selectedBrand = 2
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(3) Then
-            selectedTeam = 3
+            selectedBrand = 3
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(4) Then
-            selectedTeam = 4
+            selectedBrand = 4
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(5) Then
-            selectedTeam = 5
+            selectedBrand = 5
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(6) Then
-            selectedTeam = 6
+            selectedBrand = 6
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(7) Then
-            selectedTeam = 7
+            selectedBrand = 7
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(8) Then
-            selectedTeam = 8
+            selectedBrand = 8
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(9) Then
-            selectedTeam = 9
+            selectedBrand = 9
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(10) Then
-            selectedTeam = 10
+            selectedBrand = 10
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(11) Then
-            selectedTeam = 11
+            selectedBrand = 11
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(12) Then
-            selectedTeam = 12
+            selectedBrand = 12
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(13) Then
-            selectedTeam = 13
+            selectedBrand = 13
         Else
             levelCB.Text = DecodeLiteral(">")
         End If

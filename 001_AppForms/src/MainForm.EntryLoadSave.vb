@@ -84,7 +84,7 @@ Partial Public Class MainForm
 
             UpdateUnitLabel()
             RestoreSelections()
-            SelectFirstItem()
+            SelectBrandItem()
             SelectSecondItem()
 
             GetViewCombo().SelectedItem = GetViewCombo().Items(CInt(ToIndex(choice1, True)))
@@ -178,7 +178,7 @@ Partial Public Class MainForm
 
         UpdateUnitLabel()
         RestoreSelections()
-        SelectFirstItem()
+        SelectBrandItem()
         SelectSecondItem()
 
         GetViewCombo().SelectedItem = GetViewCombo().Items(CInt(ToIndex(choice1, True)))
