@@ -1,7 +1,7 @@
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Dim selectedBrand, selectedMode As Integer
+    Dim selectedBrand, selectedUbrand As Integer
 
     Private Sub OnBrandComboChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxBrand.SelectedIndexChanged
         If levelCB.SelectedItem = levelCB.Items.Item(0) Then
@@ -39,17 +39,17 @@ Partial Public Class MainForm
 
     Private Sub OnUbrandComboChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxUbrand.SelectedIndexChanged
         If levelCB_2.SelectedItem = levelCB_2.Items.Item(0) Then
-            selectedMode = 0
+            selectedUbrand = 0
         ElseIf levelCB_2.SelectedItem = levelCB_2.Items.Item(1) Then
-            selectedMode = 1
+            selectedUbrand = 1
         ElseIf levelCB_2.SelectedItem = levelCB_2.Items.Item(2) Then
-            selectedMode = 2
+            selectedUbrand = 2
         ElseIf levelCB_2.SelectedItem = levelCB_2.Items.Item(3) Then
-            selectedMode = 4
+            selectedUbrand = 4
         ElseIf levelCB_2.SelectedItem = levelCB_2.Items.Item(4) Then
-            selectedMode = 5
+            selectedUbrand = 5
         ElseIf levelCB_2.SelectedItem = levelCB_2.Items.Item(5) Then
-            selectedMode = 6
+            selectedUbrand = 6
         End If
     End Sub
 

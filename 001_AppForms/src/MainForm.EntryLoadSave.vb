@@ -85,7 +85,7 @@ Partial Public Class MainForm
             UpdateUnitLabel()
             RestoreSelections()
             SelectBrandItem()
-            SelectSecondItem()
+            SelectUbrandItem()
 
             GetViewCombo().SelectedItem = GetViewCombo().Items(CInt(ToIndex(choice1, True)))
             GetGroupCombo().SelectedItem = GetGroupCombo().Items(CInt(ToIndex(choice2, True)))
@@ -179,7 +179,7 @@ Partial Public Class MainForm
         UpdateUnitLabel()
         RestoreSelections()
         SelectBrandItem()
-        SelectSecondItem()
+        SelectUbrandItem()
 
         GetViewCombo().SelectedItem = GetViewCombo().Items(CInt(ToIndex(choice1, True)))
         GetGroupCombo().SelectedItem = GetGroupCombo().Items(CInt(ToIndex(choice2, True)))
