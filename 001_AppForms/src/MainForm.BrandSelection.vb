@@ -1,59 +1,59 @@
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Dim selectedTeam, selectedMode As Integer
+    Dim selectedBrand, selectedUbrand As Integer
 
-    Private Sub OnFirstComboChanged(ByVal o As Object, ByVal [as] As EventArgs) Handles ComboBoxBrand.SelectedIndexChanged
+    Private Sub OnBrandComboChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxBrand.SelectedIndexChanged
         If levelCB.SelectedItem = levelCB.Items.Item(0) Then
-            selectedTeam = 0
+            selectedBrand = 0
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(1) Then
-            selectedTeam = 1
+            selectedBrand = 1
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(2) Then
-            selectedTeam = 2
+            selectedBrand = 2
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(3) Then
-            selectedTeam = 3
+            selectedBrand = 3
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(4) Then
-            selectedTeam = 4
+            selectedBrand = 4
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(5) Then
-            selectedTeam = 5
+            selectedBrand = 5
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(6) Then
-            selectedTeam = 6
+            selectedBrand = 6
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(7) Then
-            selectedTeam = 7
+            selectedBrand = 7
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(8) Then
-            selectedTeam = 8
+            selectedBrand = 8
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(9) Then
-            selectedTeam = 9
+            selectedBrand = 9
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(10) Then
-            selectedTeam = 10
+            selectedBrand = 10
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(11) Then
-            selectedTeam = 11
+            selectedBrand = 11
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(12) Then
-            selectedTeam = 12
+            selectedBrand = 12
         ElseIf levelCB.SelectedItem = levelCB.Items.Item(13) Then
-            selectedTeam = 13
+            selectedBrand = 13
         Else
             levelCB.Text = DecodeLiteral(">")
         End If
     End Sub
 
-    Private Sub OnSecondComboChanged(ByVal o As Object, ByVal [as] As EventArgs) Handles ComboBoxUbrand.SelectedIndexChanged
+    Private Sub OnUbrandComboChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxUbrand.SelectedIndexChanged
         If levelCB_2.SelectedItem = levelCB_2.Items.Item(0) Then
-            selectedMode = 0
+            selectedUbrand = 0
         ElseIf levelCB_2.SelectedItem = levelCB_2.Items.Item(1) Then
-            selectedMode = 1
+            selectedUbrand = 1
         ElseIf levelCB_2.SelectedItem = levelCB_2.Items.Item(2) Then
-            selectedMode = 2
+            selectedUbrand = 2
         ElseIf levelCB_2.SelectedItem = levelCB_2.Items.Item(3) Then
-            selectedMode = 4
+            selectedUbrand = 4
         ElseIf levelCB_2.SelectedItem = levelCB_2.Items.Item(4) Then
-            selectedMode = 5
+            selectedUbrand = 5
         ElseIf levelCB_2.SelectedItem = levelCB_2.Items.Item(5) Then
-            selectedMode = 6
+            selectedUbrand = 6
         End If
     End Sub
 
-    Private Sub OnSubmitClicked(ByVal o As Object, ByVal [as] As EventArgs) Handles brandListView.SelectedIndexChanged
+    Private Sub OnBrandRowSelected(ByVal sender As Object, ByVal e As EventArgs) Handles brandListView.SelectedIndexChanged
         subIDCB.Text = DecodeLiteral("")
         cpuLeftyChkBox.Checked = 0
         Dim table As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0L)

@@ -1,8 +1,6 @@
 Partial Public Class MainForm
     Inherits Form
 
-    Dim _firstIndex As Integer
-    Dim _secondIndex As Integer
 #Region "WWE13 Methods"
 
     Private Sub LoadRecords(ByVal source As String)
@@ -288,11 +286,11 @@ Partial Public Class MainForm
             MsgBox(DecodeLiteral("@Ŷɱͭѳ"))
         End Try
     End Sub
-    Private Sub SelectFirstItem()
-        If selectedTeam = 0 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(0) Else If selectedTeam = 1 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(1) Else If selectedTeam = 2 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(2) Else If selectedTeam = 3 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(3) Else If selectedTeam = 4 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(4) Else If selectedTeam = 5 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(5) Else If selectedTeam = 6 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(6) Else If selectedTeam = 7 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(7) Else If selectedTeam = 8 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(8) Else If selectedTeam = 9 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(9) Else If selectedTeam = 10 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(10) Else If selectedTeam = 11 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(11) Else If selectedTeam = 12 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(12) Else If selectedTeam = 13 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(13) Else PrimaryComboBox.Text = DecodeLiteral(">")
+    Private Sub SelectBrandItem()
+        If selectedBrand = 0 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(0) Else If selectedBrand = 1 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(1) Else If selectedBrand = 2 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(2) Else If selectedBrand = 3 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(3) Else If selectedBrand = 4 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(4) Else If selectedBrand = 5 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(5) Else If selectedBrand = 6 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(6) Else If selectedBrand = 7 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(7) Else If selectedBrand = 8 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(8) Else If selectedBrand = 9 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(9) Else If selectedBrand = 10 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(10) Else If selectedBrand = 11 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(11) Else If selectedBrand = 12 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(12) Else If selectedBrand = 13 Then PrimaryComboBox.SelectedItem = PrimaryComboBox.Items(13) Else PrimaryComboBox.Text = DecodeLiteral(">")
     End Sub
-    Private Sub SelectSecondItem()
-        If selectedMode = 0 Then SecondaryComboBox.SelectedItem = SecondaryComboBox.Items(0) Else If selectedMode = 1 Then SecondaryComboBox.SelectedItem = SecondaryComboBox.Items(1) Else If selectedMode = 2 Then SecondaryComboBox.SelectedItem = SecondaryComboBox.Items(2) Else If selectedMode = 4 Then SecondaryComboBox.SelectedItem = SecondaryComboBox.Items(3) Else If selectedMode = 5 Then SecondaryComboBox.SelectedItem = SecondaryComboBox.Items(4) Else If selectedMode = 6 Then SecondaryComboBox.SelectedItem = SecondaryComboBox.Items(5) Else SecondaryComboBox.Text = DecodeLiteral(">")
+    Private Sub SelectUbrandItem()
+        If selectedUbrand = 0 Then SecondaryComboBox.SelectedItem = SecondaryComboBox.Items(0) Else If selectedUbrand = 1 Then SecondaryComboBox.SelectedItem = SecondaryComboBox.Items(1) Else If selectedUbrand = 2 Then SecondaryComboBox.SelectedItem = SecondaryComboBox.Items(2) Else If selectedUbrand = 4 Then SecondaryComboBox.SelectedItem = SecondaryComboBox.Items(3) Else If selectedUbrand = 5 Then SecondaryComboBox.SelectedItem = SecondaryComboBox.Items(4) Else If selectedUbrand = 6 Then SecondaryComboBox.SelectedItem = SecondaryComboBox.Items(5) Else SecondaryComboBox.Text = DecodeLiteral(">")
     End Sub
 
 #End Region

@@ -2,19 +2,9 @@ Partial Public Class MainForm
     Inherits Form
 
     Dim unitChoice As Integer
-    Dim scaledHeight As Integer
     Dim unitIndex As Integer
-    Dim attribute1 As Integer
-    Dim attribute2 As Integer
-    Dim attribute3 As Integer
-    Dim attribute4 As Integer
-    Dim attribute5 As Integer
-    Dim attribute6 As Integer
-    Dim attribute7 As Integer
-    Dim secondaryFlag As Integer
-    Dim primaryFlag As Integer
 
-    Private Sub WriteBinaryFile(ByVal silent As String)
+    Private Sub WriteBinaryFile(ByVal filePath As String)
 
 
         Try
@@ -132,7 +122,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub UpdateStatusText()
+    Private Sub UpdateUnitLabel()
         If unitIndex = CDbl(DecodeLiteral("2İ")) Then
             GetUnitLabel().Text = "cm"
         ElseIf unitIndex = CDbl(DecodeLiteral("2ĳ")) Then
@@ -148,7 +138,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub SyncStateFromStatus(ByVal sender As Object, ByVal e As System.EventArgs) Handles WeighterComboBox.SelectedIndexChanged
+    Private Sub SyncUnitIndexFromLabel(ByVal sender As Object, ByVal e As System.EventArgs) Handles WeighterComboBox.SelectedIndexChanged
         If GetUnitLabel().Text = "cm" Then
             unitIndex = CInt(DecodeLiteral("2İ"))
         ElseIf GetUnitLabel().Text = "ft" Then
@@ -186,7 +176,7 @@ Partial Public Class MainForm
             GetStatureUpDown().Value = 218
         End If
         UpdateFeetAndInches()
-        _scaleRaw = CInt(Convert.ToDouble(GetStatureUpDown().Value) * 21.6)
+        _rawHeight = CInt(Convert.ToDouble(GetStatureUpDown().Value) * 21.6)
     End Sub
 
     Private Sub UpdateFeetAndInches()

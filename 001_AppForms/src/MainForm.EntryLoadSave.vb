@@ -2,11 +2,11 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     Private _entryOffset As String
-    Private _scaleRaw As Integer
+    Private _rawHeight As Integer
     Private _valueB As Integer
     Private _valueA As Integer
 
-    Private Sub LoadSettings(ByVal offset As String)
+    Private Sub LoadSettings(ByVal filePath As String)
         Try
             Dim br As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
             Try
@@ -37,8 +37,8 @@ Partial Public Class MainForm
                 GetTrackBar3().Value = br.Reader.ReadS8()
                 GetTrackBar4().Value = br.Reader.ReadS8()
                 br.StreamPosition += 6
-                _scaleRaw = br.Reader.ReadInt16()
-                GetScaleUpDown().Value = _scaleRaw / 21.6
+                _rawHeight = br.Reader.ReadInt16()
+                GetScaleUpDown().Value = _rawHeight / 21.6
 
                 br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 54))
                 GetNameTextBox().Text = br.Reader.ReadString(30)
@@ -82,10 +82,10 @@ Partial Public Class MainForm
                 GetModeOneRadio().Checked = True
             End If
 
-            UpdateStatusText()
+            UpdateUnitLabel()
             RestoreSelections()
-            SelectFirstItem()
-            SelectSecondItem()
+            SelectBrandItem()
+            SelectUbrandItem()
 
             GetViewCombo().SelectedItem = GetViewCombo().Items(CInt(ToIndex(choice1, True)))
             GetGroupCombo().SelectedItem = GetGroupCombo().Items(CInt(ToIndex(choice2, True)))
@@ -103,7 +103,7 @@ Partial Public Class MainForm
         End Try
     End Sub
 
-    Private Sub PopulateControls(ByVal offset As String)
+    Private Sub PopulateControls(ByVal filePath As String)
 
         Dim br As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
         br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset)))
@@ -132,8 +132,8 @@ Partial Public Class MainForm
         GetTrackBar3().Value = br.Reader.ReadS8()
         GetTrackBar4().Value = br.Reader.ReadS8()
         br.StreamPosition += 6
-        _scaleRaw = br.Reader.ReadInt16()
-        GetScaleUpDown().Value = _scaleRaw / 21.6
+        _rawHeight = br.Reader.ReadInt16()
+        GetScaleUpDown().Value = _rawHeight / 21.6
 
         br.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 54))
         GetNameTextBox().Text = br.Reader.ReadString(30)
@@ -176,10 +176,10 @@ Partial Public Class MainForm
             GetModeOneRadio().Checked = True
         End If
 
-        UpdateStatusText()
+        UpdateUnitLabel()
         RestoreSelections()
-        SelectFirstItem()
-        SelectSecondItem()
+        SelectBrandItem()
+        SelectUbrandItem()
 
         GetViewCombo().SelectedItem = GetViewCombo().Items(CInt(ToIndex(choice1, True)))
         GetGroupCombo().SelectedItem = GetGroupCombo().Items(CInt(ToIndex(choice2, True)))
@@ -211,7 +211,7 @@ Partial Public Class MainForm
         UpdateBaseChecksum(_filePath)
     End Sub
 
-    Private Sub SaveSettings(ByVal offset As String)
+    Private Sub SaveSettings(ByVal filePath As String)
         Try
 
             Dim bw As New PatchFile(_filePath, PatchFile.EndianType.BigEndian, 0)
@@ -254,8 +254,8 @@ Partial Public Class MainForm
             bw.Writer.WriteS8(GetTrackBar3().Value)
             bw.Writer.WriteS8(GetTrackBar4().Value)
             bw.StreamPosition += 4
-            bw.Writer.WriteInt16(_scaleRaw)
-            bw.Writer.WriteInt16(_scaleRaw)
+            bw.Writer.WriteInt16(_rawHeight)
+            bw.Writer.WriteInt16(_rawHeight)
             bw.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 54))
             For i As Integer = 0 To 29
                 bw.Writer.WriteChars(DecodeLiteral("2ı"))
