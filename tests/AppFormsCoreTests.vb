@@ -19,7 +19,7 @@ Public Class AppFormsCoreTests
             file.Writer.WriteUInt24(&H10203UI)
             file.Writer.WriteInt(&HDEADBEEFUI)
             file.Writer.WriteArray(New Byte() {1, 2, 3})
-            ' A name slot as MainForm.6 fills it: 64 NULs, then the text over them.
+            ' A name slot as MainForm.SlotPatchAndChecksums fills it: 64 NULs, then the text over them.
             file.StreamPosition = 100
             file.Writer.WritePaddedString("")
             file.StreamPosition -= 64

@@ -1,4 +1,4 @@
-''' <summary>MainForm.20-25: the brand table, the four meters, the description, the stat boost, the lock flags and tick all.</summary>
+''' <summary>MainForm.Brand*, .CodeToIndex, .ChannelsAndFlags, .FlagPairsAndImageFiles: the brand table, the four meters, the description, the stat boost, the lock flags and tick all.</summary>
 Public Class BrandStatFlagsTests
 
     Private Const BrandTable As Integer = 823996   ' data mode: 14 records 52 bytes apart
@@ -185,7 +185,7 @@ Public Class BrandStatFlagsTests
         IO.File.Delete(path)
     End Sub
 
-    ''' <summary>The form's fields as the data file's open command sets them (MainForm.4: base offset 0).</summary>
+    ''' <summary>The form's fields as the data file's open command sets them (MainForm.OpenFiles: base offset 0).</summary>
     Private Shared Sub OpenDataFile(ByVal form As MainForm, ByVal path As String)
         SetMember(form, "_filePath", path)
         SetMember(form, "_baseOffset", "0")

@@ -1,5 +1,5 @@
 ''' <summary>The save editor's batch extraction, image export and import, panels and gallery
-''' (MainForm.25-28, .29, .32), on files and folders the tests write.</summary>
+''' (MainForm.FlagPairsAndImageFiles, .ImageImport, .ImageExport, .DataFilesAndGallery, .RosterCopy, .RecordConversion), on files and folders the tests write.</summary>
 Public Class ImageJobsTests
 
     Private Const SlotFileSize As Integer = 1427352

@@ -1,4 +1,4 @@
-' The resource holders that LoginForm and the export (MainForm.27, MainForm.28) take images, strings and
+' The resource holders that LoginForm and the export (MainForm.ImageExport, MainForm.DataFilesAndGallery) take images, strings and
 ' 128-byte headers from. The images are blank placeholders and the strings empty. Each header holds
 ' the three little-endian Int32 at 12, 16 and 20 that the import's VerifyEntry checks in the files
 ' the export writes: 512, 256, &H20000 for the 131,200-byte kind; 128, 128, &H4000 for the 16,512-byte kind.
