@@ -1,10 +1,10 @@
-''' <summary>Roster copy between a slot file and a save (MainForm.29-31), a slot's flag, the record import, and the record file's list and conversion (MainForm.31-32).</summary>
+''' <summary>Roster copy between a slot file and a save (MainForm.RosterCopy, .SlotFileList, .SlotsAndRecords), a slot's flag, the record import, and the record file's list and conversion (MainForm.SlotsAndRecords, .RecordConversion).</summary>
 Public Class RosterRecordTests
 
     Private Const SlotSize As Long = 62179352
     Private Const RecordSize As Long = 626760
 
-    ''' <summary>LoadEntries2 lists the 50 slots: twelve spaces mark an empty slot, else the slot's number byte and name.</summary>
+    ''' <summary>LoadSlotFileEntries lists the 50 slots: twelve spaces mark an empty slot, else the slot's number byte and name.</summary>
     <Fact>
     Public Sub LoadEntries2ListsTheFiftySlots()
         WithForm(Sub(form, dir, boxes)
@@ -14,7 +14,7 @@ Public Class RosterRecordTests
                      Poke(slots, SlotSize + 1353736, New Byte() {7})
                      Poke(slots, SlotSize + 1353737, Text.Encoding.Unicode.GetBytes("Roster"))
                      SetMember(form, "firstFilePath", slots)
-                     Run(form, "LoadEntries2", slots)
+                     Run(form, "LoadSlotFileEntries", slots)
                      Dim rows = form.GetListView1().Items
                      Assert.Equal(50, rows.Count)
                      Assert.Equal("7", rows(1).Text)

@@ -71,12 +71,6 @@ Public Class BinaryStreamWriter
     Public Sub WriteString(ByVal text As String)
         WriteAscii(text)
     End Sub
-    Public Sub WriteChars(ByVal hexText As String)
-        WriteHexString(hexText)
-    End Sub
-    Public Sub WriteRawString(ByVal hexText As String)
-        WriteHexString(hexText)
-    End Sub
     Public Sub WriteArray(ByVal value As Byte())
         Write(value)
     End Sub

@@ -258,21 +258,21 @@ Partial Public Class MainForm
             bw.Writer.WriteInt16(_rawHeight)
             bw.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 54))
             For i As Integer = 0 To 29
-                bw.Writer.WriteChars(DecodeLiteral("2ı"))
+                bw.Writer.WriteHexString(DecodeLiteral("2ı"))
             Next
             bw.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 54))
             bw.Writer.WriteString(GetNameTextBox().Text)
 
             bw.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 122))
             For i As Integer = 0 To 39
-                bw.Writer.WriteChars(DecodeLiteral("2ı"))
+                bw.Writer.WriteHexString(DecodeLiteral("2ı"))
             Next
             bw.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 122))
             bw.Writer.WriteString(GetSecondTextBox().Text)
 
             bw.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 214))
             For i As Integer = 0 To 19
-                bw.Writer.WriteChars(DecodeLiteral("2ı"))
+                bw.Writer.WriteHexString(DecodeLiteral("2ı"))
             Next
             bw.StreamPosition = CULng(CStr(_baseOffset + CDec(_entryOffset) + 214))
             bw.Writer.WriteString(GetThirdTextBox().Text)

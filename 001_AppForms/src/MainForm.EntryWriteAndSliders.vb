@@ -60,7 +60,7 @@ Partial Public Class MainForm
             patch.StreamPosition = CULng(CStr(CDbl(_baseOffset) + Convert.ToDouble(CDec(_entryOffset)) + 54))
 
             For i As Integer = 0 To 29
-                patch.Writer.WriteRawString(DecodeLiteral("2ı"))
+                patch.Writer.WriteHexString(DecodeLiteral("2ı"))
             Next
 
             patch.StreamPosition = CULng(CStr(CDbl(_baseOffset) + Convert.ToDouble(CDec(_entryOffset)) + 54))
@@ -70,7 +70,7 @@ Partial Public Class MainForm
             patch.StreamPosition = CULng(CStr(CDbl(_baseOffset) + Convert.ToDouble(CDec(_entryOffset)) + 122))
 
             For i As Integer = 0 To 39
-                patch.Writer.WriteRawString(DecodeLiteral("2ı"))
+                patch.Writer.WriteHexString(DecodeLiteral("2ı"))
             Next
 
             patch.StreamPosition = CULng(CStr(CDbl(_baseOffset) + Convert.ToDouble(CDec(_entryOffset)) + 122))
@@ -80,7 +80,7 @@ Partial Public Class MainForm
             patch.StreamPosition = CULng(CStr(CDbl(_baseOffset) + Convert.ToDouble(CDec(_entryOffset)) + 214))
 
             For i As Integer = 0 To 19
-                patch.Writer.WriteRawString(DecodeLiteral("2ı"))
+                patch.Writer.WriteHexString(DecodeLiteral("2ı"))
             Next
 
             patch.StreamPosition = CULng(CStr(CDbl(_baseOffset) + Convert.ToDouble(CDec(_entryOffset)) + 214))

@@ -26,7 +26,7 @@ Partial Public Class MainForm
     Private Sub OnSelectFirstFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
         firstFilePath = ShowFirstFileDialog()
         If Not (firstFilePath = Nothing) Then
-            LoadEntries2(firstFilePath)
+            LoadSlotFileEntries(firstFilePath)
             GetButton4().BackColor = Color.Green
         Else
             GetButton4().BackColor = Color.Transparent

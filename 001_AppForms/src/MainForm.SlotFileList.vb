@@ -1,7 +1,7 @@
 Partial Public Class MainForm
     Inherits Form
 
-    Public Sub LoadEntries2(filePath As String)
+    Public Sub LoadSlotFileEntries(filePath As String)
         Dim o_o As New PatchFile(firstFilePath, PatchFile.EndianType.BigEndian, 0L)
         Try
             GetListView1().Items.Clear()

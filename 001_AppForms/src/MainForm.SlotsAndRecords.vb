@@ -109,7 +109,7 @@ Partial Public Class MainForm
 
             MsgBox("Sauvegarde effectué avec succès !")
 
-            LoadEntries2(firstFilePath)
+            LoadSlotFileEntries(firstFilePath)
 
         Catch ex As Exception
 
