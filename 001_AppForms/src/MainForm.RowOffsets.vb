@@ -27,7 +27,7 @@ Partial Public Class MainForm
 
 
     Private _offsetStep As String = CStr(0)
-    Private _patchCountText As String = CStr(0)
+    Private _sourceSlotOffset As String = CStr(0)
     Private _slotIndex As Object = 0
 
     Private ListOneValue00 As String = DecodeLiteral("Editor")

@@ -16,7 +16,7 @@ Partial Public Class MainForm
             Dim tmpbr4 As New PatchFile(_filePath.Replace(DecodeLiteral(""), DecodeLiteral("")) & DecodeLiteral(""), PatchFile.EndianType.BigEndian, 0)
             Dim ico As Integer
             Try
-                If Not (_patchCountText = 0) Then
+                If Not (_sourceSlotOffset = 0) Then
                     tmpbr.StreamPosition = 0 + (CDec(_fileSuffix) * 62179352)
                     Dim slotBytes() As Byte = tmpbr.Reader.ReadBytes(62179352, PatchFile.EndianType.Little)
                     Dim slotChecksum As UInteger = 0

@@ -318,156 +318,156 @@ Partial Public Class MainForm
         End If
     End Sub
     Private Sub CaptureSelectedValues(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles listView4.SelectedIndexChanged
-        _patchCountText = 0
+        _sourceSlotOffset = 0
         If GetListView4().Items(0).Selected Then
-            _patchCountText = Value01
+            _sourceSlotOffset = Value01
             _fileSuffix = 0
         ElseIf GetListView4().Items(1).Selected Then
-            _patchCountText = Value02
+            _sourceSlotOffset = Value02
             _fileSuffix = 1
         ElseIf GetListView4().Items(2).Selected Then
-            _patchCountText = Value03
+            _sourceSlotOffset = Value03
             _fileSuffix = 2
         ElseIf GetListView4().Items(3).Selected Then
-            _patchCountText = Value04
+            _sourceSlotOffset = Value04
             _fileSuffix = 3
         ElseIf GetListView4().Items(4).Selected Then
-            _patchCountText = Value05
+            _sourceSlotOffset = Value05
             _fileSuffix = 4
         ElseIf GetListView4().Items(5).Selected Then
-            _patchCountText = Value06
+            _sourceSlotOffset = Value06
             _fileSuffix = 5
         ElseIf GetListView4().Items(6).Selected Then
-            _patchCountText = Value07
+            _sourceSlotOffset = Value07
             _fileSuffix = 6
         ElseIf GetListView4().Items(7).Selected Then
-            _patchCountText = Value08
+            _sourceSlotOffset = Value08
             _fileSuffix = 7
         ElseIf GetListView4().Items(8).Selected Then
-            _patchCountText = Value09
+            _sourceSlotOffset = Value09
             _fileSuffix = 8
         ElseIf GetListView4().Items(9).Selected Then
-            _patchCountText = Value10
+            _sourceSlotOffset = Value10
             _fileSuffix = 9
         ElseIf GetListView4().Items(10).Selected Then
-            _patchCountText = Value11
+            _sourceSlotOffset = Value11
             _fileSuffix = 10
         ElseIf GetListView4().Items(11).Selected Then
-            _patchCountText = Value12
+            _sourceSlotOffset = Value12
             _fileSuffix = 11
         ElseIf GetListView4().Items(12).Selected Then
-            _patchCountText = Value13
+            _sourceSlotOffset = Value13
             _fileSuffix = 12
         ElseIf GetListView4().Items(13).Selected Then
-            _patchCountText = Value14
+            _sourceSlotOffset = Value14
             _fileSuffix = 13
         ElseIf GetListView4().Items(14).Selected Then
-            _patchCountText = Value15
+            _sourceSlotOffset = Value15
             _fileSuffix = 14
         ElseIf GetListView4().Items(15).Selected Then
-            _patchCountText = Value16
+            _sourceSlotOffset = Value16
             _fileSuffix = 15
         ElseIf GetListView4().Items(16).Selected Then
-            _patchCountText = Value17
+            _sourceSlotOffset = Value17
             _fileSuffix = 16
         ElseIf GetListView4().Items(17).Selected Then
-            _patchCountText = Value18
+            _sourceSlotOffset = Value18
             _fileSuffix = 17
         ElseIf GetListView4().Items(18).Selected Then
-            _patchCountText = Value19
+            _sourceSlotOffset = Value19
             _fileSuffix = 18
         ElseIf GetListView4().Items(19).Selected Then
-            _patchCountText = Value20
+            _sourceSlotOffset = Value20
             _fileSuffix = 19
         ElseIf GetListView4().Items(20).Selected Then
-            _patchCountText = Value21
+            _sourceSlotOffset = Value21
             _fileSuffix = 20
         ElseIf GetListView4().Items(21).Selected Then
-            _patchCountText = Value22
+            _sourceSlotOffset = Value22
             _fileSuffix = 21
         ElseIf GetListView4().Items(22).Selected Then
-            _patchCountText = Value23
+            _sourceSlotOffset = Value23
             _fileSuffix = 22
         ElseIf GetListView4().Items(23).Selected Then
-            _patchCountText = Value24
+            _sourceSlotOffset = Value24
             _fileSuffix = 23
         ElseIf GetListView4().Items(24).Selected Then
-            _patchCountText = Value25
+            _sourceSlotOffset = Value25
             _fileSuffix = 24
         ElseIf GetListView4().Items(25).Selected Then
-            _patchCountText = Value26
+            _sourceSlotOffset = Value26
             _fileSuffix = 25
         ElseIf GetListView4().Items(26).Selected Then
-            _patchCountText = Value27
+            _sourceSlotOffset = Value27
             _fileSuffix = 26
         ElseIf GetListView4().Items(27).Selected Then
-            _patchCountText = Value28
+            _sourceSlotOffset = Value28
             _fileSuffix = 27
         ElseIf GetListView4().Items(28).Selected Then
-            _patchCountText = Value29
+            _sourceSlotOffset = Value29
             _fileSuffix = 28
         ElseIf GetListView4().Items(29).Selected Then
-            _patchCountText = Value30
+            _sourceSlotOffset = Value30
             _fileSuffix = 29
         ElseIf GetListView4().Items(30).Selected Then
-            _patchCountText = Value31
+            _sourceSlotOffset = Value31
             _fileSuffix = 30
         ElseIf GetListView4().Items(31).Selected Then
-            _patchCountText = Value32
+            _sourceSlotOffset = Value32
             _fileSuffix = 31
         ElseIf GetListView4().Items(32).Selected Then
-            _patchCountText = Value33
+            _sourceSlotOffset = Value33
             _fileSuffix = 32
         ElseIf GetListView4().Items(33).Selected Then
-            _patchCountText = Value34
+            _sourceSlotOffset = Value34
             _fileSuffix = 33
         ElseIf GetListView4().Items(34).Selected Then
-            _patchCountText = Value35
+            _sourceSlotOffset = Value35
             _fileSuffix = 34
         ElseIf GetListView4().Items(35).Selected Then
-            _patchCountText = Value36
+            _sourceSlotOffset = Value36
             _fileSuffix = 35
         ElseIf GetListView4().Items(36).Selected Then
-            _patchCountText = Value37
+            _sourceSlotOffset = Value37
             _fileSuffix = 36
         ElseIf GetListView4().Items(37).Selected Then
-            _patchCountText = Value38
+            _sourceSlotOffset = Value38
             _fileSuffix = 37
         ElseIf GetListView4().Items(38).Selected Then
-            _patchCountText = Value39
+            _sourceSlotOffset = Value39
             _fileSuffix = 38
         ElseIf GetListView4().Items(39).Selected Then
-            _patchCountText = Value40
+            _sourceSlotOffset = Value40
             _fileSuffix = 39
         ElseIf GetListView4().Items(40).Selected Then
-            _patchCountText = Value41
+            _sourceSlotOffset = Value41
             _fileSuffix = 40
         ElseIf GetListView4().Items(41).Selected Then
-            _patchCountText = Value42
+            _sourceSlotOffset = Value42
             _fileSuffix = 41
         ElseIf GetListView4().Items(42).Selected Then
-            _patchCountText = Value43
+            _sourceSlotOffset = Value43
             _fileSuffix = 42
         ElseIf GetListView4().Items(43).Selected Then
-            _patchCountText = Value44
+            _sourceSlotOffset = Value44
             _fileSuffix = 43
         ElseIf GetListView4().Items(44).Selected Then
-            _patchCountText = Value45
+            _sourceSlotOffset = Value45
             _fileSuffix = 44
         ElseIf GetListView4().Items(45).Selected Then
-            _patchCountText = Value46
+            _sourceSlotOffset = Value46
             _fileSuffix = 45
         ElseIf GetListView4().Items(46).Selected Then
-            _patchCountText = Value47
+            _sourceSlotOffset = Value47
             _fileSuffix = 46
         ElseIf GetListView4().Items(47).Selected Then
-            _patchCountText = Value48
+            _sourceSlotOffset = Value48
             _fileSuffix = 47
         ElseIf GetListView4().Items(48).Selected Then
-            _patchCountText = Value49
+            _sourceSlotOffset = Value49
             _fileSuffix = 48
         ElseIf GetListView4().Items(49).Selected Then
-            _patchCountText = Value50
+            _sourceSlotOffset = Value50
             _fileSuffix = 49
         End If
     End Sub
@@ -492,8 +492,8 @@ Partial Public Class MainForm
                 slotText = DecodeLiteral("0") & _slotIndex
             End If
 
-            If Not _patchCountText = 0 Then
-                BR.StreamPosition = CULng(CStr(_baseOffset + CDec(_patchCountText)))
+            If Not _sourceSlotOffset = 0 Then
+                BR.StreamPosition = CULng(CStr(_baseOffset + CDec(_sourceSlotOffset)))
                 Dim TextureFileBytes As Byte() = BR.Reader.ReadBytes(1920)
 
                 If Not _offsetStep = 0 Then
